@@ -1,0 +1,51 @@
+Partial Class F_Kanal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RomanOneMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RomanTwoMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RomanThreeMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ВременнаяНагрузкаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents КПаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Н30ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents НК80ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents РасположениеЛюкаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ЗеленаяЗонаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ДорогаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents НезастроеннаяТерриторияToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents РабочаяЧастьToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem15 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem17 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem18 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem19 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem20 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem21 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem22 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem23 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem24 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ДиаметрКолодцаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsEdit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsErrColor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsDefColor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsEditColor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsCellColor As System.Windows.Forms.ToolStripButton
+    Friend WithEvents grpDubl As System.Windows.Forms.GroupBox
+    Friend WithEvents chkDubl As System.Windows.Forms.CheckedListBox
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+End Class
