@@ -2,11 +2,18 @@ Partial Public Class F_Kanal
     Inherits System.Windows.Forms.Form
 
     Dim diametr As Decimal
+    Dim folder As String
 
     'Является обязательной для конструктора форм Windows Forms
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents txtFind As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents tsUndo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsRedo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnFind As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsDubl As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsDublUpd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ДорогагрунтToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lstFind As System.Windows.Forms.ListBox
     Friend WithEvents ОчиститьToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 

@@ -53,4 +53,8 @@ Partial Class F_Kanal
     Friend WithEvents tsMainTable As ToolStripMenuItem
     Friend WithEvents tsAddRow As ToolStripButton
     Friend WithEvents tsDeleteRow As ToolStripButton
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+    End Sub
 End Class

@@ -35,9 +35,9 @@ Partial Class F_Voda
     Friend WithEvents tsProg As ToolStripProgressBar
     Friend WithEvents lblProg As ToolStripStatusLabel
     Friend WithEvents МаркаКолодцаToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents MenuItemOne As ToolStripMenuItem
-    Friend WithEvents MenuItemTwo As ToolStripMenuItem
-    Friend WithEvents MenuItemThree As ToolStripMenuItem
+    Friend WithEvents tsI As ToolStripMenuItem
+    Friend WithEvents tsII As ToolStripMenuItem
+    Friend WithEvents tsIII As ToolStripMenuItem
     Friend WithEvents ВременнаяНагрузкаToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents КПаToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Н30ToolStripMenuItem As ToolStripMenuItem
@@ -51,4 +51,8 @@ Partial Class F_Voda
     Friend WithEvents ToolStripMenuItem7 As ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem8 As ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem9 As ToolStripMenuItem
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+    End Sub
 End Class

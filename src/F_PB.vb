@@ -1,0 +1,3 @@
+Public Class F_PB
+
+End Class
