@@ -204,9 +204,9 @@ Partial Class F_Base
         Me.grdVal.Location = New System.Drawing.Point(3, 41)
         Me.grdVal.Name = "grdVal"
         Me.grdVal.RowHeadersWidth = 25
-        Me.grdVal.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.ColumnHeaderSelect
         Me.grdVal.Size = New System.Drawing.Size(328, 562)
         Me.grdVal.TabIndex = 1
+        AddHandler Me.grdVal.CellValueChanged, AddressOf KeepEditorInStep
         '
         'Column1
         '
@@ -232,6 +232,8 @@ Partial Class F_Base
         Me.Column4.Name = "Column4"
         Me.Column4.ReadOnly = True
         Me.Column4.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
+        ' Set after the columns' SortMode: Mono checks it at once, not at EndInit.
+        Me.grdVal.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.ColumnHeaderSelect
         '
         'ToolStrip3
         '

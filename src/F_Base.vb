@@ -240,7 +240,9 @@ Public Class F_Base
 
     Private Sub tsRowRemove_Click(sender As Object, e As EventArgs) Handles tsRowRemove.Click
         Try
-            grdData.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
+            ' The row is deleted from the bound table: Mono's Rows.RemoveAt on a bound grid keeps the
+            ' data row and adds an empty one.
+            grdData.Rows(grdData.CurrentCell.RowIndex).DataBoundItem.Delete()
         Catch ex As Exception
             MsgBox(ex.Message & vbNewLine & ex.StackTrace)
         End Try

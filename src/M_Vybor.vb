@@ -167,6 +167,15 @@ Module M_Vybor
         Next
     End Sub
     ''' <summary>
+    ''' The jobs set the current cell's Value between BeginEdit and EndEdit. Mono's DataGridView keeps
+    ''' the old text in the editing control, and EndEdit writes it back; this shows the new value
+    ''' there, as .NET does.
+    ''' </summary>
+    Public Sub KeepEditorInStep(sender As Object, e As DataGridViewCellEventArgs)
+        Dim grd As DataGridView = sender
+        If grd.IsCurrentCellInEditMode AndAlso grd.CurrentCell.RowIndex = e.RowIndex AndAlso grd.CurrentCell.ColumnIndex = e.ColumnIndex Then grd.RefreshEdit()
+    End Sub
+    ''' <summary>
     ''' Matches exact strings only, so "1500.0" does not match "1500". An unmatched pair gives "".
     ''' </summary>
     Public Function WhatSM(ByVal diam As String, ByVal raboch As String) As String

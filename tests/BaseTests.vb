@@ -1,0 +1,112 @@
+Imports AppMy = F_VyborkaKK.My
+
+<Collection("forms")>
+Public Class BaseTests
+
+    Private Shared Function OpenSample() As F_Base
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "base_" & Guid.NewGuid().ToString("N") & ".trx")
+        Dim ds As New DataSet
+        Dim t = ds.Tables.Add("Болт")
+        t.Columns.Add("Наименование") : t.Columns.Add("Значение") : t.Columns.Add("Примечание")
+        t.Rows.Add("AddRegion", "0;0;0" & vbNewLine & "3;4;12" & vbNewLine & "a;4;", "")
+        t.Rows.Add("Rotate3D", "1", "")
+        ds.WriteXml(path)
+        Dim f As New F_Base()
+        f.Show()
+        Dim d As New Dialogs(path)
+        f.tsOpenTable.PerformClick()
+        d.Stop()
+        Assert.Equal(path, f.fName)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub OpenAddRemoveAndSaveTables()
+        Dim f = OpenSample()
+        Assert.Equal({"Болт"}, f.lstTable.Items.Cast(Of String))
+        Dim d As New Dialogs("Гайка")
+        f.tsAddTable.PerformClick()
+        d.Stop()
+        Assert.Equal({"Болт", "Гайка"}, f.lstTable.Items.Cast(Of String))
+        f.lstTable.SelectedItem = "Гайка"
+        f.tsRemoveTable.PerformClick()
+        f.lstTable.SelectedItem = "Болт"
+        f.grdData.Rows(1).Cells(2).Value = "примечание"
+        f.tsSaveTable.PerformClick()
+        Dim back As New DataSet
+        back.ReadXml(f.fName)
+        Assert.Equal(1, back.Tables.Count)
+        Assert.Equal("примечание", back.Tables("Болт").Rows(1)(2))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnExistingNameIsRefused()
+        Dim f = OpenSample()
+        Dim d As New Dialogs("Бол", "")
+        f.tsAddTable.PerformClick()
+        d.Stop()
+        Assert.Equal(1, f.lstTable.Items.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PointListShowsSegmentLengthsAndEditsWriteBackWithUndoRedo()
+        Dim f = OpenSample()
+        f.lstTable.SelectedItem = "Болт"
+        f.grdData.CurrentCell = f.grdData.Rows(0).Cells(0)
+        Assert.Equal("3", f.grdVal.Rows(1).Cells(0).Value)
+        Type(f.grdVal, 0, 0, "0")
+        Assert.Equal(FormatNumber(13, 3), f.grdVal.Rows(1).Cells(3).Value)
+        Assert.Equal("-", f.grdVal.Rows(2).Cells(3).Value)
+        Type(f.grdVal, 1, 2, "")
+        Assert.Equal(FormatNumber(5, 3), f.grdVal.Rows(1).Cells(3).Value)
+        Assert.Equal("0;0;0" & vbNewLine & "3;4;" & vbNewLine & "a;4;", f.grdData.Rows(0).Cells(1).Value)
+        Press(f.grdVal, Keys.Control Or Keys.Z)
+        Assert.Equal("12", f.grdVal.Rows(1).Cells(2).Value)
+        Press(f.grdVal, Keys.Control Or Keys.H)
+        Assert.Equal("", f.grdVal.Rows(1).Cells(2).Value)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RowsMoveAndGoAndSelectedCellsGetATypedValueAdded()
+        Dim f = OpenSample()
+        f.lstTable.SelectedItem = "Болт"
+        f.grdData.CurrentCell = f.grdData.Rows(0).Cells(0)
+        f.tsRowDown.PerformClick()
+        Assert.Equal("AddRegion", f.grdData.Rows(1).Cells(0).Value)
+        Assert.Equal(1, f.grdData.CurrentCell.RowIndex)
+        f.tsRowUp.PerformClick()
+        Assert.Equal("AddRegion", f.grdData.Rows(0).Cells(0).Value)
+        f.grdVal.ClearSelection()
+        f.grdVal.Rows(0).Cells(1).Selected = True
+        f.grdVal.Rows(1).Cells(1).Selected = True
+        Dim d As New Dialogs("2,5")
+        f.tsUpDown.PerformClick()
+        d.Stop()
+        Assert.Equal(2.5, CDbl(f.grdVal.Rows(0).Cells(1).Value))
+        Assert.Equal(6.5, CDbl(f.grdVal.Rows(1).Cells(1).Value))
+        f.grdData.CurrentCell = f.grdData.Rows(1).Cells(0)
+        f.tsRowRemove.PerformClick()
+        Assert.Equal(2, f.grdData.Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CopyCutAndPasteThroughTheClipboard()
+        Dim f = OpenSample()
+        f.lstTable.SelectedItem = "Болт"
+        f.grdData.CurrentCell = f.grdData.Rows(0).Cells(0)
+        f.grdVal.ClearSelection()
+        f.grdVal.Rows(1).Cells(0).Selected = True
+        f.grdVal.Rows(1).Cells(1).Selected = True
+        Press(f.grdVal, Keys.Control Or Keys.X)
+        Assert.Equal(Nothing, f.grdVal.Rows(1).Cells(0).Value)
+        f.grdVal.CurrentCell = f.grdVal.Rows(2).Cells(0)
+        Press(f.grdVal, Keys.Control Or Keys.V)
+        Assert.Equal("3", f.grdVal.Rows(2).Cells(0).Value)
+        Assert.Equal("4", f.grdVal.Rows(2).Cells(1).Value)
+        f.Close()
+    End Sub
+End Class
