@@ -79,18 +79,19 @@ Partial Public Class F_Kanal
                     ' is added. For 100 the steps are 2, then 200, then 360, and with a 1000 ring
                     ' colLotokM = 0.42 × 360 / 1000 = 0.1512. 150 also gives 360, and 250 gives
                     ' 510.
-                    If grdData.Rows(grdVyborka.CurrentCell.RowIndex).Cells(6).Value \ 50 = 3 Then
-                        _gilzaIndex = 200
+                    Dim traySize As Integer
+                    If grdData.Rows(e.RowIndex).Cells(6).Value \ 50 = 3 Then
+                        traySize = 200
                     Else
-                        _gilzaIndex = ((grdData.Rows(grdVyborka.CurrentCell.RowIndex).Cells(6).Value \ 50) + 2) * 50
+                        traySize = ((grdData.Rows(e.RowIndex).Cells(6).Value \ 50) + 2) * 50
                     End If
-                    _gilzaIndex += 160
+                    traySize += 160
                     ' Ring diameters other than these four leave colLotokM as it was.
                     Select Case grdVyborka.Rows(e.RowIndex).Cells(4).Value
-                        Case "1000" : grdItog.Item(colLotokM.Index, e.RowIndex).Value = 0.42 * _gilzaIndex / 1000
-                        Case "1500" : grdItog.Item(colLotokM.Index, e.RowIndex).Value = 0.61 * _gilzaIndex / 1000
-                        Case "2000" : grdItog.Item(colLotokM.Index, e.RowIndex).Value = 0.8 * _gilzaIndex / 1000
-                        Case "2500" : grdItog.Item(colLotokM.Index, e.RowIndex).Value = 0.99 * _gilzaIndex / 1000
+                        Case "1000" : grdItog.Item(colLotokM.Index, e.RowIndex).Value = 0.42 * traySize / 1000
+                        Case "1500" : grdItog.Item(colLotokM.Index, e.RowIndex).Value = 0.61 * traySize / 1000
+                        Case "2000" : grdItog.Item(colLotokM.Index, e.RowIndex).Value = 0.8 * traySize / 1000
+                        Case "2500" : grdItog.Item(colLotokM.Index, e.RowIndex).Value = 0.99 * traySize / 1000
                     End Select
                 End If
             End If

@@ -6,8 +6,9 @@ Imports System.Windows.Forms
 
 Module M_Vybor
     ''' <summary>
-    ''' Widens the diameter by 0.4 and the trough depth by 0.03 before computing the volume. An
-    ''' unlisted tipK leaves ErrPath at 0, so nothing is subtracted.
+    ''' Widens the diameter by 0.4 and the trough depth by 0.03 before computing the volume. tipK is
+    ''' the well type as the type column holds it (КСЛ, КСП, КСУ-1, КСУ-2); an unlisted one leaves
+    ''' ErrPath at 0, so nothing is subtracted.
     ''' </summary>
     Public Function Beton_Lotok(ByVal diametrK As Decimal, ByVal tipK As String, ByVal radiusT As Decimal, ByVal lotok As Decimal) As Decimal
         diametrK += 0.4
@@ -18,9 +19,9 @@ Module M_Vybor
                 ErrPath = 1
             Case "КСП"
                 ErrPath = 1
-            Case "КСУ1"
+            Case "КСУ-1"
                 ErrPath = 1.5
-            Case "КСУ2"
+            Case "КСУ-2"
                 ErrPath = 2
         End Select
         ' This is the cylinder volume minus the channel volume, where the channel length is the
@@ -173,7 +174,20 @@ Module M_Vybor
     ''' </summary>
     Public Sub KeepEditorInStep(sender As Object, e As DataGridViewCellEventArgs)
         Dim grd As DataGridView = sender
-        If grd.IsCurrentCellInEditMode AndAlso grd.CurrentCell.RowIndex = e.RowIndex AndAlso grd.CurrentCell.ColumnIndex = e.ColumnIndex Then grd.RefreshEdit()
+        If grd.IsCurrentCellInEditMode AndAlso grd.CurrentCell.RowIndex = e.RowIndex AndAlso grd.CurrentCell.ColumnIndex = e.ColumnIndex Then
+            ' A check box cell edits without an editing control and keeps its own edited value.
+            If grd.EditingControl IsNot Nothing Then grd.RefreshEdit() Else CType(grd.CurrentCell, IDataGridViewEditingCell).EditingCellFormattedValue = CBool(grd.CurrentCell.Value)
+        End If
+    End Sub
+    ''' <summary>
+    ''' Mono raises UserAddedRow whenever the current cell enters the new row, also when the grid's
+    ''' handle is made and puts it at (0, 0), before the form's Load has added the columns of the grids
+    ''' that the handler fills. The new row is held back until that has passed.
+    ''' </summary>
+    Public Sub HoldNewRowUntilLoaded(sender As Object, e As EventArgs)
+        Dim grd As DataGridView = sender
+        grd.AllowUserToAddRows = False
+        grd.BeginInvoke(Sub() grd.AllowUserToAddRows = True)
     End Sub
     ''' <summary>
     ''' Matches exact strings only, so "1500.0" does not match "1500". An unmatched pair gives "".

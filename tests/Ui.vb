@@ -20,7 +20,7 @@ Friend Module Ui
     Public Sub Type(grd As DataGridView, row As Integer, col As Integer, value As Object)
         grd.CurrentCell = grd.Rows(row).Cells(col)
         grd.BeginEdit(True)
-        grd.EditingControl.Text = value
+        If grd.EditingControl Is Nothing Then grd.CurrentCell.Value = value Else grd.EditingControl.Text = value
         grd.EndEdit()
     End Sub
 End Module
