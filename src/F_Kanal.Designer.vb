@@ -2050,6 +2050,7 @@ Partial Class F_Kanal
         'grdGData
         '
         Me.grdGData.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.grdGData.AllowUserToAddRows = False
         Me.grdGData.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column73, Me.Column74, Me.Column75})
         Me.grdGData.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grdGData.Name = "grdGData"
