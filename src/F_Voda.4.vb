@@ -159,7 +159,7 @@ Partial Public Class F_Voda
             End If
         End If
         'Расход
-        If _pendingCount = 2 Or _pendingCount = 3 Or _pendingCount = 4 Or _pendingCount = 5 Or _pendingCount = 6 Or _pendingCount = 7 Or _pendingCount = 8 Then
+        If _pendingCount = 2 Or _pendingCount = 3 Or _pendingCount = 4 Or _pendingCount = 5 Or _pendingCount = 6 Or _pendingCount = 7 Or _pendingCount = 10 Then
             If Not IsNumeric(grdData.CurrentCell.Value) Then
                 ' Val keeps only the leading numeric part, so "120abc" becomes 120 and plain text
                 ' becomes 0.
@@ -177,22 +177,22 @@ Partial Public Class F_Voda
                     End If
                     h = h + 1
                 Loop
-                ' The largest flow among columns 2 to 6 picks the size in column 8. Example: 500
+                ' The largest flow among columns 2 to 6 picks the size in column 10. Example: 500
                 ' gives 300. A value between 449 and 450, or between 649 and 650, or below 0
-                ' matches no case and leaves column 8 as it was.
+                ' matches no case and leaves column 10 as it was.
                 Select Case (Qmax)
                     Case 0 To 449
-                        grdData.Rows(grdData.CurrentCell.RowIndex).Cells(8).Value = 250
+                        grdData.Rows(grdData.CurrentCell.RowIndex).Cells(10).Value = 250
                     Case 450 To 649
-                        grdData.Rows(grdData.CurrentCell.RowIndex).Cells(8).Value = 300
+                        grdData.Rows(grdData.CurrentCell.RowIndex).Cells(10).Value = 300
                     Case Is >= 650
-                        grdData.Rows(grdData.CurrentCell.RowIndex).Cells(8).Value = 350
+                        grdData.Rows(grdData.CurrentCell.RowIndex).Cells(10).Value = 350
                 End Select
                 grdVyborka.Rows(e.RowIndex).Cells(2).Value = Qmax
                 grdVyborka.Rows(e.RowIndex).Cells(3).Value = grdData.Rows(grdData.CurrentCell.RowIndex).Cells(2).Value
                 Qmax = 0
             End If
-            grdVyborka.Rows(e.RowIndex).Cells(8).Value = grdData.Rows(grdData.CurrentCell.RowIndex).Cells(7).Value
+            grdVyborka.Rows(e.RowIndex).Cells(10).Value = grdData.Rows(grdData.CurrentCell.RowIndex).Cells(7).Value
             'Переносим расход гильза
             If grdData.CurrentCell.RowIndex > 0 Then
                 If GilzaGrid.Rows(e.RowIndex - 1).Cells(0).Value <> "" Then
@@ -295,10 +295,10 @@ Partial Public Class F_Voda
                 grdItog.Item(colOtmostS.Index, e.RowIndex).Value = 0.53
             End If
         End If
-        ' Height budget is column 7 + column 18 - (column 16 - column 8). Example: 2000 + 50 -
+        ' Height budget is column 7 + column 18 - (column 16 - column 10). Example: 2000 + 50 -
         ' (1500 - 300) = 850. Column 16 may hold text such as "1500", which the subtraction
         ' converts to a number.
-        grdData.Rows(e.RowIndex).Cells(19).Value = grdData.Rows(e.RowIndex).Cells(7).Value + grdData.Rows(e.RowIndex).Cells(18).Value - (grdData.Rows(e.RowIndex).Cells(16).Value - grdData.Rows(e.RowIndex).Cells(8).Value)
+        grdData.Rows(e.RowIndex).Cells(19).Value = grdData.Rows(e.RowIndex).Cells(7).Value + grdData.Rows(e.RowIndex).Cells(18).Value - (grdData.Rows(e.RowIndex).Cells(16).Value - grdData.Rows(e.RowIndex).Cells(10).Value)
         grdVyborka.Rows(e.RowIndex).Cells(9).Value = grdData.Rows(e.RowIndex).Cells(19).Value
 
         ' A zero count of 80 elements is raised to 1, so at least one is always counted.
@@ -348,10 +348,10 @@ Partial Public Class F_Voda
         ' From here column 19 holds the actual stacked total rather than the budget, in both
         ' automatic and manual mode.
         grdData.Rows(e.RowIndex).Cells(19).Value = grdVyborka.Rows(e.RowIndex).Cells(9).Value
-        ' Columns 7 + 18 + 8 - 16 equal the budget from the column 19 formula, so the header holds
+        ' Columns 7 + 18 + 10 - 16 equal the budget from the column 19 formula, so the header holds
         ' the budget minus the stacked total. In the example above that is 70. Str puts a leading
         ' space before non-negative numbers.
-        grdData.Rows(e.RowIndex).HeaderCell.Value = Str(grdData.Rows(e.RowIndex).Cells(7).Value + grdData.Rows(e.RowIndex).Cells(18).Value + grdData.Rows(e.RowIndex).Cells(8).Value - grdData.Rows(e.RowIndex).Cells(16).Value - grdVyborka.Rows(e.RowIndex).Cells(9).Value)
+        grdData.Rows(e.RowIndex).HeaderCell.Value = Str(grdData.Rows(e.RowIndex).Cells(7).Value + grdData.Rows(e.RowIndex).Cells(18).Value + grdData.Rows(e.RowIndex).Cells(10).Value - grdData.Rows(e.RowIndex).Cells(16).Value - grdVyborka.Rows(e.RowIndex).Cells(9).Value)
         grdVyborka.Rows(e.RowIndex).Cells(6).Value = grdVyborka.Rows(e.RowIndex).Cells(7).Value + grdVyborka.Rows(e.RowIndex).Cells(9).Value
 
         If grdData.Rows(e.RowIndex).HeaderCell.Value <= 0 Then
@@ -374,10 +374,10 @@ Partial Public Class F_Voda
                 Else
                     Inc900 = 0
                 End If
-                ' The shortfall in brackets is the overrun, plus column 8, plus 80 for each
+                ' The shortfall in brackets is the overrun, plus column 10, plus 80 for each
                 ' missing 80 element and 300 or 900 for each negative count. Example: header -30,
-                ' column 21 = 0, column 8 = 300 gives 30 + 300 + 80 = 410, shown as "-30 ( 410)".
-                grdData.Rows(e.RowIndex).HeaderCell.Value = grdData.Rows(e.RowIndex).HeaderCell.Value & " (" & Str(0 - CInt(grdData.Rows(e.RowIndex).HeaderCell.Value) + grdData.Rows(e.RowIndex).Cells(8).Value + murko + Inc300 + Inc900) & ")"
+                ' column 21 = 0, column 10 = 300 gives 30 + 300 + 80 = 410, shown as "-30 ( 410)".
+                grdData.Rows(e.RowIndex).HeaderCell.Value = grdData.Rows(e.RowIndex).HeaderCell.Value & " (" & Str(0 - CInt(grdData.Rows(e.RowIndex).HeaderCell.Value) + grdData.Rows(e.RowIndex).Cells(10).Value + murko + Inc300 + Inc900) & ")"
             End If
         Else
             grdData.Rows(e.RowIndex).Cells(26).Value = grdData.Rows(e.RowIndex).HeaderCell.Value
@@ -392,20 +392,20 @@ Partial Public Class F_Voda
         grdVyborka.Rows(e.RowIndex).Cells(41).Value = grdData.Rows(e.RowIndex).Cells(24).Value
 
         Dim dm As Decimal = 0
-        ' Flows below 100 are treated as 100. Example: 100 with column 8 = 300 gives 300² × 300 ×
+        ' Flows below 100 are treated as 100. Example: 100 with column 10 = 300 gives 300² × 300 ×
         ' 1e-9 = 0.027.
         If grdData.Rows(e.RowIndex).Cells(2).Value < 100 Then
             dm = 100
         Else
             dm = grdData.Rows(e.RowIndex).Cells(2).Value
         End If
-        grdVyborka.Rows(e.RowIndex).Cells(12).Value = FormatNumber((((dm + 200) ^ 2 * grdData.Rows(e.RowIndex).Cells(8).Value) * 0.000000001), 3)
+        grdVyborka.Rows(e.RowIndex).Cells(12).Value = FormatNumber((((dm + 200) ^ 2 * grdData.Rows(e.RowIndex).Cells(10).Value) * 0.000000001), 3)
 
         ' This is recomputed only when the node type, column 17 or column 6 was edited. For the
         ' listed node types, a column 2 value above the last band (400 for width 1500, 500
         ' otherwise) matches no case and keeps the old value.
         If _pendingCount = 11 Or _pendingCount = 17 Or _pendingCount = 6 Then
-            If grdData.Rows(e.RowIndex).Cells(11).Value = "У-3" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-5" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-6г" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-9" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-10" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-13" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-14г" Then
+            If grdData.Rows(e.RowIndex).Cells(11).Value = "У-3" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-5" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-6г" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-9" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-10г" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-13" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-14г" Then
 
                 If grdData.Rows(e.RowIndex).Cells(17).Value = 1500 Then
                     Select Case grdData.Rows(e.RowIndex).Cells(2).Value

@@ -67,9 +67,9 @@ Partial Public Class F_Voda
                     BolOpenTable = True
                     For i = 1 To GilzaGrid.ColumnCount - 1
                         If GilzaGrid.Rows(e.RowIndex).Cells(i).Value <> "" Then
-                            ' Sleeve column i is matched against grdData column i + 2, so both
-                            ' grids must keep this column offset.
-                            s = LookupSleeveType(GilzaGrid.Rows(e.RowIndex).Cells(0).Value, grdData.Rows(e.RowIndex).Cells(i + 2).Value, grdGData)
+                            ' Sleeve column i is matched against grdData column i + 1, the offset
+                            ' CellEndEdit stores the pipes with, so both must keep it.
+                            s = LookupSleeveType(GilzaGrid.Rows(e.RowIndex).Cells(0).Value, grdData.Rows(e.RowIndex).Cells(i + 1).Value, grdGData)
                             If s = "0" Then
                                 GilzaGrid.Rows(e.RowIndex).Cells(i).Value = Nothing
                             Else

@@ -149,7 +149,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("СМ-1, СМ-6")>
         Public Property U1() As String
             Get
                 Return CType(Me("U1"), String)
@@ -161,7 +161,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("СМ-2, СМ-3, СМ-7")>
         Public Property U2() As String
             Get
                 Return CType(Me("U2"), String)
@@ -173,7 +173,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("СМ-2, СМ-3, СМ-7, СМ-8")>
         Public Property U3() As String
             Get
                 Return CType(Me("U3"), String)
@@ -185,7 +185,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("СМ-8, СМ-9")>
         Public Property U4() As String
             Get
                 Return CType(Me("U4"), String)
@@ -197,7 +197,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("СМ-9, СМ-10")>
         Public Property U5() As String
             Get
                 Return CType(Me("U5"), String)
@@ -209,7 +209,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("СМ-4, СМ-5, СМ-11")>
         Public Property U6() As String
             Get
                 Return CType(Me("U6"), String)
@@ -221,7 +221,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("СМ-11, СМ-12, СМ-13, СМ-14, СМ-15")>
         Public Property U9() As String
             Get
                 Return CType(Me("U9"), String)
