@@ -5,7 +5,6 @@
 Friend Class Dialogs
     Private WithEvents tick As New Timer With {.Interval = 150}
     Private ReadOnly answers As New Queue(Of String)
-    Public ReadOnly Seen As New List(Of String)
 
     Public Sub New(ParamArray texts() As String)
         For Each t In texts
@@ -18,8 +17,6 @@ Friend Class Dialogs
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             If Not f.Modal OrElse Not f.Visible Then Continue For
             tick.Stop()
-            Console.WriteLine(f.GetType().FullName & " " & String.Join("|", AllControls(f).Select(Function(c) c.GetType().Name & ":" & c.Text)))
-            Seen.Add(f.Text & ": " & String.Join(" ", AllControls(f).OfType(Of Label).Select(Function(l) l.Text)))
             Dim box = AllControls(f).FirstOrDefault(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown))
             If box IsNot Nothing AndAlso answers.Count > 0 Then box.Text = answers.Dequeue()
             If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.DialogResult = DialogResult.OK
