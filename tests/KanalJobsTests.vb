@@ -3,10 +3,6 @@ Imports AppMy = F_VyborkaKK.My
 <Collection("forms")>
 Public Class KanalJobsTests
 
-    Private Shared Function Col(g As DataGridView, c As Integer) As String()
-        Return g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(c).Value)).ToArray()
-    End Function
-
     <Fact>
     Public Sub SummaryReportsAndFormulaText()
         Dim f = KanalTests.TwoWells()

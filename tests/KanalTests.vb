@@ -13,25 +13,10 @@ Public Class KanalTests
         Return AppMy.MyProject.Forms.F_Kanal
     End Function
 
-    ''' <summary>Types a well into the next row of grdData, column by column.</summary>
-    Friend Shared Sub Well(f As F_Kanal, ParamArray cells() As Object)
-        Dim row = f.grdData.NewRowIndex
-        f.grdData.CurrentCell = f.grdData.Rows(row).Cells(0)
-        For k = 0 To cells.Length - 1 Step 2
-            Type(f.grdData, row, cells(k), cells(k + 1))
-        Next
-        ' Mono drops the first value typed into the new row; the user types it again.
-        Type(f.grdData, row, cells(0), cells(1))
-    End Sub
-
-    Friend Shared Function Dump(g As DataGridView) As String
-        Return String.Join(vbLf, g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.HeaderCell.Value & " | " & String.Join(";", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) "" & c.Value))))
-    End Function
-
     Friend Shared Function TwoWells() As F_Kanal
         Dim f = OpenKanal()
-        Well(f, 0, "К-1", 1, "160", 2, "ПП", 3, "110", 7, "3000", 11, "КСЛ", 12, "I - сухие грунты", 13, "4,9кПа", 14, "Зеленая зона", 15, "1500", 16, "1000")
-        Well(f, 0, "К-2", 1, "315", 2, "Метал", 3, "200", 4, "160", 7, "4500", 10, "8 баллов", 11, "КСУ-2", 12, "III - мокрые грунты с напором", 13, "Н-30", 14, "Дорога", 15, "2400", 16, "2000")
+        Well(f.grdData, 0, "К-1", 1, "160", 2, "ПП", 3, "110", 7, "3000", 11, "КСЛ", 12, "I - сухие грунты", 13, "4,9кПа", 14, "Зеленая зона", 15, "1500", 16, "1000")
+        Well(f.grdData, 0, "К-2", 1, "315", 2, "Метал", 3, "200", 4, "160", 7, "4500", 10, "8 баллов", 11, "КСУ-2", 12, "III - мокрые грунты с напором", 13, "Н-30", 14, "Дорога", 15, "2400", 16, "2000")
         Return f
     End Function
 
@@ -68,7 +53,7 @@ Public Class KanalTests
     <Fact>
     Public Sub MistakesGetTheErrorColourAndTooltip()
         Dim f = OpenKanal()
-        Well(f, 0, "К-1", 3, "200", 6, "160")
+        Well(f.grdData, 0, "К-1", 3, "200", 6, "160")
         Type(f.grdData, 0, 8, True)
         Assert.Equal(AppMy.MySettings.Default.ErrColor, f.grdData.Rows(0).Cells(6).Style.BackColor)
         Assert.Equal("Диаметр должен быть не менее 200", f.grdData.Rows(0).Cells(6).ToolTipText)
@@ -89,8 +74,8 @@ Public Class KanalTests
     <Fact>
     Public Sub MonolithicTrayIsTakenFromTheRowBeingRecalculated()
         Dim f = OpenKanal()
-        Well(f, 0, "К-1", 1, "160", 16, "1000")
-        Well(f, 0, "К-2", 1, "400", 8, True, 9, "500", 16, "1000")
+        Well(f.grdData, 0, "К-1", 1, "160", 16, "1000")
+        Well(f.grdData, 0, "К-2", 1, "400", 8, True, 9, "500", 16, "1000")
         f.grdVyborka.CurrentCell = f.grdVyborka.Rows(0).Cells(0)
         Type(f.grdData, 1, 16, "1500")
         Assert.Equal(0.61 * 660 / 1000, CDbl(Itog(f, f.colLotokM, 1)), 6)
@@ -100,7 +85,7 @@ Public Class KanalTests
     <Fact>
     Public Sub DiameterEditOnAWellWithoutTrayRecomputesTheConnectingElements()
         Dim f = OpenKanal()
-        Well(f, 0, "К-1", 1, "160", 8, True, 9, "500", 7, "4000", 10, "8 баллов", 15, "1500", 16, "1000")
+        Well(f.grdData, 0, "К-1", 1, "160", 8, True, 9, "500", 7, "4000", 10, "8 баллов", 15, "1500", 16, "1000")
         Dim at1000 = CDec(Itog(f, f.colMSSumm, 0))
         f.grdVyborka.CurrentCell = f.grdVyborka.Rows(0).Cells(0)
         Type(f.grdData, 0, 16, "1500")

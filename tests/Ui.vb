@@ -30,6 +30,26 @@ Friend Module Ui
         End While
     End Sub
 
+    ''' <summary>Types a well into the new row of a form's grdData, column by column.</summary>
+    Public Sub Well(grd As DataGridView, ParamArray cells() As Object)
+        Dim row = grd.NewRowIndex
+        grd.CurrentCell = grd.Rows(row).Cells(0)
+        For k = 0 To cells.Length - 1 Step 2
+            Type(grd, row, cells(k), cells(k + 1))
+        Next
+        ' Mono drops the first value typed into the new row; the user types it again.
+        Type(grd, row, cells(0), cells(1))
+    End Sub
+
+    ''' <summary>The values of one column, the new row left out.</summary>
+    Public Function Col(g As DataGridView, c As Integer) As String()
+        Dim values As New List(Of String)
+        For Each r As DataGridViewRow In g.Rows
+            If Not r.IsNewRow Then values.Add(CStr(If(r.Cells(c).Value, "")))
+        Next
+        Return values.ToArray()
+    End Function
+
     ''' <summary>Edits a cell the way typing does: begin edit, new value, end edit.</summary>
     Public Sub Type(grd As DataGridView, row As Integer, col As Integer, value As Object)
         grd.CurrentCell = grd.Rows(row).Cells(col)

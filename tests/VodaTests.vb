@@ -13,34 +13,15 @@ Public Class VodaTests
         Return AppMy.MyProject.Forms.F_Voda
     End Function
 
-    ''' <summary>Types a well into the next row of grdData, column by column.</summary>
-    Friend Shared Sub Well(f As F_Voda, ParamArray cells() As Object)
-        Dim row = f.grdData.NewRowIndex
-        f.grdData.CurrentCell = f.grdData.Rows(row).Cells(0)
-        For k = 0 To cells.Length - 1 Step 2
-            Type(f.grdData, row, cells(k), cells(k + 1))
-        Next
-        ' Mono drops the first value typed into the new row; the user types it again.
-        Type(f.grdData, row, cells(0), cells(1))
-    End Sub
-
     Friend Shared Function TwoWells() As F_Voda
         Dim f = OpenVoda()
-        Well(f, 0, "В-1", 1, "ПП", 2, "110", 7, "2500", 11, "У-1", 12, "СМ-1", 13, "I - сухие грунты", 14, "4,9кПа", 15, "Зеленая зона")
-        Well(f, 0, "В-2", 1, "Метал", 2, "300", 3, "200", 7, "3800", 8, "8 баллов", 11, "У-10г", 12, "СМ-13", 13, "III - мокрые грунты с напором", 14, "Н-30", 15, "Дорога")
+        Well(f.grdData, 0, "В-1", 1, "ПП", 2, "110", 7, "2500", 11, "У-1", 12, "СМ-1", 13, "I - сухие грунты", 14, "4,9кПа", 15, "Зеленая зона")
+        Well(f.grdData, 0, "В-2", 1, "Метал", 2, "300", 3, "200", 7, "3800", 8, "8 баллов", 11, "У-10г", 12, "СМ-13", 13, "III - мокрые грунты с напором", 14, "Н-30", 15, "Дорога")
         Return f
     End Function
 
     Private Shared Function Itog(f As F_Voda, col As DataGridViewColumn, row As Integer) As Object
         Return f.grdItog.Rows(row).Cells(col.Index).Value
-    End Function
-
-    Friend Shared Function Col(g As DataGridView, c As Integer) As String()
-        Dim values As New List(Of String)
-        For Each r As DataGridViewRow In g.Rows
-            If Not r.IsNewRow Then values.Add(CStr(If(r.Cells(c).Value, "")))
-        Next
-        Return values.ToArray()
     End Function
 
     <Fact>
@@ -73,7 +54,7 @@ Public Class VodaTests
     <Fact>
     Public Sub SmNotAllowedForTheNodeGetsTheErrorColourAndTooltip()
         Dim f = OpenVoda()
-        Well(f, 0, "В-1", 11, "У-1", 12, "СМ-13")
+        Well(f.grdData, 0, "В-1", 11, "У-1", 12, "СМ-13")
         Type(f.grdData, 0, 11, "У-1")
         Type(f.grdData, 0, 12, "СМ-13")
         Assert.Equal(AppMy.MySettings.Default.ErrColor, f.grdData.Rows(0).Cells(12).Style.BackColor)
