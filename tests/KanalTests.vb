@@ -93,4 +93,17 @@ Public Class KanalTests
         Assert.Equal(37.85D, CDec(Itog(f, f.colMSSumm, 0)))
         f.Close()
     End Sub
+    <Fact>
+    Public Sub PostsBracketsAndGroundWorksFollowHeightsAndMark()
+        Dim f = TwoWells()
+        Assert.Equal({"C1-03", "C1-06"}, {Itog(f, f.colTipS, 0), Itog(f, f.colTipS, 1)})
+        Assert.Equal({4, 5}, {CInt(Itog(f, f.colSkobaS, 0)), CInt(Itog(f, f.colSkobaS, 1))})
+        Assert.Equal(5 * 1.36, CDbl(Itog(f, f.colSkobaM, 1)), 6)
+        ' Mark I: sand under the well and no waterproofing; mark III: concrete base, clay lock, both waterproofings.
+        Assert.True(CDec(Itog(f, f.colPesokKol, 0)) > 0 And CDec(Itog(f, f.colBetonKol, 0)) = 0)
+        Assert.Equal({0D, 0D, 0D}, {CDec(Itog(f, f.colZamok, 0)), CDec(Itog(f, f.colGidrNar, 0)), CDec(Itog(f, f.colGidrVnutr, 0))})
+        Assert.True(CDec(Itog(f, f.colPesokKol, 1)) = 0 And CDec(Itog(f, f.colBetonKol, 1)) > 0)
+        Assert.All({f.colZamok, f.colGidrNar, f.colGidrVnutr}, Sub(c) Assert.True(CDec(Itog(f, c, 1)) > 0))
+        f.Close()
+    End Sub
 End Class

@@ -252,4 +252,16 @@ Public Class VodaTests
             IO.File.Delete(file)
         End Try
     End Sub
+    <Fact>
+    Public Sub WorkingPartAndDiameterPickTheSmAndLaddersAndBracketsFollowTheHeights()
+        Dim f = TwoWells()
+        Type(f.grdData, 0, 16, "1800")
+        Type(f.grdData, 0, 17, "1500")
+        Assert.Equal("СМ-7", f.grdData.Rows(0).Cells(12).Value)
+        Assert.Equal("СМ-7", f.grdVyborka.Rows(0).Cells(8).Value)
+        Assert.Equal("C-6", Itog(f, f.colTipS, 1))
+        Assert.Equal(CInt(Itog(f, f.colSkobaS, 1)) * 1.36, CDbl(Itog(f, f.colSkobaM, 1)), 6)
+        Assert.True(CDec(Itog(f, f.colPesokKol, 1)) = 0 And CDec(Itog(f, f.colZamok, 1)) > 0 And CDec(Itog(f, f.colGidrVnutr, 1)) > 0)
+        f.Close()
+    End Sub
 End Class
