@@ -50,23 +50,9 @@ Public Class KanalJobsTests
 
     <Fact>
     Public Sub CsvAndDwgForAutoCadGoToTheChosenFolder()
-        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "k_" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(dir)
-        Try
-            Dim f = KanalTests.TwoWells()
-            Dim d As New Dialogs(IO.Path.Combine(dir, "a.vkk"))
-            f.tsSaveAs.PerformClick()
-            f.tsCSVtoAcad.PerformClick()
-            d.Stop()
-            For Each name In {"Выборка.csv", "БетонСталь.csv", "Итог.csv", "Гильзы.csv", "Связь_канализ.dwg"}
-                Assert.True(IO.File.Exists(IO.Path.Combine(dir, name)), name)
-            Next
-            Assert.StartsWith("К-1;I;КСЛ", IO.File.ReadAllLines(IO.Path.Combine(dir, "Выборка.csv"), Text.Encoding.Default)(0))
-            f.Close()
-        Finally
-            AppMy.MySettings.Default.Reset()
-            IO.Directory.Delete(dir, True)
-        End Try
+        Dim f = KanalTests.TwoWells()
+        Assert.StartsWith("К-1;I;КСЛ", ExportForAutoCad(f.tsSaveAs, f.tsCSVtoAcad, "vkk", "Связь_канализ.dwg"))
+        f.Close()
     End Sub
 
     <Fact>

@@ -57,4 +57,25 @@ Friend Module Ui
         If grd.EditingControl Is Nothing Then grd.CurrentCell.Value = value Else grd.EditingControl.Text = value
         grd.EndEdit()
     End Sub
+    ''' <summary>
+    ''' Saves a well form into a new folder and exports the CSV files and the DWG for AutoCAD there, the
+    ''' folder dialog accepting the saved file's folder. Returns the first line of Выборка.csv.
+    ''' </summary>
+    Public Function ExportForAutoCad(saveAs As ToolStripButton, csv As ToolStripButton, ext As String, dwg As String) As String
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "csv_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Try
+            Dim d As New Dialogs(IO.Path.Combine(dir, "a." & ext))
+            saveAs.PerformClick()
+            csv.PerformClick()
+            d.Stop()
+            For Each name In {"Выборка.csv", "БетонСталь.csv", "Итог.csv", "Гильзы.csv", dwg}
+                Assert.True(IO.File.Exists(IO.Path.Combine(dir, name)), name)
+            Next
+            Return IO.File.ReadAllLines(IO.Path.Combine(dir, "Выборка.csv"))(0)
+        Finally
+            F_VyborkaKK.My.MySettings.Default.Reset()
+            IO.Directory.Delete(dir, True)
+        End Try
+    End Function
 End Module

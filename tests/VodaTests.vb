@@ -120,23 +120,9 @@ Public Class VodaTests
 
     <Fact>
     Public Sub CsvAndDwgForAutoCadGoToTheChosenFolder()
-        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "v_" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(dir)
-        Try
-            Dim f = TwoWells()
-            Dim d As New Dialogs(IO.Path.Combine(dir, "a.vvk"))
-            f.tsSaveAs.PerformClick()
-            f.tsCSVtoAcad.PerformClick()
-            d.Stop()
-            For Each name In {"Выборка.csv", "БетонСталь.csv", "Итог.csv", "Гильзы.csv", "Связь_вода.dwg"}
-                Assert.True(IO.File.Exists(IO.Path.Combine(dir, name)), name)
-            Next
-            Assert.StartsWith("В-1;I;110", IO.File.ReadAllLines(IO.Path.Combine(dir, "Выборка.csv"))(0))
-            f.Close()
-        Finally
-            AppMy.MySettings.Default.Reset()
-            IO.Directory.Delete(dir, True)
-        End Try
+        Dim f = TwoWells()
+        Assert.StartsWith("В-1;I;110", ExportForAutoCad(f.tsSaveAs, f.tsCSVtoAcad, "vvk", "Связь_вода.dwg"))
+        f.Close()
     End Sub
 
     <Fact>
