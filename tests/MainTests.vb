@@ -58,4 +58,27 @@ Public Class MainTests
             AppMy.MySettings.Default.Reset()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AFirstSaveInAnEmptyStoreKeepsTheDefaults()
+        For Each f In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories)
+            If f.Contains(GetType(MainTests).Assembly.GetName().Name & "_") Then IO.File.Delete(f)
+        Next
+        AppMy.MySettings.Default.Reload()
+        Assert.Equal("", AppMy.MySettings.Default.UserName)
+        AppMy.MySettings.Default.Save()
+        Dim v = VodaTests.OpenVoda()
+        Well(v.grdData, 0, "В-1", 11, "У-1", 12, "СМ-6")
+        Type(v.grdData, 0, 11, "У-1")
+        Type(v.grdData, 0, 12, "СМ-6")
+        Assert.Equal("", v.grdData.Rows(0).Cells(12).ToolTipText)
+        v.grdData.CurrentCell = v.grdData.Rows(0).Cells(1)
+        Assert.Equal({BorderStyle.Fixed3D, BorderStyle.Fixed3D}, {v.CmPicture1.BorderStyle, v.CmPicture6.BorderStyle})
+        Assert.Equal(Color.FromArgb(192, 255, 192), v.UnitPicture1.BackColor)
+        v.Close()
+        Dim k = KanalTests.OpenKanal()
+        Well(k.grdData, 0, "К-1", 3, "200", 6, "160")
+        Assert.Equal(Color.FromArgb(255, 128, 128), k.grdData.Rows(0).Cells(6).Style.BackColor)
+        k.Close()
+    End Sub
 End Class
