@@ -25,10 +25,10 @@ Partial Public Class F_Kanal
     End Sub
     Sub CommitCellEdit(str As DataGridViewCell)
         On Error Resume Next
-        ' An empty cell is written back as an empty string so the comparison below compares text,
-        ' not Nothing. Errors anywhere in this method are skipped silently by On Error Resume
-        ' Next.
-        str.Value = If(str.Value = Nothing, "", If(txtUR.Text = str.Value, txtUR.Text, str.Value))
+        ' A missing or empty cell is written back as an empty string so the comparison below compares
+        ' text, not Nothing. It is tested as text: VB compares Nothing equal to 0 and False too.
+        ' Errors anywhere in this method are skipped silently by On Error Resume Next.
+        str.Value = If("" & str.Value = "", "", If(txtUR.Text = str.Value, txtUR.Text, str.Value))
         ' Each undo entry is the grid name, row index, column index and the pre-edit text, joined
         ' by "^", with the old text last. Nothing is pushed when the text is unchanged, so an edit
         ' that leaves a cell as it was adds no undo step.

@@ -61,9 +61,9 @@ Partial Public Class F_Voda
     ''' </summary>
     Public Sub CommitCellValue(str As DataGridViewCell)
         On Error Resume Next
-        ' A null or empty value becomes "", because VB compares Nothing and "" as equal. Any other
-        ' value is assigned back unchanged.
-        str.Value = If(str.Value = Nothing, "", If(txtUR.Text = str.Value, txtUR.Text, str.Value))
+        ' A missing or empty value becomes "". It is tested as text, because VB compares Nothing
+        ' equal to 0 and False too. Any other value is assigned back unchanged.
+        str.Value = If("" & str.Value = "", "", If(txtUR.Text = str.Value, txtUR.Text, str.Value))
         ' Stores the pre-edit text, row index first and then column, which is the order Undo_Spec
         ' reads. Example: changing row 3, column 5 from "A" to "B" pushes "grdData^3^5^A". An
         ' unchanged cell pushes nothing.

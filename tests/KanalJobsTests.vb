@@ -27,8 +27,11 @@ Public Class KanalJobsTests
             Dim d As New Dialogs(path)
             f.tsSaveAs.PerformClick()
             d.Stop()
+            Dim saved = IO.File.ReadAllText(path, Text.Encoding.Default)
             Assert.Equal(2, IO.File.ReadAllLines(path, Text.Encoding.Default).Length)
             Assert.Equal(path, AppMy.MySettings.Default.RecentFilesK(0))
+            Dim header = f.grdData.Rows(1).HeaderCell.Value
+            Dim itogRow = Cells(f.grdItog.Rows(1))
             f.Close()
             For Each open In {Sub(k As F_Kanal) k.tsOpen.PerformButtonClick(), Sub(k As F_Kanal) k.tsOpen.DropDownItems(0).PerformClick()}
                 Dim g = KanalTests.OpenKanal()
@@ -40,6 +43,11 @@ Public Class KanalJobsTests
                 Assert.Equal({"КСЛ", "КСУ-2"}, Col(g.grdVyborka, 2))
                 Assert.Equal(total, g.grdBetonStal.Rows(1).Cells(46).Value)
                 Assert.Contains(path, g.Text)
+                ' The "Дорога" well comes back the same, and saving it again writes the same file.
+                Assert.Equal(header, g.grdData.Rows(1).HeaderCell.Value)
+                Assert.Equal(itogRow, Cells(g.grdItog.Rows(1)))
+                g.tsSave.PerformClick()
+                Assert.Equal(saved, IO.File.ReadAllText(path, Text.Encoding.Default))
                 g.Close()
             Next
         Finally

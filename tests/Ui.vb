@@ -50,6 +50,11 @@ Friend Module Ui
         Return values.ToArray()
     End Function
 
+    ''' <summary>The values of one row's cells, as text.</summary>
+    Public Function Cells(r As DataGridViewRow) As String()
+        Return r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)).ToArray()
+    End Function
+
     ''' <summary>Edits a cell the way typing does: begin edit, new value, end edit.</summary>
     Public Sub Type(grd As DataGridView, row As Integer, col As Integer, value As Object)
         grd.CurrentCell = grd.Rows(row).Cells(col)

@@ -99,7 +99,10 @@ Public Class VodaTests
             Dim d As New Dialogs(path)
             f.tsSaveAs.PerformClick()
             d.Stop()
+            Dim saved = IO.File.ReadAllText(path)
             Assert.Equal(2, IO.File.ReadAllLines(path).Length)
+            Dim header = f.grdData.Rows(1).HeaderCell.Value
+            Dim itogRow = Cells(f.grdItog.Rows(1))
             f.Close()
             For Each open In {Sub(v As F_Voda) v.tsOpen.PerformButtonClick(), Sub(v As F_Voda) v.tsOpen.DropDownItems(0).PerformClick()}
                 Dim g = OpenVoda()
@@ -110,6 +113,11 @@ Public Class VodaTests
                 Assert.Equal({"СМ-1", "СМ-13"}, Col(g.grdVyborka, 8))
                 Assert.Equal(total, g.grdBetonStal.Rows(1).Cells(58).Value)
                 Assert.Equal(ms, Itog(g, g.colMSSumm, 1))
+                ' The "Дорога" well comes back the same, and saving it again writes the same file.
+                Assert.Equal(header, g.grdData.Rows(1).HeaderCell.Value)
+                Assert.Equal(itogRow, Cells(g.grdItog.Rows(1)))
+                g.tsSave.PerformClick()
+                Assert.Equal(saved, IO.File.ReadAllText(path))
                 g.Close()
             Next
         Finally
