@@ -550,6 +550,7 @@ Partial Class F_Kanal
         '
         Me.txtFontSize.Name = "txtFontSize"
         Me.txtFontSize.Size = New System.Drawing.Size(30, 25)
+        Me.txtFontSize.Control.MinimumSize = New System.Drawing.Size(30, 0) 'Mono lays the box out by its text box's own width
         '
         'ToolStripSplitButton1
         '
@@ -591,6 +592,9 @@ Partial Class F_Kanal
         '
         Me.txtFind.Name = "txtFind"
         Me.txtFind.Size = New System.Drawing.Size(80, 25)
+        Me.txtFind.Control.MinimumSize = New System.Drawing.Size(80, 0) 'Mono lays the box out by its text box's own width
+        'Mono does not pass a click on the text box on to txtFind.Click, as .NET does
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler Me.txtFind.Control.Click, Sub() Me.txtFind.PerformClick()
         Me.txtFind.ToolTipText = "Значение для поиска"
         '
         'btnFind

@@ -66,8 +66,9 @@ Public Class KanalJobsTests
     <Fact>
     Public Sub FindSelectsTheMatchingRows()
         Dim f = KanalTests.TwoWells()
+        Assert.True(f.txtFind.Bounds.Width > 0 And f.txtFontSize.Bounds.Width > 0)
         f.cmbColName.SelectedIndex = 7
-        f.txtFind.PerformClick()
+        ClickOn(f.txtFind.Control)
         Assert.True(f.pnlFind.Visible)
         Assert.Equal({"3000", "4500"}, f.lstFind.Items.Cast(Of String))
         f.btnUslovie.PerformClick()
@@ -171,7 +172,7 @@ Public Class KanalJobsTests
             f.tsErrColor.PerformClick()
             d.Stop()
             Assert.Equal(f.tsErrColor.BackColor, AppMy.MySettings.Default.ErrColor)
-            f.txtFontSize.Text = "11"
+            f.txtFontSize.Control.Text = "11"
             Assert.Equal(11.0F, AppMy.MySettings.Default.UserFont.Size)
             Assert.Equal(11.0F, f.Font.Size)
             f.btnHorizont.PerformClick()

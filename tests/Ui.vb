@@ -7,6 +7,11 @@ Friend Module Ui
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(keys)})
     End Sub
 
+    ''' <summary>Clicks a control, as its Click handlers would receive it.</summary>
+    Public Sub ClickOn(c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Clicks a grid cell, as its CellClick handler would receive it.</summary>
     Public Sub ClickCell(grd As DataGridView, row As Integer, col As Integer)
         grd.CurrentCell = grd.Rows(row).Cells(col)

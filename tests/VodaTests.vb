@@ -136,7 +136,11 @@ Public Class VodaTests
     <Fact>
     Public Sub FindGroupEditAndZeroTheShortfall()
         Dim f = TwoWells()
+        Assert.True(f.txtFind.Bounds.Width > 0 And f.txtFontSize.Bounds.Width > 0)
         f.cmbColName.SelectedIndex = 11
+        ClickOn(f.txtFind.Control)
+        Assert.True(f.pnlFind.Visible)
+        Assert.Equal({"У-1", "У-10г"}, f.lstFind.Items.Cast(Of String))
         f.txtFind.Text = "У-10г"
         f.grdData.ClearSelection()
         Dim d As New Dialogs()
@@ -204,7 +208,7 @@ Public Class VodaTests
             f.tsDefColor.PerformClick()
             d.Stop()
             Assert.Equal(f.tsDefColor.BackColor, AppMy.MySettings.Default.DefColor)
-            f.txtFontSize.Text = "11"
+            f.txtFontSize.Control.Text = "11"
             Assert.Equal(11.0F, f.Font.Size)
             f.btnHorizont.PerformClick()
             Assert.Equal(Orientation.Horizontal, f.splMain.Orientation)
