@@ -337,7 +337,9 @@ Partial Public Class F_Kanal
     End Sub
 
     Private Sub tsHelp_Click(sender As Object, e As EventArgs) Handles tsHelp.Click
-        Process.Start("http://normativ.go.kg/page/vkk2.php")
+        Dim url = "http://normativ.go.kg/page/vkk2.php"
+        ' Mono runs an address as a program; on Linux the desktop's opener, xdg-open, takes it.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", url) Else Process.Start(url)
     End Sub
 
     Private Sub tsAddRow_Click(sender As Object, e As EventArgs) Handles tsAddRow.Click

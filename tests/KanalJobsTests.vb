@@ -211,4 +211,30 @@ Public Class KanalJobsTests
             IO.File.Delete(file)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub HelpButtonsHandTheirAddressToTheDesktopOpener()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "open_" & Guid.NewGuid().ToString("N"))
+        Dim path = Environment.GetEnvironmentVariable("PATH")
+        IO.Directory.CreateDirectory(dir)
+        IO.File.WriteAllText(dir & "/xdg-open", "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & dir & "/opened""" & vbLf)
+        Process.Start(New ProcessStartInfo("chmod", "+x " & dir & "/xdg-open") With {.UseShellExecute = False}).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & path)
+        Try
+            Dim k = KanalTests.OpenKanal()
+            k.tsHelp.PerformClick()
+            k.Close()
+            Dim v = VodaTests.OpenVoda()
+            v.tsHelp.PerformClick()
+            v.Close()
+            Dim t = Date.Now.AddSeconds(5)
+            While (Not IO.File.Exists(dir & "/opened") OrElse IO.File.ReadAllLines(dir & "/opened").Length < 2) And Date.Now < t
+                Wait(100)
+            End While
+            Assert.Equal({"http://normativ.go.kg/page/vkk2.php", "http://help.example/page/vkk2.php"}, IO.File.ReadAllLines(dir & "/opened"))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+            IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
 End Class
