@@ -207,6 +207,7 @@ Partial Class F_Base
         Me.grdVal.Size = New System.Drawing.Size(328, 562)
         Me.grdVal.TabIndex = 1
         AddHandler Me.grdVal.CellValueChanged, AddressOf KeepEditorInStep
+        KeepShortcutsOutOfEdit(Me.grdVal)
         '
         'Column1
         '

@@ -1287,6 +1287,7 @@ Partial Class F_Kanal
         Me.grdData.RowHeadersWidth = 70
         Me.grdData.TabIndex = 0
         AddHandler Me.grdData.CellValueChanged, AddressOf KeepEditorInStep
+        KeepShortcutsOutOfEdit(Me.grdData)
         AddHandler Me.grdData.HandleCreated, AddressOf HoldNewRowUntilLoaded
         '
         'Column1

@@ -1579,6 +1579,7 @@ Partial Class F_Voda
         Me.grdData.RowHeadersWidth = 70
         Me.grdData.TabIndex = 0
         AddHandler Me.grdData.CellValueChanged, AddressOf KeepEditorInStep
+        KeepShortcutsOutOfEdit(Me.grdData)
         AddHandler Me.grdData.HandleCreated, AddressOf HoldNewRowUntilLoaded
         '
         'Column2

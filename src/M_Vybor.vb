@@ -180,6 +180,30 @@ Module M_Vybor
         End If
     End Sub
     ''' <summary>
+    ''' Mono's DataGridView begins an edit on each key message of a letter or digit before the grid's
+    ''' KeyDown sees it, with Ctrl held too and when the key is released, so the forms' Ctrl shortcuts
+    ''' meet an editing box that then takes the keys after them. The grid is kept out of edit mode for a
+    ''' key pressed with Ctrl and for its release; typing, and an edit that a shortcut's own handler
+    ''' begins (paste), still begin one.
+    ''' </summary>
+    Public Sub KeepShortcutsOutOfEdit(grd As DataGridView)
+        Dim refuseKeyEdit As Boolean, shortcutKey As Keys
+        AddHandler grd.PreviewKeyDown, Sub(s, e)
+                                           refuseKeyEdit = e.Control
+                                           shortcutKey = Keys.None
+                                       End Sub
+        AddHandler grd.CellBeginEdit, Sub(s, e)
+                                          If refuseKeyEdit Or shortcutKey <> Keys.None Then e.Cancel = True
+                                          refuseKeyEdit = False
+                                      End Sub
+        ' A shortcut whose handler showed a dialog has had its keys released there.
+        AddHandler grd.KeyDown, Sub(s, e)
+                                    refuseKeyEdit = False
+                                    If e.KeyCode <> Keys.ControlKey And Control.ModifierKeys.HasFlag(Keys.Control) Then shortcutKey = e.KeyCode
+                                End Sub
+        AddHandler grd.KeyUp, Sub(s, e) If e.KeyCode = shortcutKey Then shortcutKey = Keys.None
+    End Sub
+    ''' <summary>
     ''' Mono raises UserAddedRow whenever the current cell enters the new row, also when the grid's
     ''' handle is made and puts it at (0, 0), before the form's Load has added the columns of the grids
     ''' that the handler fills. The new row is held back until that has passed.

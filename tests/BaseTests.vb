@@ -62,10 +62,12 @@ Public Class BaseTests
         Type(f.grdVal, 1, 2, "")
         Assert.Equal(FormatNumber(5, 3), f.grdVal.Rows(1).Cells(3).Value)
         Assert.Equal("0;0;0" & vbNewLine & "3;4;" & vbNewLine & "a;4;", f.grdData.Rows(0).Cells(1).Value)
-        Press(f.grdVal, Keys.Control Or Keys.Z)
-        Assert.Equal("12", f.grdVal.Rows(1).Cells(2).Value)
-        Press(f.grdVal, Keys.Control Or Keys.H)
+        Type(f.grdVal, 1, 2, "15")
+        Press(f.grdVal, "ctrl+z")
         Assert.Equal("", f.grdVal.Rows(1).Cells(2).Value)
+        Press(f.grdVal, "ctrl+h")
+        f.grdVal.EndEdit()
+        Assert.Equal("15", f.grdVal.Rows(1).Cells(2).Value)
         f.Close()
     End Sub
 
@@ -101,10 +103,10 @@ Public Class BaseTests
         f.grdVal.ClearSelection()
         f.grdVal.Rows(1).Cells(0).Selected = True
         f.grdVal.Rows(1).Cells(1).Selected = True
-        Press(f.grdVal, Keys.Control Or Keys.X)
+        Press(f.grdVal, "ctrl+x")
         Assert.Equal(Nothing, f.grdVal.Rows(1).Cells(0).Value)
         f.grdVal.CurrentCell = f.grdVal.Rows(2).Cells(0)
-        Press(f.grdVal, Keys.Control Or Keys.V)
+        Press(f.grdVal, "ctrl+v")
         Assert.Equal("3", f.grdVal.Rows(2).Cells(0).Value)
         Assert.Equal("4", f.grdVal.Rows(2).Cells(1).Value)
         f.Close()

@@ -2,9 +2,23 @@ Imports System.Reflection
 
 ''' <summary>What a user does with the keyboard, the mouse and the event loop, for the tests.</summary>
 Friend Module Ui
-    ''' <summary>Presses a key combination on a control, as its KeyDown handler would receive it.</summary>
-    Public Sub Press(c As Control, keys As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(keys)})
+    ''' <summary>
+    ''' Presses keys such as "ctrl+z" on the keyboard (xdotool) with the focus on a grid, lets the
+    ''' program take them as Mono delivers them, Ctrl first.
+    ''' </summary>
+    Public Sub Press(grd As DataGridView, keys As String)
+        CType(grd.TopLevelControl, Form).Activate()
+        grd.Focus()
+        Wait(100)
+        ' The program's own message loop, not DoEvents, raises PreviewKeyDown.
+        Dim loopOf As New ApplicationContext, tick As New Timer With {.Interval = 500}
+        AddHandler tick.Tick, Sub()
+                                  tick.Stop()
+                                  loopOf.ExitThread()
+                              End Sub
+        tick.Start()
+        Process.Start(New ProcessStartInfo("xdotool", "key " & keys) With {.UseShellExecute = False})
+        Application.Run(loopOf)
     End Sub
 
     ''' <summary>Clicks a control, as its Click handlers would receive it.</summary>
