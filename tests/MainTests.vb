@@ -64,9 +64,10 @@ Public Class MainTests
         For Each f In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories)
             If f.Contains(GetType(MainTests).Assembly.GetName().Name & "_") Then IO.File.Delete(f)
         Next
+        Dim first As New AppMy.MySettings()
+        Assert.Equal("", first.UserName)
+        first.Save()
         AppMy.MySettings.Default.Reload()
-        Assert.Equal("", AppMy.MySettings.Default.UserName)
-        AppMy.MySettings.Default.Save()
         Dim v = VodaTests.OpenVoda()
         Well(v.grdData, 0, "В-1", 11, "У-1", 12, "СМ-6")
         Type(v.grdData, 0, 11, "У-1")

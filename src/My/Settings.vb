@@ -2,12 +2,12 @@ Namespace My
 
     Partial Friend NotInheritable Class MySettings
         ''' <summary>
-        ''' Mono's Save writes each setting not yet read in this run as an empty value; reading them all
-        ''' first keeps their defaults.
+        ''' Mono's Save writes each setting that still holds its default as an empty value; setting every
+        ''' value again before the save has it written as it is.
         ''' </summary>
         Private Sub MySettings_SettingsSaving(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
-            For Each p As System.Configuration.SettingsProperty In Properties
-                Dim unused = Me(p.Name)
+            For Each v As System.Configuration.SettingsPropertyValue In PropertyValues
+                v.PropertyValue = v.PropertyValue
             Next
         End Sub
     End Class
