@@ -196,7 +196,7 @@ Module M_Vybor
                                           If refuseKeyEdit Or shortcutKey <> Keys.None Then e.Cancel = True
                                           refuseKeyEdit = False
                                       End Sub
-        ' A shortcut whose handler showed a dialog has had its keys released there.
+        ' Ctrl is read as it is now: a shortcut whose handler showed a dialog had its keys released there.
         AddHandler grd.KeyDown, Sub(s, e)
                                     refuseKeyEdit = False
                                     If e.KeyCode <> Keys.ControlKey And Control.ModifierKeys.HasFlag(Keys.Control) Then shortcutKey = e.KeyCode
