@@ -159,8 +159,9 @@ Public Class F_Base
     Private Sub tsAcad_Click(sender As Object, e As EventArgs) Handles tsAcad.Click
         If grdData.Rows.Count > 1 Then
             ' GetActiveObject attaches to an AutoCAD that is already running and throws a
-            ' COMException if none is.
-            Dim acApp As AutoCAD.AcadApplication = System.Runtime.InteropServices.Marshal.GetActiveObject("AutoCAD.Application")
+            ' COMException if none is. Mono does not implement it; there CreateObject finds the AutoCAD
+            ' of this machine by its ProgId.
+            Dim acApp As AutoCAD.AcadApplication = If(Type.GetType("Mono.Runtime") IsNot Nothing, CreateObject("AutoCAD.Application"), System.Runtime.InteropServices.Marshal.GetActiveObject("AutoCAD.Application"))
             Dim acDoc As AutoCAD.AcadDocument = acApp.ActiveDocument
             Dim objectCollection(1) As AutoCAD.AcadEntity
             Dim pol As Object
@@ -394,13 +395,14 @@ Public Class F_Base
     End Sub
 
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
-        Dim acApp As AutoCAD.AcadApplication = System.Runtime.InteropServices.Marshal.GetActiveObject("AutoCAD.Application")
+        ' Mono does not implement GetActiveObject; there CreateObject finds AutoCAD by its ProgId.
+        Dim acApp As AutoCAD.AcadApplication = If(Type.GetType("Mono.Runtime") IsNot Nothing, CreateObject("AutoCAD.Application"), System.Runtime.InteropServices.Marshal.GetActiveObject("AutoCAD.Application"))
         Dim acDoc As AutoCAD.AcadDocument = acApp.ActiveDocument
         Dim x = CreatePoint(0, 0, 0)
         ' Draws a fixed cylinder at the origin, 750 high with radius 150.
         Dim height As Double = 750
         Dim radius As Double = 150
-        Dim cylinder = acDoc.ModelSpace.AddCylinder(x, height, radius)
+        Dim cylinder = acDoc.ModelSpace.AddCylinder(x, radius, height)
         acDoc.Regen(AutoCAD.AcRegenType.acActiveViewport)
     End Sub
 

@@ -3,13 +3,16 @@ Imports AppMy = F_VyborkaKK.My
 <Collection("forms")>
 Public Class BaseTests
 
-    Private Shared Function OpenSample() As F_Base
+    ''' <summary>Opens a .trx file with the table "Болт" of the given rows (name, value), or of a sample.</summary>
+    Private Shared Function OpenSample(ParamArray rows As String()()) As F_Base
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "base_" & Guid.NewGuid().ToString("N") & ".trx")
         Dim ds As New DataSet
         Dim t = ds.Tables.Add("Болт")
         t.Columns.Add("Наименование") : t.Columns.Add("Значение") : t.Columns.Add("Примечание")
-        t.Rows.Add("AddRegion", "0;0;0" & vbNewLine & "3;4;12" & vbNewLine & "a;4;", "")
-        t.Rows.Add("Rotate3D", "1", "")
+        If rows.Length = 0 Then rows = {({"AddRegion", "0;0;0" & vbNewLine & "3;4;12" & vbNewLine & "a;4;"}), ({"Rotate3D", "1"})}
+        For Each r In rows
+            t.Rows.Add(r(0), r(1), "")
+        Next
         ds.WriteXml(path)
         Dim f As New F_Base()
         f.Show()
@@ -109,6 +112,38 @@ Public Class BaseTests
         Press(f.grdVal, "ctrl+v")
         Assert.Equal("3", f.grdVal.Rows(2).Cells(0).Value)
         Assert.Equal("4", f.grdVal.Rows(2).Cells(1).Value)
+        f.Close()
+    End Sub
+
+    ''' <summary>Presses a button and returns what AutoCAD was sent, the entity numbers left out.</summary>
+    Private Shared Function SentToAutoCad(button As ToolStripButton) As String()
+        Dim was = Console.Out, sent As New IO.StringWriter
+        Console.SetOut(sent)
+        Try
+            button.PerformClick()
+        Finally
+            Console.SetOut(was)
+        End Try
+        Return sent.ToString().Split({vbNewLine, vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) Text.RegularExpressions.Regex.Replace(l, "#\d+", "#")).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub AnElementIsRevolvedFromItsRegionAndRotatedInAutoCad()
+        Dim f = OpenSample({"AddRegion", "0;0" & vbNewLine & "10;0" & vbNewLine & "10;5"}, {"AddRevolvedSolid", "0;0;0" & vbNewLine & "0;1;0" & vbNewLine & "90"}, {"Rotate3D", "0;0;0" & vbNewLine & "1;0;0" & vbNewLine & "180"})
+        f.lstTable.SelectedItem = "Болт"
+        Dim sent = SentToAutoCad(f.tsAcad)
+        Dim drawing = sent.Skip(Array.LastIndexOf(sent, "AutoCAD: Regen -1") + 1).ToArray()
+        Assert.Contains("AutoCAD:   3DSolid # revolved (Region # of (Polyline # 0;0;10;0;10;5), (Polyline # 0;0;10;5)) about 0;0;0 direction 0;1;0 by " & Math.PI / 2 & " rotated about 0;0;0 - 1;0;0 by " & Math.PI, drawing)
+        Assert.DoesNotContain(drawing, Function(l) l.StartsWith("AutoCAD:   Polyline") OrElse l.StartsWith("AutoCAD:   Region"))
+        Assert.Contains("AutoCAD: Direction -1;-1;1", sent)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheCylinderIs750HighWithRadius150()
+        Dim f = OpenSample()
+        Dim sent = SentToAutoCad(f.ToolStripButton1)
+        Assert.Contains("AutoCAD:   3DSolid # cylinder centre 0;0;0 radius 150 height 750", sent)
         f.Close()
     End Sub
 End Class
