@@ -141,7 +141,8 @@ Public Class BaseTests
 
     <Fact>
     Public Sub TheCylinderIs750HighWithRadius150()
-        Dim f = OpenSample()
+        Dim f As New F_Base()
+        f.Show()
         Dim sent = SentToAutoCad(f.ToolStripButton1)
         Assert.Contains("AutoCAD:   3DSolid # cylinder centre 0;0;0 radius 150 height 750", sent)
         f.Close()
