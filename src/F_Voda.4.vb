@@ -236,7 +236,7 @@ Partial Public Class F_Voda
         If _pendingCount = 16 Or _pendingCount = 17 Then
             ' When a dimension is edited, the chamber type is derived from the dimensions instead,
             ' with column 17 passed first, and copied to the summary.
-            grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value = WhatSM(grdData.Rows(grdData.CurrentCell.RowIndex).Cells(17).Value, grdData.Rows(grdData.CurrentCell.RowIndex).Cells(16).Value)
+            grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value = WhatSM(grdData.Rows(grdData.CurrentCell.RowIndex).Cells(17).Value, grdData.Rows(grdData.CurrentCell.RowIndex).Cells(16).Value, grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value)
             grdVyborka.Rows(e.RowIndex).Cells(8).Value = grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value
             grdVyborka.Rows(e.RowIndex).Cells(5).Value = grdData.Rows(grdData.CurrentCell.RowIndex).Cells(17).Value
             grdVyborka.Rows(e.RowIndex).Cells(7).Value = grdData.Rows(grdData.CurrentCell.RowIndex).Cells(16).Value

@@ -215,22 +215,24 @@ Module M_Vybor
     End Sub
     ''' <summary>
     ''' Matches exact strings only, so "1500.0" does not match "1500". An unmatched pair gives "".
+    ''' Two marks share each of the pairs 1500/1500, 1500/2000, 1800/1500 and 1800/2000; the second
+    ''' of them is kept when sm, the mark the row holds, already names it.
     ''' </summary>
-    Public Function WhatSM(ByVal diam As String, ByVal raboch As String) As String
+    Public Function WhatSM(ByVal diam As String, ByVal raboch As String, ByVal sm As String) As String
         Dim retVal As String
         If raboch = "1500" And diam = "1000" Then
             retVal = "СМ-1"
-        ElseIf raboch = "1500" And diam = "1500" Then
+        ElseIf raboch = "1500" And diam = "1500" And sm <> "СМ-3" Then
             retVal = "СМ-2"
         ElseIf raboch = "1500" And diam = "1500" Then
             retVal = "СМ-3"
-        ElseIf raboch = "1500" And diam = "2000" Then
+        ElseIf raboch = "1500" And diam = "2000" And sm <> "СМ-5" Then
             retVal = "СМ-4"
         ElseIf raboch = "1500" And diam = "2000" Then
             retVal = "СМ-5"
         ElseIf raboch = "1800" And diam = "1000" Then
             retVal = "СМ-6"
-        ElseIf raboch = "1800" And diam = "1500" Then
+        ElseIf raboch = "1800" And diam = "1500" And sm <> "СМ-8" Then
             retVal = "СМ-7"
         ElseIf raboch = "1800" And diam = "1500" Then
             retVal = "СМ-8"
@@ -238,7 +240,7 @@ Module M_Vybor
             retVal = "СМ-9"
         ElseIf raboch = "2700" And diam = "1500" Then
             retVal = "СМ-10"
-        ElseIf raboch = "1800" And diam = "2000" Then
+        ElseIf raboch = "1800" And diam = "2000" And sm <> "СМ-12" Then
             retVal = "СМ-11"
         ElseIf raboch = "1800" And diam = "2000" Then
             retVal = "СМ-12"

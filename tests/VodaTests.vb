@@ -258,6 +258,10 @@ Public Class VodaTests
         Type(f.grdData, 0, 17, "1500")
         Assert.Equal("СМ-7", f.grdData.Rows(0).Cells(12).Value)
         Assert.Equal("СМ-7", f.grdVyborka.Rows(0).Cells(8).Value)
+        ' СМ-8 has the sizes of СМ-7: an edit of them keeps the mark the row holds.
+        Type(f.grdData, 0, 12, "СМ-8")
+        Type(f.grdData, 0, 16, "1800")
+        Assert.Equal("СМ-8", f.grdData.Rows(0).Cells(12).Value)
         Assert.Equal("C-6", Itog(f, f.colTipS, 1))
         Assert.Equal(CInt(Itog(f, f.colSkobaS, 1)) * 1.36, CDbl(Itog(f, f.colSkobaM, 1)), 6)
         Assert.True(CDec(Itog(f, f.colPesokKol, 1)) = 0 And CDec(Itog(f, f.colZamok, 1)) > 0 And CDec(Itog(f, f.colGidrVnutr, 1)) > 0)
