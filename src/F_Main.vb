@@ -185,6 +185,9 @@ Public Class F_Main
         If Me.Height <> 0 Or Me.Width <> 0 Then
             My.Settings.MeSize = Me.Size
         End If
+        ' A minimised window lies off screen at its icon's size; RestoreBounds keeps the place and
+        ' size it had before.
+        If Me.WindowState = FormWindowState.Minimized Then My.Settings.MePosition = Me.RestoreBounds.Location : My.Settings.MeSize = Me.RestoreBounds.Size
         My.Settings.Save()
     End Sub
 
