@@ -74,6 +74,9 @@ Public Class F_Base
 
     Private Sub lstTable_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstTable.SelectedIndexChanged
         Try
+            ' With no table selected, as when the list is cleared or a table removed, the grids show
+            ' none.
+            If lstTable.SelectedItem Is Nothing Then grdData.DataSource = Nothing : grdVal.Rows.Clear() : Exit Sub
             For i = 0 To ds.Tables.Count - 1
                 If ds.Tables(i).TableName = lstTable.SelectedItem.ToString Then
                     grdData.DataSource = ds.Tables(i)
@@ -90,6 +93,7 @@ Public Class F_Base
     Private Sub tsRemoveTable_Click(sender As Object, e As EventArgs) Handles tsRemoveTable.Click
         Try
             ds.Tables.Remove(lstTable.SelectedItem.ToString)
+            lstTable.ClearSelected()
             ds.WriteXml(fName)
             updDataList(ds)
         Catch ex As Exception
@@ -216,8 +220,9 @@ Public Class F_Base
                 End Select
             Next
 
-            objectCollection(0).Delete()
-            objectCollection(1).Delete()
+            ' Without an AddRegion row no polylines were drawn.
+            objectCollection(0)?.Delete()
+            objectCollection(1)?.Delete()
             Dim c As New Collection
             ' Regions are collected first and deleted afterwards, so ModelSpace is not changed
             ' while it is being walked. Every region in model space is removed, not only the one
@@ -311,8 +316,14 @@ Public Class F_Base
                     If grdVal.AreAllCellsSelected(True) = True Then
                         MessageBox.Show("All cells are selected", "Selected Cells")
                     Else
-                        For i As Integer = 0 To cellscount - 1
-                            grdVal.SelectedCells(i).Value = Nothing
+                        ' Each cell is cleared as an edit, so the point list is written back and the
+                        ' old value gets an undo entry. Making a cell current changes the selection,
+                        ' so the cells are taken first.
+                        For Each cell As DataGridViewCell In grdVal.SelectedCells.Cast(Of DataGridViewCell).ToArray()
+                            grdVal.CurrentCell = cell
+                            grdVal.BeginEdit(True)
+                            cell.Value = Nothing
+                            grdVal.EndEdit()
                         Next
                     End If
                 End If
@@ -327,8 +338,8 @@ Public Class F_Base
 
                 ' Clipboard text is read as CRLF-separated rows of tab-separated cells. Cells past
                 ' the last column and rows past the last grid row are dropped, and no rows are
-                ' added.
-                Dim rows As String() = pastedtext.Split(New String() {vbCrLf}, StringSplitOptions.None)
+                ' added. The line break that ends a spreadsheet's text starts no row.
+                Dim rows As String() = pastedtext.TrimEnd(ControlChars.Cr, ControlChars.Lf).Split(New String() {vbCrLf}, StringSplitOptions.None)
 
                 For Each rowText As String In rows
                     Dim cellCol As Integer = colIndex
@@ -336,7 +347,11 @@ Public Class F_Base
                     For cellIndex As Integer = 0 To cellText.Length - 1
                         Dim pastedCell As String = cellText(cellIndex)
                         If cellCol < colsCount Then
+                            ' Each cell is pasted as an edit, so the point list is written back.
+                            grdVal.CurrentCell = grdVal(cellCol, rowIndex)
+                            grdVal.BeginEdit(True)
                             grdVal(cellCol, rowIndex).Value = pastedCell
+                            grdVal.EndEdit()
                             cellCol += 1
                         Else
                             Exit For
@@ -362,7 +377,12 @@ Public Class F_Base
             ' Redo pushes the current value to the undo stack before overwriting, and Undo_Spec
             ' does the reverse, so the two stacks mirror each other.
             stac1.Push(mdt.Name & "^" & ii & "^" & jj & "^" & mdt(jj, ii).Value)
+            mdt.CurrentCell = mdt(jj, ii)
             mdt(jj, ii).Value = Fi.Split("^").Last
+            ' An edit with the value already in place writes the point list back and adds no undo
+            ' entry.
+            mdt.BeginEdit(True)
+            mdt.EndEdit()
         End If
     End Sub
 
@@ -374,7 +394,10 @@ Public Class F_Base
             Dim ii As Integer = ind.FirstOrDefault
             Dim jj As Integer = ind.LastOrDefault
             stac2.Push(mdt.Name & "^" & ii & "^" & jj & "^" & mdt(jj, ii).Value)
+            mdt.CurrentCell = mdt(jj, ii)
             mdt(jj, ii).Value = Fi.Split("^").Last
+            mdt.BeginEdit(True)
+            mdt.EndEdit()
         End If
     End Sub
     Public Sub CaptureCellValue(str As DataGridViewCell)
@@ -382,8 +405,9 @@ Public Class F_Base
     End Sub
     Public Sub CommitCellValue(str As DataGridViewCell)
         On Error Resume Next
-        ' An empty cell is stored as an empty string.
-        str.Value = If(str.Value = Nothing, "", If(txtUR.Text = str.Value, txtUR.Text, str.Value))
+        ' An empty cell is stored as an empty string. It is tested as text, because VB compares
+        ' Nothing equal to 0 too.
+        str.Value = If("" & str.Value = "", "", If(txtUR.Text = str.Value, txtUR.Text, str.Value))
         ' Undo entries have the form "gridName^row^column^oldValue" and are pushed only when the
         ' value changed.
         If txtUR.Text <> str.Value Then stac1.Push(str.DataGridView.Name & "^" & str.RowIndex & "^" & str.ColumnIndex & "^" & txtUR.Text)
@@ -408,19 +432,22 @@ Public Class F_Base
 
     Private Sub tsUpDown_Click(sender As Object, e As EventArgs) Handles tsUpDown.Click
         Dim res As Object = InputBox("Укажите значение для ввода")
+        ' Cancel gives an empty answer too, and changes nothing.
+        If res = "" Then Exit Sub
         Dim rr(grdVal.SelectedCells.Count - 1) As Integer
         ' Every selected row is changed in the column of the first selected cell.
         Dim ii As Integer = grdVal.SelectedCells.Item(0).ColumnIndex
         For i = 0 To grdVal.SelectedCells.Count - 1
             rr(i) = grdVal.SelectedCells.Item(i).RowIndex
         Next
+        ' A row with several selected cells is changed once.
+        rr = rr.Distinct().ToArray()
         For j = 0 To rr.Length - 1
             grdVal.CurrentCell = grdVal.Rows(rr(j)).Cells(ii)
             ' BeginEdit and EndEdit raise CellBeginEdit and CellEndEdit, so each change gets an
             ' undo entry and is written back to the table.
             grdVal.BeginEdit(True)
-            ' An empty answer clears the selected cells. Otherwise the number is added, e.g. 5
-            ' plus 2.5 gives 7.5.
+            ' The number is added, e.g. 5 plus 2.5 gives 7.5.
             If res = "" Then
                 grdVal.Rows(rr(j)).Cells(ii).Value = Nothing
             Else

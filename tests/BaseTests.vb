@@ -33,6 +33,7 @@ Public Class BaseTests
         Assert.Equal({"Болт", "Гайка"}, f.lstTable.Items.Cast(Of String))
         f.lstTable.SelectedItem = "Гайка"
         f.tsRemoveTable.PerformClick()
+        Assert.Null(f.grdData.DataSource)
         f.lstTable.SelectedItem = "Болт"
         f.grdData.Rows(1).Cells(2).Value = "примечание"
         f.tsSaveTable.PerformClick()
@@ -68,9 +69,15 @@ Public Class BaseTests
         Type(f.grdVal, 1, 2, "15")
         Press(f.grdVal, "ctrl+z")
         Assert.Equal("", f.grdVal.Rows(1).Cells(2).Value)
+        ' Undo and redo reach the table's point list and the segment lengths.
+        Assert.Equal("0;0;0" & vbNewLine & "3;4;" & vbNewLine & "a;4;", f.grdData.Rows(0).Cells(1).Value)
+        Assert.Equal(FormatNumber(5, 3), f.grdVal.Rows(1).Cells(3).Value)
         Press(f.grdVal, "ctrl+h")
         f.grdVal.EndEdit()
         Assert.Equal("15", f.grdVal.Rows(1).Cells(2).Value)
+        Assert.Equal("0;0;0" & vbNewLine & "3;4;15" & vbNewLine & "a;4;", f.grdData.Rows(0).Cells(1).Value)
+        Press(f.grdVal, "ctrl+z")
+        Assert.Equal("", f.grdVal.Rows(1).Cells(2).Value)
         f.Close()
     End Sub
 
@@ -92,6 +99,18 @@ Public Class BaseTests
         d.Stop()
         Assert.Equal(2.5, CDbl(f.grdVal.Rows(0).Cells(1).Value))
         Assert.Equal(6.5, CDbl(f.grdVal.Rows(1).Cells(1).Value))
+        ' Two cells of one row change it once, and a sum of 0 stays 0; an empty answer (Cancel) changes nothing.
+        f.grdVal.ClearSelection()
+        f.grdVal.Rows(1).Cells(1).Selected = True
+        f.grdVal.Rows(1).Cells(2).Selected = True
+        d = New Dialogs("-6,5")
+        f.tsUpDown.PerformClick()
+        d.Stop()
+        Assert.Equal(0, CDbl(f.grdVal.Rows(1).Cells(1).Value))
+        d = New Dialogs("")
+        f.tsUpDown.PerformClick()
+        d.Stop()
+        Assert.Equal({"3", "0", "12"}, {0, 1, 2}.Select(Function(c) CStr(f.grdVal.Rows(1).Cells(c).Value)))
         f.grdData.CurrentCell = f.grdData.Rows(1).Cells(0)
         f.tsRowRemove.PerformClick()
         Assert.Equal(2, f.grdData.Rows.Count)
@@ -107,11 +126,20 @@ Public Class BaseTests
         f.grdVal.Rows(1).Cells(0).Selected = True
         f.grdVal.Rows(1).Cells(1).Selected = True
         Press(f.grdVal, "ctrl+x")
-        Assert.Equal(Nothing, f.grdVal.Rows(1).Cells(0).Value)
+        Assert.Equal("", f.grdVal.Rows(1).Cells(0).Value)
+        Assert.Equal("0;0;0" & vbNewLine & ";;12" & vbNewLine & "a;4;", f.grdData.Rows(0).Cells(1).Value)
         f.grdVal.CurrentCell = f.grdVal.Rows(2).Cells(0)
         Press(f.grdVal, "ctrl+v")
         Assert.Equal("3", f.grdVal.Rows(2).Cells(0).Value)
         Assert.Equal("4", f.grdVal.Rows(2).Cells(1).Value)
+        Assert.Equal("0;0;0" & vbNewLine & ";;12" & vbNewLine & "3;4;", f.grdData.Rows(0).Cells(1).Value)
+        Press(f.grdVal, "ctrl+z")
+        Assert.Equal("a", f.grdVal.Rows(2).Cells(0).Value)
+        ' A spreadsheet's text ends with a line break, which blanks no further row.
+        Clipboard.SetText("7" & vbTab & "8" & vbCrLf)
+        f.grdVal.CurrentCell = f.grdVal.Rows(1).Cells(0)
+        Press(f.grdVal, "ctrl+v")
+        Assert.Equal("0;0;0" & vbNewLine & "7;8;12" & vbNewLine & "a;4;", f.grdData.Rows(0).Cells(1).Value)
         f.Close()
     End Sub
 
@@ -136,6 +164,17 @@ Public Class BaseTests
         Assert.Contains("AutoCAD:   3DSolid # revolved (Region # of (Polyline # 0;0;10;0;10;5), (Polyline # 0;0;10;5)) about 0;0;0 direction 0;1;0 by " & Math.PI / 2 & " rotated about 0;0;0 - 1;0;0 by " & Math.PI, drawing)
         Assert.DoesNotContain(drawing, Function(l) l.StartsWith("AutoCAD:   Polyline") OrElse l.StartsWith("AutoCAD:   Region"))
         Assert.Contains("AutoCAD: Direction -1;-1;1", sent)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ATableWithoutRegionIsReportedAndTheViewStillSet()
+        Dim f = OpenSample({"Rotate3D", "0;0;0" & vbNewLine & "1;0;0" & vbNewLine & "180"})
+        f.lstTable.SelectedItem = "Болт"
+        Dim d As New Dialogs()
+        Dim sent = SentToAutoCad(f.tsAcad)
+        d.Stop()
+        Assert.Contains("AutoCAD: Regen -1", sent)
         f.Close()
     End Sub
 
