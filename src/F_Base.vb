@@ -378,7 +378,8 @@ Public Class F_Base
             ' does the reverse, so the two stacks mirror each other.
             stac1.Push(mdt.Name & "^" & ii & "^" & jj & "^" & mdt(jj, ii).Value)
             mdt.CurrentCell = mdt(jj, ii)
-            mdt(jj, ii).Value = Fi.Split("^").Last
+            ' The value is all that follows the third "^", carets of its own included.
+            mdt(jj, ii).Value = Fi.Split({"^"c}, 4).Last
             ' An edit with the value already in place writes the point list back and adds no undo
             ' entry.
             mdt.BeginEdit(True)
@@ -395,7 +396,7 @@ Public Class F_Base
             Dim jj As Integer = ind.LastOrDefault
             stac2.Push(mdt.Name & "^" & ii & "^" & jj & "^" & mdt(jj, ii).Value)
             mdt.CurrentCell = mdt(jj, ii)
-            mdt(jj, ii).Value = Fi.Split("^").Last
+            mdt(jj, ii).Value = Fi.Split({"^"c}, 4).Last
             mdt.BeginEdit(True)
             mdt.EndEdit()
         End If

@@ -105,6 +105,9 @@ Partial Public Class F_Kanal
             ' selected. pos counts only the matches from this pass.
             For i = 0 To grdData.Rows.Count - 2
                 stText = btnUslovie.Text
+                ' Numbers compare as numbers, also when the cell holds them as typed text.
+                Dim cellValue As Object = grdData.Rows(i).Cells(cmbColName.SelectedIndex).Value
+                If IsNumeric(cellValue) And IsNumeric(txtFind.Text) Then cellValue = CDbl(cellValue)
                 Select Case stText
                     Case "="
                         If grdData.Rows(i).Cells(cmbColName.SelectedIndex).Value = txtFind.Text Then
@@ -112,14 +115,14 @@ Partial Public Class F_Kanal
                             pos += 1
                         End If
                     Case ">"
-                        ' The comparison is late-bound. When the cell holds text it compares as
-                        ' strings, so "10" counts as less than "9".
-                        If grdData.Rows(i).Cells(cmbColName.SelectedIndex).Value > txtFind.Text Then
+                        ' The comparison is late-bound. Text that is not a number compares as
+                        ' strings.
+                        If cellValue > txtFind.Text Then
                             grdData.Rows(i).Selected = True
                             pos += 1
                         End If
                     Case "<"
-                        If grdData.Rows(i).Cells(cmbColName.SelectedIndex).Value < txtFind.Text Then
+                        If cellValue < txtFind.Text Then
                             grdData.Rows(i).Selected = True
                             pos += 1
                         End If

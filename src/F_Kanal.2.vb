@@ -250,7 +250,9 @@ Partial Public Class F_Kanal
         ' grdItog and in grdVyborka column 36. That covers cell 16 = 2500, a cell 15 value outside
         ' 600-900, 1200-1800 and 2100-2700 (for example 1000 or 2000), and a rating other than the
         ' three listed.
-        If _gilzaIndex = 1 Or _gilzaIndex = 2 Or _gilzaIndex = 3 Or _gilzaIndex = 4 Or _gilzaIndex = 5 Or _gilzaIndex = 6 Or _gilzaIndex = 7 Or _gilzaIndex = 10 Or _gilzaIndex = 15 Or _gilzaIndex = 16 Or _gilzaIndex = 20 Or _gilzaIndex = 21 Or _gilzaIndex = 23 Or _gilzaIndex = 24 Then
+        ' The tray box, sump depth, load class, hatch place and the heights they set change the ring
+        ' counts in gly too.
+        If _gilzaIndex = 1 Or _gilzaIndex = 2 Or _gilzaIndex = 3 Or _gilzaIndex = 4 Or _gilzaIndex = 5 Or _gilzaIndex = 6 Or _gilzaIndex = 7 Or _gilzaIndex = 10 Or _gilzaIndex = 15 Or _gilzaIndex = 16 Or _gilzaIndex = 20 Or _gilzaIndex = 21 Or _gilzaIndex = 23 Or _gilzaIndex = 24 Or _gilzaIndex = 8 Or _gilzaIndex = 9 Or _gilzaIndex = 13 Or _gilzaIndex = 14 Or _gilzaIndex = 17 Or _gilzaIndex = 18 Or _gilzaIndex = 22 Or _gilzaIndex = 27 Or _gilzaIndex = 28 Then
             grdVyborka.Rows(e.RowIndex).Cells(36).Value = 0
             grdItog(colMS1.Index, e.RowIndex).Value = 0
             grdItog(colMS2.Index, e.RowIndex).Value = 0
@@ -395,7 +397,7 @@ Partial Public Class F_Kanal
                                     grdItog(colMS7.Index, e.RowIndex).Value = 12
                                     grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
                                     grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
-                                    grdItog(colMSSumm.Index, e.RowIndex).Value = 37.85
+                                    grdItog(colMSSumm.Index, e.RowIndex).Value = 37.86
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "9 баллов"
                                     grdItog(colMS3.Index, e.RowIndex).Value = 8
@@ -591,6 +593,7 @@ Partial Public Class F_Kanal
                     grdData.Rows(e.RowIndex).Cells(2).ToolTipText = "Выберите тип гильзы"
                 Else
                     grdData.Rows(e.RowIndex).Cells(2).Style.BackColor = Color.White
+                    grdData.Rows(e.RowIndex).Cells(2).ToolTipText = ""
                 End If
             End If
         End If

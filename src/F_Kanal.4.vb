@@ -266,12 +266,14 @@ Partial Public Class F_Kanal
             'Крышки
             If e.ColumnIndex = 29 Then
                 ' Here and in the next three items the lookup runs before the check. A non-numeric
-                ' count leaves the previous concrete and steel in grdBetonStal rather than zeroing
-                ' them.
+                ' count, such as a cleared one, zeroes the concrete and steel in grdBetonStal.
                 elem = M_Vybor.BetonStal("К06", grdSeriya)
                 If IsNumeric(grdVyborka.Rows(e.RowIndex).Cells(29).Value) = True Then
                     grdBetonStal.Rows(e.RowIndex).Cells(38).Value = grdVyborka.Rows(e.RowIndex).Cells(29).Value * elem(0)
                     grdBetonStal.Rows(e.RowIndex).Cells(39).Value = grdVyborka.Rows(e.RowIndex).Cells(29).Value * elem(1)
+                Else
+                    grdBetonStal.Rows(e.RowIndex).Cells(38).Value = 0
+                    grdBetonStal.Rows(e.RowIndex).Cells(39).Value = 0
                 End If
             End If
             If e.ColumnIndex = 30 Then
@@ -279,6 +281,9 @@ Partial Public Class F_Kanal
                 If IsNumeric(grdVyborka.Rows(e.RowIndex).Cells(30).Value) = True Then
                     grdBetonStal.Rows(e.RowIndex).Cells(40).Value = grdVyborka.Rows(e.RowIndex).Cells(30).Value * elem(0)
                     grdBetonStal.Rows(e.RowIndex).Cells(41).Value = grdVyborka.Rows(e.RowIndex).Cells(30).Value * elem(1)
+                Else
+                    grdBetonStal.Rows(e.RowIndex).Cells(40).Value = 0
+                    grdBetonStal.Rows(e.RowIndex).Cells(41).Value = 0
                 End If
             End If
 
@@ -287,6 +292,9 @@ Partial Public Class F_Kanal
                 If IsNumeric(grdVyborka.Rows(e.RowIndex).Cells(31).Value) = True Then
                     grdBetonStal.Rows(e.RowIndex).Cells(42).Value = grdVyborka.Rows(e.RowIndex).Cells(31).Value * elem(0)
                     grdBetonStal.Rows(e.RowIndex).Cells(43).Value = grdVyborka.Rows(e.RowIndex).Cells(31).Value * elem(1)
+                Else
+                    grdBetonStal.Rows(e.RowIndex).Cells(42).Value = 0
+                    grdBetonStal.Rows(e.RowIndex).Cells(43).Value = 0
                 End If
             End If
             If e.ColumnIndex = 32 Then
@@ -294,6 +302,9 @@ Partial Public Class F_Kanal
                 If IsNumeric(grdVyborka.Rows(e.RowIndex).Cells(32).Value) = True Then
                     grdBetonStal.Rows(e.RowIndex).Cells(44).Value = grdVyborka.Rows(e.RowIndex).Cells(32).Value * elem(0)
                     grdBetonStal.Rows(e.RowIndex).Cells(45).Value = grdVyborka.Rows(e.RowIndex).Cells(32).Value * elem(1)
+                Else
+                    grdBetonStal.Rows(e.RowIndex).Cells(44).Value = 0
+                    grdBetonStal.Rows(e.RowIndex).Cells(45).Value = 0
                 End If
             End If
             'Тип люка

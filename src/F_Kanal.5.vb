@@ -15,11 +15,14 @@ Partial Public Class F_Kanal
                 ' Column 0 holds the key for the lookup. A result of "0" means no sleeve type, so
                 ' the cell is cleared instead of showing 0.
                 tmp = M_Vybor.LookupSleeveType(GilzaGrid.Rows(e.RowIndex).Cells(0).Value, GilzaGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, grdGData)
+                ' The flag keeps the sleeve written here from being looked up again as a pipe size.
+                BolOpenTable = True
                 If tmp = "0" Then
                     GilzaGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Nothing
                 Else
                     GilzaGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = tmp
                 End If
+                BolOpenTable = False
             Else
                 ' When column 0 changes, every filled sleeve column on the row is recalculated.
                 ' GilzaGrid column n takes its input from grdData column n + 2.
@@ -170,7 +173,8 @@ Partial Public Class F_Kanal
                             grdData.Rows(n).Cells(i).Value = mas_str(i)
                         Else
                             If IsNumeric(mas_str(i)) Then
-                                grdData.Rows(n).Cells(i).Value = Val(mas_str(i))
+                                ' CDbl reads the decimal comma that IsNumeric accepts; Val would stop at it.
+                                grdData.Rows(n).Cells(i).Value = CDbl(mas_str(i))
                             Else
                                 grdData.Rows(n).Cells(i).Value = mas_str(i)
                             End If
@@ -207,10 +211,12 @@ Partial Public Class F_Kanal
     End Sub
 
     Private Sub grdData_SelectionChanged(sender As Object, e As EventArgs) Handles grdData.SelectionChanged
+        ' A cleared grid has no current cell.
+        If grdData.CurrentCell Is Nothing Then Exit Sub
         ' Selection is mirrored by row index onto the result grids, but only while the current row
         ' exists in them.
         If grdData.CurrentCell.RowIndex < grdVyborka.RowCount Then
-            For n = 0 To grdData.RowCount - 2
+            For n = 0 To Math.Min(grdData.RowCount - 2, grdVyborka.RowCount - 1)
                 Me.grdVyborka.Rows(n).Selected = False
                 Me.grdBetonStal.Rows(n).Selected = False
                 Me.grdItog.Rows(n).Selected = False

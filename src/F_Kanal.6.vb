@@ -39,6 +39,9 @@ Partial Public Class F_Kanal
         lblProg.Visible = True
         Try
             lblProg.Text = "Отправка таблицы (Расчётные данные)"
+            ' Each sheet's data rows are cleared first, so a workbook exported before keeps none of
+            ' its old values where zeros, now skipped, or fewer rows come.
+            Sheet.Rows("3:" & Sheet.Rows.Count).ClearContents()
             ' The last row of grdData is the new-row entry, so this loop stops at RowCount - 2.
             ' Paste and move-down also skip that row.
             tsProg.Maximum = grdData.RowCount - 1
@@ -67,6 +70,7 @@ Partial Public Class F_Kanal
             Sheet = Shit.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Выборка ж/б элементов)"
+            Sheet.Rows("6:" & Sheet.Rows.Count).ClearContents()
             tsProg.Maximum = grdVyborka.RowCount
             For r = 0 To grdVyborka.RowCount - 1
                 For c = 0 To grdVyborka.ColumnCount - 1
@@ -90,6 +94,7 @@ Partial Public Class F_Kanal
             Sheet = Shit.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Бетон - Сталь)"
+            Sheet.Rows("4:" & Sheet.Rows.Count).ClearContents()
             tsProg.Maximum = grdBetonStal.RowCount
             For r = 0 To grdBetonStal.RowCount - 1
                 For c = 0 To grdBetonStal.ColumnCount - 1
@@ -110,6 +115,7 @@ Partial Public Class F_Kanal
             Sheet = Shit.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Итог)"
+            Sheet.Rows("3:" & Sheet.Rows.Count).ClearContents()
             ' The Итог headers are taken from the grid columns into row 1, overwriting whatever
             ' the template has there.
             For c = 0 To grdItog.ColumnCount - 1
@@ -136,6 +142,7 @@ Partial Public Class F_Kanal
             Sheet = Shit.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Гильзы)"
+            Sheet.Rows("2:" & Sheet.Rows.Count).ClearContents()
             tsProg.Maximum = GilzaGrid.RowCount
             For r = 0 To GilzaGrid.RowCount - 1
                 ' Гильзы rows carry their label in the row header cell, which goes to column A.
@@ -191,6 +198,8 @@ Partial Public Class F_Kanal
             If grdVyborka.Rows(e.RowIndex).Cells(4).Value = 2000 Then
                 If grdVyborka.Rows(e.RowIndex).Cells(6).Value > numDk15.Value Then
                     grdVyborka.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
+                Else
+                    grdVyborka.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.Yellow
                 End If
             End If
         End If
@@ -284,9 +293,10 @@ Partial Public Class F_Kanal
         If grdData.SelectedCells.Count = 1 Then
             Select Case tsButton.Name
                 Case tsCopy.Name
-                    My.Computer.Clipboard.SetText(grdData.SelectedCells(0).Value)
+                    ' SetText refuses an empty text; an empty cell is copied as one.
+                    Clipboard.SetDataObject("" & grdData.SelectedCells(0).Value)
                 Case tsCut.Name
-                    My.Computer.Clipboard.SetText(grdData.SelectedCells(0).Value)
+                    Clipboard.SetDataObject("" & grdData.SelectedCells(0).Value)
                     grdData.SelectedCells(0).Value = Nothing
                 Case tsPaste.Name
                     ' Paste into the new-row entry is refused, so paste never creates a row.
@@ -360,11 +370,13 @@ Partial Public Class F_Kanal
 
     Private Sub tsDeleteRow_Click(sender As Object, e As EventArgs) Handles tsDeleteRow.Click
         Try
-            grdData.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-            grdVyborka.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-            grdBetonStal.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-            grdItog.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-            GilzaGrid.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
+            ' The index is taken first: the current cell moves, or goes, with the removed row.
+            Dim row As Integer = grdData.CurrentCell.RowIndex
+            grdData.Rows.RemoveAt(row)
+            grdVyborka.Rows.RemoveAt(row)
+            grdBetonStal.Rows.RemoveAt(row)
+            grdItog.Rows.RemoveAt(row)
+            GilzaGrid.Rows.RemoveAt(row)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -84,6 +84,7 @@ Partial Public Class F_Kanal
                     If IsNumeric(grdItog(colMS6.Index, i).Value) Then itogKol(48) += grdItog(colMS6.Index, i).Value
                     If IsNumeric(grdItog(colMS7.Index, i).Value) Then itogKol(49) += grdItog(colMS7.Index, i).Value
                     If IsNumeric(grdItog(colMS8.Index, i).Value) Then itogKol(50) += grdItog(colMS8.Index, i).Value
+                    tsProg.Value = i + 1
                 Next
                 ' This grid is never shown. It only holds sleeve names so they can be sorted and
                 ' counted.

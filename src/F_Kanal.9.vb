@@ -426,6 +426,8 @@ Partial Public Class F_Kanal
     Private Sub tsEdit_Click(sender As Object, e As EventArgs) Handles tsEdit.Click
         SuspendLayout()
         Dim res As Object = InputBox("Укажите значение для ввода")
+        ' Cancel gives an empty answer too, and changes nothing.
+        If res = "" Then ResumeLayout() : Exit Sub
         Dim cells(grdData.SelectedCells.Count - 1) As Integer
         ' At least one cell must be selected. Only the column of the first selected cell is
         ' written, on every row that has a selected cell, and a row with several selected cells is
@@ -439,7 +441,6 @@ Partial Public Class F_Kanal
             grdData.CurrentCell = grdData.Rows(cells(i)).Cells(Column)
             grdData.BeginEdit(True)
 
-            ' InputBox returns "" both for empty input and for Cancel, so both clear the cells.
             If res = "" Then
                 grdData.Rows(cells(i)).Cells(Column).Value = Nothing
             Else
@@ -586,7 +587,7 @@ Partial Public Class F_Kanal
     ''' <summary>
     ''' Reapplies the latest undone cell edit taken from stac2, and does nothing on an empty stack.
     ''' The grid named in the entry is searched for among all nested controls. The value written
-    ''' back is the text after the last "^", so the cell receives a String whatever it held before.
+    ''' back is the text after the third "^", so the cell receives a String whatever it held before.
     ''' </summary>
     Public Sub Redo_Spec()
         If stac2.Count > 0 Then
@@ -600,7 +601,8 @@ Partial Public Class F_Kanal
             ' "abc" into row 3, column 15. The current value is pushed onto stac1 in the same
             ' format before it is overwritten, so Undo_Spec can reverse this step.
             stac1.Push(dgPersons.Name & "^" & co & "^" & ro & "^" & dgPersons.Item(ro, co).Value)
-            dgPersons.Item(ro, co).Value = last.Split("^").Last
+            ' The value is all that follows the third "^", carets of its own included.
+            dgPersons.Item(ro, co).Value = last.Split({"^"c}, 4).Last
 
         End If
 
@@ -619,7 +621,7 @@ Partial Public Class F_Kanal
             ' This mirrors Redo_Spec. The current value goes onto stac2 before the older value
             ' from stac1 is written back, so each undo can be redone.
             stac2.Push(dgPersons.Name & "^" & co & "^" & ro & "^" & dgPersons.Item(ro, co).Value)
-            dgPersons.Item(ro, co).Value = last.Split("^").Last
+            dgPersons.Item(ro, co).Value = last.Split({"^"c}, 4).Last
 
         End If
     End Sub

@@ -1288,6 +1288,7 @@ Partial Class F_Kanal
         Me.grdData.TabIndex = 0
         AddHandler Me.grdData.CellValueChanged, AddressOf KeepEditorInStep
         KeepShortcutsOutOfEdit(Me.grdData)
+        RaiseUserDeletingRow(Me.grdData, AddressOf grdData_UserDeletingRow)
         AddHandler Me.grdData.HandleCreated, AddressOf HoldNewRowUntilLoaded
         '
         'Column1

@@ -152,12 +152,14 @@ Partial Public Class F_Kanal
         ' first "-" start from 0, and Str adds a leading space to the number. Each line needs at
         ' least three fields.
         For ind As Integer = 0 To RTBS.Lines.Count - 1
+            ' A blank line, such as a last line break leaves, adds no row.
+            If Trim(RTBS.Lines(ind)) = "" Then Continue For
             sd = Split(RTBS.Lines(ind), ";")
-            grdGData.Rows.Add(sd(0), sd(1), sd(2))
-            If grdGData.Rows(ind).Cells(0).Value = "-" Then
+            Dim added As Integer = grdGData.Rows.Add(sd(0), sd(1), sd(2))
+            If grdGData.Rows(added).Cells(0).Value = "-" Then
                 _gilzaIndex = 1
             Else
-                grdGData.Rows(ind).HeaderCell.Value = Str(_gilzaIndex)
+                grdGData.Rows(added).HeaderCell.Value = Str(_gilzaIndex)
                 _gilzaIndex = _gilzaIndex + 1
             End If
         Next
@@ -283,9 +285,9 @@ Partial Public Class F_Kanal
     End Sub
     Private Sub grdSeriya_Paint(sender As Object, e As PaintEventArgs)
         Dim Naz() As String = {"Материал", " "}
-        ' With Step 2 and an upper bound of 1, this runs once with ii = 0, so only columns 0 and 1
-        ' get a shared "Материал" caption.
-        For ii As Integer = 0 To 1 Step 2
+        ' Columns 0 and 1 get a shared "Материал" caption and columns 2 and 3 a blank one, which
+        ' paints the upper half that their cells leave.
+        For ii As Integer = 0 To 3 Step 2
             Dim r1 As Rectangle
             Dim r2 As Rectangle
             r1 = grdSeriya.GetCellDisplayRectangle(ii, -1, True)
@@ -383,14 +385,15 @@ Partial Public Class F_Kanal
         End If
     End Sub
     ''' <summary>
-    ''' The derived grids are kept row-aligned with grdData by removing the same index from each.
-    ''' This assumes they hold exactly as many rows as grdData.
+    ''' The derived grids are kept row-aligned with grdData by removing the same index from each,
+    ''' that of the row being deleted, before grdData removes it. This assumes they hold exactly as
+    ''' many rows as grdData.
     ''' </summary>
-    Private Sub grdData_UserDeletedRow(sender As Object, e As DataGridViewRowEventArgs) Handles grdData.UserDeletedRow
-        grdVyborka.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-        grdBetonStal.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-        grdItog.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-        GilzaGrid.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
+    Private Sub grdData_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles grdData.UserDeletingRow
+        grdVyborka.Rows.RemoveAt(e.Row.Index)
+        grdBetonStal.Rows.RemoveAt(e.Row.Index)
+        grdItog.Rows.RemoveAt(e.Row.Index)
+        GilzaGrid.Rows.RemoveAt(e.Row.Index)
     End Sub
     Private Sub grdData_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles grdData.CellPainting
         Dim format As StringFormat = New StringFormat()

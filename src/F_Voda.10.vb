@@ -80,6 +80,7 @@ Partial Public Class F_Voda
                     If IsNumeric(grdItog.Item(colMS6.Index, i).Value) Then eErrCount(53) += grdItog.Item(colMS6.Index, i).Value
                     If IsNumeric(grdItog.Item(colMS7.Index, i).Value) Then eErrCount(54) += grdItog.Item(colMS7.Index, i).Value
                     If IsNumeric(grdItog.Item(colMS8.Index, i).Value) Then eErrCount(55) += grdItog.Item(colMS8.Index, i).Value
+                    tsProg.Value = i + 1
                 Next
                 '--------------------------------------------------------------------------------------------------------
                 Dim grdGilzaSort As New DataGridView

@@ -57,6 +57,9 @@ Partial Public Class F_Voda
         Else
             Dim ctFind As Integer = 0
             For i As Integer = 0 To grdData.Rows.Count - 2 'перебираем строки
+                ' Numbers compare as numbers, also when the cell holds them as typed text.
+                Dim cellValue As Object = grdData.Rows(i).Cells(cmbColName.SelectedIndex).Value
+                If IsNumeric(cellValue) And IsNumeric(txtFind.Text) Then cellValue = CDbl(cellValue)
                 Select Case btnUslovie.Text
                     Case "="
                         If grdData.Rows(i).Cells(cmbColName.SelectedIndex).Value = txtFind.Text Then
@@ -66,13 +69,13 @@ Partial Public Class F_Voda
                             ctFind += 1
                         End If
                     Case ">"
-                        ' Text cells compare as text, so "10" is less than "9".
-                        If grdData.Rows(i).Cells(cmbColName.SelectedIndex).Value > txtFind.Text Then
+                        ' Text that is not a number compares as text.
+                        If cellValue > txtFind.Text Then
                             grdData.Rows(i).Selected = True       'выбор строки на значение
                             ctFind += 1
                         End If
                     Case "<"
-                        If grdData.Rows(i).Cells(cmbColName.SelectedIndex).Value < txtFind.Text Then
+                        If cellValue < txtFind.Text Then
                             grdData.Rows(i).Selected = True       'выбор строки на значение
                             ctFind += 1
                         End If
@@ -138,9 +141,9 @@ Partial Public Class F_Voda
         Next
 
         For j As Integer = 0 To aSelect.Count - 1
-            ' Only rows whose column 21 is below 1 are recalculated, and running this again
-            ' applies the correction a second time.
-            If grdData.Rows(aSelect(j)).Cells(21).Value < 1 Then 'по временному затруднению
+            ' Only rows whose column 21 is below 1, or not a number, are recalculated, and running
+            ' this again applies the correction a second time.
+            If Not IsNumeric(grdData.Rows(aSelect(j)).Cells(21).Value) OrElse grdData.Rows(aSelect(j)).Cells(21).Value < 1 Then 'по временному затруднению
                 If Not IsNumeric(grdData.Rows(aSelect(j)).Cells(21).Value) Then
                     ' A non-numeric value is stored back as 0, so it adds the full 80.
                     grdData.Rows(aSelect(j)).Cells(21).Value = 0

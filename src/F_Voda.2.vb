@@ -163,17 +163,18 @@ Partial Public Class F_Voda
 
         Dim b() As String
         For k = 0 To rt.Lines.Count - 1
+            ' A blank line, such as a last line break leaves, adds no row.
+            If Trim(rt.Lines(k)) = "" Then Continue For
             b = Split(rt.Lines(k), ";")
-            grdGData.Rows.Add(b(0), b(1), b(2))
+            Dim added As Integer = grdGData.Rows.Add(b(0), b(1), b(2))
             ' A row whose first field is "-" starts a new group. It gets no number and resets the
-            ' counter to 1, so "-", a, b, "-", c gives headers blank, 1, 2, blank, 1. Rows(k)
-            ' assumes the grid was empty before this loop.
-            If grdGData.Rows(k).Cells(0).Value = "-" Then
+            ' counter to 1, so "-", a, b, "-", c gives headers blank, 1, 2, blank, 1.
+            If grdGData.Rows(added).Cells(0).Value = "-" Then
                 _pendingCount = 1
             Else
                 ' Str puts a leading space before positive numbers, so the headers read " 1", "
                 ' 2".
-                grdGData.Rows(k).HeaderCell.Value = Str(_pendingCount)
+                grdGData.Rows(added).HeaderCell.Value = Str(_pendingCount)
                 _pendingCount = _pendingCount + 1
             End If
         Next
@@ -318,8 +319,9 @@ Partial Public Class F_Voda
     Private Sub grdSeriya_Paint(sender As Object, e As PaintEventArgs)
         Dim arraySeriya As String() = {"Материал", " "}
 
-        ' This runs once, for j = 0, so only columns 0 and 1 get a spanning label.
-        For j As Integer = 0 To 1 Step 2
+        ' Columns 0 and 1 get the label "Материал" and columns 2 and 3 a blank one, which paints
+        ' the upper half that their cells leave.
+        For j As Integer = 0 To 3 Step 2
             Dim r1 As Rectangle = grdSeriya.GetCellDisplayRectangle(j, -1, True)
             Dim w2 As Integer = grdSeriya.GetCellDisplayRectangle(j + 1, -1, True).Width
             r1.X += 1
@@ -410,14 +412,14 @@ Partial Public Class F_Voda
 
     End Sub
 
-    Private Sub grdData_UserDeletedRow(sender As Object, e As DataGridViewRowEventArgs) Handles grdData.UserDeletedRow
+    Private Sub grdData_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles grdData.UserDeletingRow
 
-        ' Removes the same index from each parallel grid, taken from grdData's current cell after
-        ' the delete.
-        grdVyborka.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-        grdBetonStal.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-        grdItog.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-        GilzaGrid.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
+        ' Removes the same index from each parallel grid, that of the row being deleted, before
+        ' grdData removes it.
+        grdVyborka.Rows.RemoveAt(e.Row.Index)
+        grdBetonStal.Rows.RemoveAt(e.Row.Index)
+        grdItog.Rows.RemoveAt(e.Row.Index)
+        GilzaGrid.Rows.RemoveAt(e.Row.Index)
 
     End Sub
 

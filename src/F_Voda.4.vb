@@ -401,10 +401,10 @@ Partial Public Class F_Voda
         End If
         grdVyborka.Rows(e.RowIndex).Cells(12).Value = FormatNumber((((dm + 200) ^ 2 * grdData.Rows(e.RowIndex).Cells(10).Value) * 0.000000001), 3)
 
-        ' This is recomputed only when the node type, column 17 or column 6 was edited. For the
-        ' listed node types, a column 2 value above the last band (400 for width 1500, 500
-        ' otherwise) matches no case and keeps the old value.
-        If _pendingCount = 11 Or _pendingCount = 17 Or _pendingCount = 6 Then
+        ' This is recomputed only when the node type, column 17, column 6 or the flow in column 2
+        ' it is keyed on was edited. For the listed node types, a column 2 value above the last
+        ' band (400 for width 1500, 500 otherwise) matches no case and keeps the old value.
+        If _pendingCount = 11 Or _pendingCount = 17 Or _pendingCount = 6 Or _pendingCount = 2 Then
             If grdData.Rows(e.RowIndex).Cells(11).Value = "У-3" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-5" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-6г" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-9" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-10г" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-13" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-14г" Then
 
                 If grdData.Rows(e.RowIndex).Cells(17).Value = 1500 Then

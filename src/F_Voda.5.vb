@@ -37,12 +37,14 @@ Partial Public Class F_Voda
     End Sub
 
     Private Sub grdData_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdData.SelectionChanged
-
+        ' A cleared grid has no current cell.
+        If grdData.CurrentCell Is Nothing Then Exit Sub
         ' The grids are matched by row index, so syncing is skipped when the current row has no
         ' counterpart in grdVyborka.
         If grdData.CurrentCell.RowIndex < grdVyborka.RowCount Then
-            ' Clears selection in every row but the last one of grdData.
-            For i As Integer = 0 To grdData.RowCount - 2
+            ' Clears selection in every row but the last one of grdData, as far as the other grids
+            ' have rows.
+            For i As Integer = 0 To Math.Min(grdData.RowCount - 2, grdVyborka.RowCount - 1)
                 grdVyborka.Rows(i).Selected = False
                 grdBetonStal.Rows(i).Selected = False
                 grdItog.Rows(i).Selected = False

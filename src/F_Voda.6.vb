@@ -754,7 +754,7 @@ Partial Public Class F_Voda
                                 grdItog(colMS5.Index, e.RowIndex).Value = 4
                                 grdItog(colMS1.Index, e.RowIndex).Value = msS * 4
                                 grdItog(colMSGorl.Index, e.RowIndex).Value = msS * 7.76
-                                grdItog(colMSSumm.Index, e.RowIndex).Value = 37.52
+                                grdItog(colMSSumm.Index, e.RowIndex).Value = 67.52
                                 grdVyborka.Rows(e.RowIndex).Cells(45).Value = grdItog(colMSSumm.Index, e.RowIndex).Value + grdItog(colMSGorl.Index, e.RowIndex).Value
                         End Select
                     ' Column 26 is set to 1 first and then rewritten by the x select. It becomes 2

@@ -81,6 +81,9 @@ Partial Public Class F_Voda
                 End If
             End If
         Catch ex As Exception
+            ' The flag was clear on entry; a failure in the loop that set it must not leave the
+            ' grid handlers that test it turned off.
+            BolOpenTable = False
         End Try
     End Sub
 
@@ -234,7 +237,8 @@ Partial Public Class F_Voda
                             grdData.Rows(j).Cells(i).Value = buf(i)
                         Else
                             If IsNumeric(buf(i)) Then
-                                grdData.Rows(j).Cells(i).Value = Val(buf(i))
+                                ' CDbl reads the decimal comma that IsNumeric accepts; Val would stop at it.
+                                grdData.Rows(j).Cells(i).Value = CDbl(buf(i))
                             Else
                                 grdData.Rows(j).Cells(i).Value = buf(i)
                             End If
@@ -325,9 +329,10 @@ Partial Public Class F_Voda
         If grdData.SelectedCells.Count = 1 Then
             Select Case tsButton.Name
                 Case tsCopy.Name
-                    My.Computer.Clipboard.SetText(grdData.SelectedCells(0).Value)
+                    ' SetText refuses an empty text; an empty cell is copied as one.
+                    Clipboard.SetDataObject("" & grdData.SelectedCells(0).Value)
                 Case CutButton.Name
-                    My.Computer.Clipboard.SetText(grdData.SelectedCells(0).Value)
+                    Clipboard.SetDataObject("" & grdData.SelectedCells(0).Value)
                     grdData.SelectedCells(0).Value = Nothing
                 Case tsPaste.Name
                     ' Pasting into the new-row placeholder is skipped.
@@ -395,12 +400,13 @@ Partial Public Class F_Voda
 
     Private Sub tsDeleteRow_Click(sender As Object, e As EventArgs) Handles tsDeleteRow.Click
         Try
-
-            grdData.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-            grdVyborka.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-            grdBetonStal.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-            grdItog.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
-            GilzaGrid.Rows.RemoveAt(grdData.CurrentCell.RowIndex)
+            ' The index is taken first: the current cell moves, or goes, with the removed row.
+            Dim row As Integer = grdData.CurrentCell.RowIndex
+            grdData.Rows.RemoveAt(row)
+            grdVyborka.Rows.RemoveAt(row)
+            grdBetonStal.Rows.RemoveAt(row)
+            grdItog.Rows.RemoveAt(row)
+            GilzaGrid.Rows.RemoveAt(row)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -189,9 +189,10 @@ Partial Public Class F_Voda
             ' one.
             apprExcel = GetObject(, "Excel.Application")
             appWBook = apprExcel.ActiveWorkbook
-            If appWBook.ActiveSheet.Name <> "Расчётные данные" Or appWBook.ActiveSheet.Name <> "Выборка" _
-                 Or appWBook.ActiveSheet.Name <> "Бетон - Сталь" Or appWBook.ActiveSheet.Name <> "Итог" _
-                 Or appWBook.ActiveSheet.Name <> "Гильзы" Then
+            ' The template is opened again only when the active sheet is none of the five.
+            If appWBook.ActiveSheet.Name <> "Расчётные данные" And appWBook.ActiveSheet.Name <> "Выборка" _
+                 And appWBook.ActiveSheet.Name <> "Бетон - Сталь" And appWBook.ActiveSheet.Name <> "Итог" _
+                 And appWBook.ActiveSheet.Name <> "Гильзы" Then
                 appWBook = apprExcel.Workbooks.Open(My.Application.Info.DirectoryPath & "\Export_v.xlsx")
             End If
         Catch ex As Exception
@@ -210,6 +211,9 @@ Partial Public Class F_Voda
         lblProg.Visible = True
         Try
             lblProg.Text = "Отправка таблицы (Расчётные данные)"
+            ' Each sheet's data rows are cleared first, so a workbook exported before keeps none of
+            ' its old values where zeros, now skipped, or fewer rows come.
+            WorkSheetVyp.Rows("3:" & WorkSheetVyp.Rows.Count).ClearContents()
             ' The last row of grdData is never sent. Maximum is RowCount - 1 so that i + 1 reaches
             ' it on the final row sent.
             tsProg.Maximum = grdData.RowCount - 1
@@ -237,6 +241,7 @@ Partial Public Class F_Voda
             WorkSheetVyp = appWBook.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Выборка ж/б элементов)"
+            WorkSheetVyp.Rows("6:" & WorkSheetVyp.Rows.Count).ClearContents()
             tsProg.Maximum = grdVyborka.RowCount
             For i As Integer = 0 To grdVyborka.RowCount - 1
                 For j As Integer = 0 To grdVyborka.ColumnCount - 1
@@ -258,6 +263,7 @@ Partial Public Class F_Voda
             WorkSheetVyp = appWBook.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Бетон - Сталь)"
+            WorkSheetVyp.Rows("4:" & WorkSheetVyp.Rows.Count).ClearContents()
             tsProg.Maximum = grdBetonStal.RowCount
             For i As Integer = 0 To grdBetonStal.RowCount - 1
                 For j As Integer = 0 To grdBetonStal.ColumnCount - 1
@@ -279,6 +285,7 @@ Partial Public Class F_Voda
             WorkSheetVyp = appWBook.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Итог)"
+            WorkSheetVyp.Rows("3:" & WorkSheetVyp.Rows.Count).ClearContents()
             For j As Integer = 0 To grdItog.ColumnCount - 1
                 ' Column headers go to row 1 and data to row 3 onward.
                 WorkSheetVyp.Cells(1, j + 1) = grdItog.Columns(j).HeaderText
@@ -304,6 +311,7 @@ Partial Public Class F_Voda
             WorkSheetVyp = appWBook.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Гильзы)"
+            WorkSheetVyp.Rows("2:" & WorkSheetVyp.Rows.Count).ClearContents()
             tsProg.Maximum = GilzaGrid.RowCount
             For i As Integer = 0 To GilzaGrid.RowCount - 1
                 ' Only the row header and the first four columns are sent, so GilzaGrid needs at

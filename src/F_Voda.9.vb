@@ -23,9 +23,9 @@ Partial Public Class F_Voda
             ' restore it. A null cell adds nothing after the last caret, and Last() later reads
             ' that back as "".
             stac1.Push(DG.Name & "^" & Column & "^" & Row & "^" & DG.Item(Row, Column).Value)
-            ' The text after the last caret is the value. It is written back as a String whatever
-            ' type the cell held before.
-            DG.Item(Row, Column).Value = (From m In str.Split("^") Select m).Last()
+            ' The text after the third caret, carets of its own included, is the value. It is
+            ' written back as a String whatever type the cell held before.
+            DG.Item(Row, Column).Value = str.Split({"^"c}, 4).Last()
         End If
     End Sub
 
@@ -42,7 +42,7 @@ Partial Public Class F_Voda
             Dim Row = CInt(dd.LastOrDefault())
             ' The entry keeps the row^column order, so Redo_Spec can read it the same way.
             stac2.Push(DG.Name & "^" & Column & "^" & Row & "^" & DG.Item(Row, Column).Value)
-            DG.Item(Row, Column).Value = (From m In str.Split("^") Select m).Last()
+            DG.Item(Row, Column).Value = str.Split({"^"c}, 4).Last()
         End If
     End Sub
 
@@ -92,9 +92,9 @@ Partial Public Class F_Voda
     ''' </summary>
     Private Sub tsEdit_Click(sender As Object, e As EventArgs) Handles tsEdit.Click
         SuspendLayout()
-        ' InputBox returns "" both for empty input and for Cancel. Either way, the target cells
-        ' are set to Nothing.
+        ' InputBox returns "" both for empty input and for Cancel. Either way, nothing changes.
         Dim ada2 As Object = InputBox("Укажите значение для ввода")
+        If ada2 = "" Then ResumeLayout() : Exit Sub
         ' Row indexes are copied first because moving CurrentCell in the next loop changes
         ' SelectedCells. Two selected cells in one row put that row in the list twice.
         Dim zzcs As Integer() = New Integer(grdData.SelectedCells.Count() - 1) {}

@@ -1580,6 +1580,7 @@ Partial Class F_Voda
         Me.grdData.TabIndex = 0
         AddHandler Me.grdData.CellValueChanged, AddressOf KeepEditorInStep
         KeepShortcutsOutOfEdit(Me.grdData)
+        RaiseUserDeletingRow(Me.grdData, AddressOf grdData_UserDeletingRow)
         AddHandler Me.grdData.HandleCreated, AddressOf HoldNewRowUntilLoaded
         '
         'Column2

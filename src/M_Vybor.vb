@@ -204,6 +204,22 @@ Module M_Vybor
         AddHandler grd.KeyUp, Sub(s, e) If e.KeyCode = shortcutKey Then shortcutKey = Keys.None
     End Sub
     ''' <summary>
+    ''' Mono's DataGridView raises no UserDeletingRow: the Delete key removes the selected rows
+    ''' without it, and when the current cell leaves the new row, for which Mono raised UserAddedRow,
+    ''' only UserDeletedRow comes, the row still in place. On Mono the form's handler of
+    ''' UserDeletingRow is called for both, for each row before it goes and the lowest last.
+    ''' </summary>
+    Public Sub RaiseUserDeletingRow(grd As DataGridView, deleting As DataGridViewRowCancelEventHandler)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        AddHandler grd.UserDeletedRow, Sub(s, e) deleting(grd, New DataGridViewRowCancelEventArgs(e.Row))
+        AddHandler grd.KeyDown, Sub(s, e)
+                                    If e.KeyCode <> Keys.Delete Or Not grd.AllowUserToDeleteRows Then Exit Sub
+                                    For Each row In grd.SelectedRows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).OrderByDescending(Function(r) r.Index).ToArray()
+                                        deleting(grd, New DataGridViewRowCancelEventArgs(row))
+                                    Next
+                                End Sub
+    End Sub
+    ''' <summary>
     ''' Mono raises UserAddedRow whenever the current cell enters the new row, also when the grid's
     ''' handle is made and puts it at (0, 0), before the form's Load has added the columns of the grids
     ''' that the handler fills. The new row is held back until that has passed.

@@ -92,6 +92,13 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
+        ''' <summary>The sheet's rows: Rows.Count of them, and Rows("3:10") a band of them.</summary>
+        Public ReadOnly Property Rows As Range
+            Get
+                Return New Range(sheet)
+            End Get
+        End Property
+
         ''' <summary>Makes the sheet the active one; the workbook is shown, here written to its file.</summary>
         Public Sub [Select]()
             parent.ActiveSheet = Me
@@ -101,9 +108,30 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Class Range
         Private ReadOnly sheet As IXLWorksheet
+        Private ReadOnly band As String
 
-        Friend Sub New(ByVal ws As IXLWorksheet)
+        Friend Sub New(ByVal ws As IXLWorksheet, Optional ByVal rows As String = Nothing)
             sheet = ws
+            band = rows
+        End Sub
+
+        ''' <summary>The number of rows a sheet holds.</summary>
+        Public ReadOnly Property Count As Integer
+            Get
+                Return XLHelper.MaxRowNumber
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal Rows As String) As Range
+            Get
+                Return New Range(sheet, Rows)
+            End Get
+        End Property
+
+        ''' <summary>Empties the cells of a band of rows, their formats kept.</summary>
+        Public Sub ClearContents()
+            Dim bounds = band.Split(":"c)
+            sheet.Range(CInt(bounds(0)), 1, CInt(bounds(1)), XLHelper.MaxColumnNumber).Clear(XLClearOptions.Contents)
         End Sub
 
         Default Public Property Item(ByVal RowIndex As Integer, ByVal ColumnIndex As Integer) As Object

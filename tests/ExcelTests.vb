@@ -27,6 +27,16 @@ Public Class ExcelTests
         Using book = Export(f, f.tsExcel, "Export_k.xlsx")
             Assert.Equal(3300, book.Worksheet("Расчётные данные").Cell(3, 8).GetDouble())
         End Using
+        ' The workbook exported before keeps nothing of a well that has gone.
+        f.grdData.CurrentCell = f.grdData.Rows(1).Cells(0)
+        f.tsDeleteRow.PerformClick()
+        f.grdData.CurrentCell = f.grdData.Rows(0).Cells(0)
+        Using book = Export(f, f.tsExcel, "Export_k.xlsx")
+            Assert.Equal("", book.Worksheet("Расчётные данные").Cell(4, 1).GetString())
+            Assert.Equal("", book.Worksheet("Выборка").Cell(7, 3).GetString())
+            Assert.Equal("", book.Worksheet("Гильзы").Cell(3, 3).GetString())
+            Assert.Equal("Патрубок ПП 110", book.Worksheet("Гильзы").Cell(2, 3).GetString())
+        End Using
         f.Close()
         IO.File.Delete(file)
     End Sub
@@ -41,6 +51,15 @@ Public Class ExcelTests
             Assert.Equal("СМ-13", book.Worksheet("Выборка").Cell(7, 9).GetString())
             Assert.Equal(f.colOboznachL.HeaderText, book.Worksheet("Итог").Cell(1, f.colOboznachL.Index + 1).GetString())
             Assert.Equal("Гильза стальная 377х9", book.Worksheet("Гильзы").Cell(3, 3).GetString())
+        End Using
+        ' The workbook exported before keeps nothing of a well that has gone.
+        f.grdData.CurrentCell = f.grdData.Rows(1).Cells(0)
+        f.tsDeleteRow.PerformClick()
+        f.grdData.CurrentCell = f.grdData.Rows(0).Cells(0)
+        Using book = Export(f, f.tsExcel, "Export_v.xlsx")
+            Assert.Equal("", book.Worksheet("Расчётные данные").Cell(4, 1).GetString())
+            Assert.Equal("", book.Worksheet("Выборка").Cell(7, 9).GetString())
+            Assert.Equal("", book.Worksheet("Гильзы").Cell(3, 3).GetString())
         End Using
         f.Close()
         IO.File.Delete(file)

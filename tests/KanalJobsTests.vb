@@ -23,6 +23,7 @@ Public Class KanalJobsTests
         Try
             Dim f = KanalTests.TwoWells()
             Type(f.grdData, 0, 8, True)
+            Type(f.grdData, 0, 25, "0,5")
             Dim total = f.grdBetonStal.Rows(1).Cells(46).Value
             Dim d As New Dialogs(path)
             f.tsSaveAs.PerformClick()
@@ -41,6 +42,7 @@ Public Class KanalJobsTests
                 Assert.Equal({"К-1", "К-2"}, Col(g.grdData, 0))
                 Assert.Equal({"True", "False"}, Col(g.grdData, 8).Select(Function(v) CStr(CBool(If(v = "", "False", v)))))
                 Assert.Equal({"КСЛ", "КСУ-2"}, Col(g.grdVyborka, 2))
+                Assert.Equal("0,5", CStr(g.grdData.Rows(0).Cells(25).Value))
                 Assert.Equal(total, g.grdBetonStal.Rows(1).Cells(46).Value)
                 Assert.Contains(path, g.Text)
                 ' The "Дорога" well comes back the same, and saving it again writes the same file.
@@ -81,6 +83,13 @@ Public Class KanalJobsTests
         d.Stop()
         Assert.False(f.grdData.Rows(0).Selected)
         Assert.True(f.grdData.Rows(1).Selected)
+        ' Typed numbers compare as numbers: 3000 is more than 500.
+        f.txtFind.Text = "500"
+        f.grdData.ClearSelection()
+        d = New Dialogs()
+        f.btnFind.PerformClick()
+        d.Stop()
+        Assert.True(f.grdData.Rows(0).Selected And f.grdData.Rows(1).Selected)
         f.Close()
     End Sub
 
@@ -102,6 +111,12 @@ Public Class KanalJobsTests
         d.Stop()
         Assert.Equal({"5000", "5000"}, Col(f.grdData, 7))
         Assert.Equal({"5000", "5000"}, Col(f.grdVyborka, 3))
+        ' An empty answer, as Cancel gives, changes nothing.
+        f.grdData.Rows(0).Cells(7).Selected = True
+        d = New Dialogs("")
+        f.tsEdit.PerformClick()
+        d.Stop()
+        Assert.Equal({"5000", "5000"}, Col(f.grdData, 7))
         f.Close()
     End Sub
 
@@ -122,6 +137,8 @@ Public Class KanalJobsTests
         Press(f.grdData, "ctrl+x")
         Assert.Equal("", "" & f.grdData.Rows(1).Cells(25).Value)
         Assert.Equal("К-1", Clipboard.GetText())
+        f.tsCopy.PerformClick()
+        Assert.Equal("", Clipboard.GetText())
         f.Close()
     End Sub
 
@@ -142,6 +159,14 @@ Public Class KanalJobsTests
         Assert.Equal({"К-2", "К-1"}, Col(f.grdVyborka, 0))
         f.tsUp.PerformClick()
         Assert.Equal({"К-1", "К-2"}, Col(f.grdVyborka, 0))
+        ' The Delete key removes the selected rows from every grid.
+        Well(f.grdData, 0, "К-3", 7, "3300")
+        f.grdData.CurrentCell = f.grdData.Rows(2).Cells(0)
+        SelectRows(f.grdData, 0, 1)
+        Press(f.grdData, "Delete")
+        Assert.Equal({"К-3"}, Col(f.grdData, 0))
+        Assert.Equal("К-3", f.grdVyborka.Rows(0).Cells(0).Value)
+        Assert.All(grids.Skip(2), Sub(g) Assert.Equal("К-3", g.Rows(0).HeaderCell.Value))
         f.Close()
     End Sub
 
@@ -189,6 +214,10 @@ Public Class KanalJobsTests
             f.numDk10.Value = 1200
             Wait(200)
             Assert.Equal(Color.Yellow, f.grdVyborka.Rows(0).DefaultCellStyle.BackColor)
+            ' A 2000 well whose working part is not above the 1500 limit is marked too.
+            f.numDk15.Value = 3000
+            Wait(200)
+            Assert.Equal(Color.Yellow, f.grdVyborka.Rows(1).DefaultCellStyle.BackColor)
             f.Close()
         Finally
             AppMy.MySettings.Default.Reset()
@@ -205,8 +234,11 @@ Public Class KanalJobsTests
             f.Close()
             d.Stop()
             Assert.Equal("110;Гильза 1;ГОСТ 10704-91", IO.File.ReadAllLines(file)(1))
+            ' A line break at the end, as an editor leaves it, adds no row.
+            IO.File.AppendAllText(file, vbCrLf)
             Dim g = KanalTests.OpenKanal()
             Assert.Equal("Гильза 1", g.grdGData.Rows(1).Cells(1).Value)
+            Assert.Equal(IO.File.ReadAllLines(file).Length, g.grdGData.RowCount)
             g.Close()
         Finally
             IO.File.Delete(file)

@@ -51,6 +51,27 @@ Public Class KanalTests
     End Sub
 
     <Fact>
+    Public Sub RingCountsDriveTheConnectingElementsAndTheConcrete()
+        Dim f = TwoWells()
+        ' Load class, hatch place and tray box change the rings of К-2, and colMS1 is 4 per joint.
+        Dim joints = Function() {21, 23, 24}.Sum(Function(c) CInt(f.grdData.Rows(1).Cells(c).Value)) - 1
+        For Each edit In {({13, "НК-80"}), ({14, "Зеленая зона"}), ({8, True})}
+            Type(f.grdData, 1, edit(0), edit(1))
+            Assert.Equal(4 * joints(), CInt(Itog(f, f.colMS1, 1)))
+        Next
+        ' A count cleared by hand, here by pasting an empty cell, takes its concrete and steel away.
+        Type(f.grdData, 0, 20, True)
+        Dim total = CDec(f.grdBetonStal.Rows(0).Cells(46).Value)
+        f.grdData.CurrentCell = f.grdData.Rows(0).Cells(25)
+        f.tsCopy.PerformClick()
+        f.grdData.CurrentCell = f.grdData.Rows(0).Cells(24)
+        f.tsPaste.PerformClick()
+        Assert.Equal({0D, 0D}, {CDec(f.grdBetonStal.Rows(0).Cells(44).Value), CDec(f.grdBetonStal.Rows(0).Cells(45).Value)})
+        Assert.Equal(total - 0.15D, CDec(f.grdBetonStal.Rows(0).Cells(46).Value))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub MistakesGetTheErrorColourAndTooltip()
         Dim f = OpenKanal()
         Well(f.grdData, 0, "К-1", 3, "200", 6, "160")
@@ -90,7 +111,7 @@ Public Class KanalTests
         f.grdVyborka.CurrentCell = f.grdVyborka.Rows(0).Cells(0)
         Type(f.grdData, 0, 16, "1500")
         Assert.NotEqual(at1000, CDec(Itog(f, f.colMSSumm, 0)))
-        Assert.Equal(37.85D, CDec(Itog(f, f.colMSSumm, 0)))
+        Assert.Equal(37.86D, CDec(Itog(f, f.colMSSumm, 0)))
         f.Close()
     End Sub
     <Fact>

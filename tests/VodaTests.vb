@@ -94,6 +94,7 @@ Public Class VodaTests
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "v_" & Guid.NewGuid().ToString("N") & ".vvk")
         Try
             Dim f = TwoWells()
+            Type(f.grdData, 0, 25, "0,5")
             Dim total = f.grdBetonStal.Rows(1).Cells(58).Value
             Dim ms = Itog(f, f.colMSSumm, 1)
             Dim d As New Dialogs(path)
@@ -111,6 +112,7 @@ Public Class VodaTests
                 d.Stop()
                 Assert.Equal({"В-1", "В-2"}, Col(g.grdData, 0))
                 Assert.Equal({"СМ-1", "СМ-13"}, Col(g.grdVyborka, 8))
+                Assert.Equal("0,5", CStr(g.grdData.Rows(0).Cells(25).Value))
                 Assert.Equal(total, g.grdBetonStal.Rows(1).Cells(58).Value)
                 Assert.Equal(ms, Itog(g, g.colMSSumm, 1))
                 ' The "Дорога" well comes back the same, and saving it again writes the same file.
@@ -148,10 +150,21 @@ Public Class VodaTests
         d.Stop()
         Assert.True(f.grdData.Rows(1).Selected)
         Assert.False(f.grdData.Rows(0).Selected)
+        ' Typed numbers compare as numbers: 2500 is more than 500.
+        f.cmbColName.SelectedIndex = 7
+        f.btnUslovie.PerformClick()
+        f.txtFind.Text = "500"
+        f.grdData.ClearSelection()
+        d = New Dialogs()
+        f.btnFind.PerformClick()
+        d.Stop()
+        Assert.True(f.grdData.Rows(0).Selected And f.grdData.Rows(1).Selected)
         SelectRows(f.grdData, 0, 1)
         f.Group8Item9MenuItem.PerformClick()
         Assert.Equal({"9 баллов", "9 баллов"}, Col(f.grdData, 8))
         Assert.True(CDec(Itog(f, f.colMSSumm, 0)) > 0)
+        Type(f.grdData, 1, 12, "СМ-10")
+        Assert.Equal(67.52D, CDec(Itog(f, f.colMSSumm, 1)))
         SelectRows(f.grdData, 0)
         f.tsI.PerformClick()
         Assert.Equal("I", f.grdVyborka.Rows(0).Cells(1).Value)
@@ -159,6 +172,12 @@ Public Class VodaTests
         f.grdData.Rows(0).Cells(7).Selected = True
         f.grdData.Rows(1).Cells(7).Selected = True
         d = New Dialogs("1000")
+        f.tsEdit.PerformClick()
+        d.Stop()
+        Assert.Equal({"1000", "1000"}, Col(f.grdData, 7))
+        ' An empty answer, as Cancel gives, changes nothing.
+        f.grdData.Rows(0).Cells(7).Selected = True
+        d = New Dialogs("")
         f.tsEdit.PerformClick()
         d.Stop()
         Assert.Equal({"1000", "1000"}, Col(f.grdData, 7))
@@ -187,6 +206,8 @@ Public Class VodaTests
             Assert.Equal("В-1", f.grdData.Rows(1).Cells(25).Value)
             Press(f.grdData, "ctrl+x")
             Assert.Equal("", "" & f.grdData.Rows(1).Cells(25).Value)
+            f.tsCopy.PerformClick()
+            Assert.Equal("", Clipboard.GetText())
             Dim grids = {f.grdData, f.grdVyborka, f.grdBetonStal, f.grdItog, f.GilzaGrid}
             f.grdData.CurrentCell = f.grdData.Rows(1).Cells(0)
             f.tsAddRow.PerformClick()
@@ -213,6 +234,14 @@ Public Class VodaTests
             Assert.Equal(11.0F, f.Font.Size)
             f.btnHorizont.PerformClick()
             Assert.Equal(Orientation.Horizontal, f.splMain.Orientation)
+            ' The Delete key removes the selected rows from every grid.
+            Well(f.grdData, 0, "В-3", 7, "3000")
+            f.grdData.CurrentCell = f.grdData.Rows(2).Cells(0)
+            SelectRows(f.grdData, 0, 1)
+            Press(f.grdData, "Delete")
+            Assert.Equal({"В-3"}, Col(f.grdData, 0))
+            Assert.Equal("В-3", f.grdVyborka.Rows(0).Cells(0).Value)
+            Assert.All(grids.Skip(2), Sub(g) Assert.Equal("В-3", g.Rows(0).HeaderCell.Value))
             f.tsMainTable.PerformClick()
             Assert.True(f.splMain.Panel1Collapsed)
             f.Close()
@@ -234,6 +263,9 @@ Public Class VodaTests
         Dim f = TwoWells()
         Type(f.grdData, 1, 11, "У-10г")
         Assert.Equal("0,24", "" & f.grdVyborka.Rows(1).Cells(11).Value)
+        ' The band follows the flow it is keyed on.
+        Type(f.grdData, 1, 2, "100")
+        Assert.Equal("0,1", "" & f.grdVyborka.Rows(1).Cells(11).Value)
         f.Close()
     End Sub
 
@@ -247,6 +279,11 @@ Public Class VodaTests
             f.Close()
             d.Stop()
             Assert.Equal("110;Гильза 1;ГОСТ 10704-91", IO.File.ReadAllLines(file)(1))
+            ' A line break at the end, as an editor leaves it, adds no row.
+            IO.File.AppendAllText(file, vbCrLf)
+            Dim g = OpenVoda()
+            Assert.Equal(IO.File.ReadAllLines(file).Length, g.grdGData.RowCount)
+            g.Close()
         Finally
             IO.File.Delete(file)
         End Try
