@@ -449,12 +449,8 @@ Public Class F_Base
             ' undo entry and is written back to the table.
             grdVal.BeginEdit(True)
             ' The number is added, e.g. 5 plus 2.5 gives 7.5.
-            If res = "" Then
-                grdVal.Rows(rr(j)).Cells(ii).Value = Nothing
-            Else
-                Dim kk As Double = grdVal.Rows(rr(j)).Cells(ii).Value
-                grdVal.Rows(rr(j)).Cells(ii).Value = kk + res
-            End If
+            Dim kk As Double = grdVal.Rows(rr(j)).Cells(ii).Value
+            grdVal.Rows(rr(j)).Cells(ii).Value = kk + res
             grdVal.EndEdit()
         Next
         ' Setting CurrentCell dropped the selection, so it is restored here.

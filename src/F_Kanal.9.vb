@@ -441,11 +441,7 @@ Partial Public Class F_Kanal
             grdData.CurrentCell = grdData.Rows(cells(i)).Cells(Column)
             grdData.BeginEdit(True)
 
-            If res = "" Then
-                grdData.Rows(cells(i)).Cells(Column).Value = Nothing
-            Else
-                grdData.Rows(cells(i)).Cells(Column).Value = res
-            End If
+            grdData.Rows(cells(i)).Cells(Column).Value = res
             grdData.EndEdit()
 
         Next

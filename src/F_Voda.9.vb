@@ -107,8 +107,7 @@ Partial Public Class F_Voda
             ' the prior text and resets the row colour before the value is overwritten.
             grdData.CurrentCell = grdData.Rows(zzcs(j)).Cells(z)
             grdData.BeginEdit(True)
-            If ada2 = "" Then grdData.Rows(zzcs(j)).Cells(z).Value = Nothing Else _
-                grdData.Rows(zzcs(j)).Cells(z).Value = ada2
+            grdData.Rows(zzcs(j)).Cells(z).Value = ada2
             grdData.EndEdit()
         Next
         ' The write loop changed the selection. Only column z is reselected, whatever columns were
