@@ -1,6 +1,3 @@
-Imports AutoCAD
-Imports System.Data.OleDb
-Imports System.Data.Odbc
 Imports System.Drawing
 Imports System.Windows.Forms
 
@@ -8,27 +5,26 @@ Module M_Vybor
     ''' <summary>
     ''' Widens the diameter by 0.4 and the trough depth by 0.03 before computing the volume. tipK is
     ''' the well type as the type column holds it (КСЛ, КСП, КСУ-1, КСУ-2); an unlisted one leaves
-    ''' ErrPath at 0, so nothing is subtracted.
+    ''' lengthFactor at 0, so nothing is subtracted.
     ''' </summary>
     Public Function Beton_Lotok(ByVal diametrK As Decimal, ByVal tipK As String, ByVal radiusT As Decimal, ByVal lotok As Decimal) As Decimal
         diametrK += 0.4
         lotok += 0.03
-        Dim ErrPath As Decimal
+        Dim lengthFactor As Decimal
         Select Case tipK
             Case "КСЛ"
-                ErrPath = 1
+                lengthFactor = 1
             Case "КСП"
-                ErrPath = 1
+                lengthFactor = 1
             Case "КСУ-1"
-                ErrPath = 1.5
+                lengthFactor = 1.5
             Case "КСУ-2"
-                ErrPath = 2
+                lengthFactor = 2
         End Select
         ' This is the cylinder volume minus the channel volume, where the channel length is the
-        ' original diameter times ErrPath. For example, diameter 1.0, lotok 0.2, radiusT 0.1 and
+        ' original diameter times lengthFactor. For example, diameter 1.0, lotok 0.2, radiusT 0.1 and
         ' "КСЛ" give π·0.49·0.23 − π·0.01·1.0 ≈ 0.32.
-        Dim numer As String = FormatNumber((Math.PI * (diametrK / 2) ^ 2 * (lotok) - Math.PI * radiusT ^ 2 * (diametrK - 0.4) * ErrPath), 2)
-        Return CDec(numer)
+        Return CDec(FormatNumber((Math.PI * (diametrK / 2) ^ 2 * (lotok) - Math.PI * radiusT ^ 2 * (diametrK - 0.4) * lengthFactor), 2))
     End Function
     ''' <summary>
     ''' Paints only the lower half of each column header and leaves the upper half unpainted.
@@ -73,20 +69,20 @@ Module M_Vybor
     ''' </summary>
     Public Function KolichestvoKoloc(ByVal rabchast As Integer) As Integer()
         'возвращаем массив из количества больших и малых колец
-        Dim minArray(2) As Integer
-        For Y = 0 To minArray.GetUpperBound(0)
-            minArray(Y) = 0
+        Dim rings(2) As Integer
+        For Y = 0 To rings.GetUpperBound(0)
+            rings(Y) = 0
         Next
-        minArray(0) = rabchast \ 900
-        minArray(2) = rabchast - (minArray(0) * 900)
+        rings(0) = rabchast \ 900
+        rings(2) = rabchast - (rings(0) * 900)
         ' A remainder of 300 cannot be covered, so one 900 ring is swapped for two 600 rings.
-        If minArray(2) = 300 Then minArray(0) = (rabchast - 600) \ 900
-        If minArray(2) = 600 Then
-            minArray(1) = 1
+        If rings(2) = 300 Then rings(0) = (rabchast - 600) \ 900
+        If rings(2) = 600 Then
+            rings(1) = 1
         Else
-            minArray(1) = (rabchast - (900 * minArray(0))) \ 600
+            rings(1) = (rabchast - (900 * rings(0))) \ 600
         End If
-        Return New Integer() {minArray(0), minArray(1)}
+        Return New Integer() {rings(0), rings(1)}
     End Function
     ''' <summary>
     ''' ind must be at least 1. The Tag of each cell in row ind is overwritten, because it serves as
@@ -145,7 +141,7 @@ Module M_Vybor
     Public Sub GroupEdit(ts As ToolStripMenuItem, grd As DataGridView, selInd As Integer)
         Dim arr(grd.SelectedRows.Count - 1) As Integer
         Dim s As Integer = 0
-        For i = 0 To CInt(grd.RowCount - 1)
+        For i = 0 To grd.RowCount - 1
             If grd.Rows(i).Selected Then
                 arr(s) = i
                 s += 1
@@ -289,11 +285,11 @@ Module M_Vybor
         rich.Text = mass
         Dim vertic(rich.Lines.Count * stolb - 1) As Double
         For i = 0 To rich.Lines.Count - 1
-            Dim lar() As String = Split(rich.Lines(i), ";")
-            If lar.Length > 0 Then
-                For m = 0 To Math.Min(stolb, lar.Length) - 1
-                    If lar(m) <> "" Then
-                        vertic(j) = CDbl(lar(m))
+            Dim fields() As String = Split(rich.Lines(i), ";")
+            If fields.Length > 0 Then
+                For m = 0 To Math.Min(stolb, fields.Length) - 1
+                    If fields(m) <> "" Then
+                        vertic(j) = CDbl(fields(m))
                         j += 1
                     End If
                 Next
