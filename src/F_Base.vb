@@ -4,8 +4,8 @@ Public Class F_Base
     Dim ds As DataSet
     Dim dt As DataTable
     Dim TableNameString As String
-    Public stac1 As New Stack(Of String)
-    Public stac2 As New Stack(Of String)
+    Public undoStack As New Stack(Of String)
+    Public redoStack As New Stack(Of String)
     Dim txtUR As New TextBox
 
     Private Sub updDataList(uds As DataSet)
@@ -128,14 +128,14 @@ Public Class F_Base
     End Sub
 
     Private Sub grdVal_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdVal.CellEndEdit
-        Dim stroke As String = ""
+        Dim pointList As String = ""
         ' Rebuilds the whole point list as "X;Y;Z" lines. Count - 2 stops before the grid's empty
         ' new-row line, so that line never enters the stored text.
         For i = 0 To grdVal.Rows.Count - 2
             If i = 0 Then
-                stroke = grdVal.Rows(i).Cells(0).Value & ";" & grdVal.Rows(i).Cells(1).Value & ";" & grdVal.Rows(i).Cells(2).Value
+                pointList = grdVal.Rows(i).Cells(0).Value & ";" & grdVal.Rows(i).Cells(1).Value & ";" & grdVal.Rows(i).Cells(2).Value
             Else
-                stroke &= vbNewLine & grdVal.Rows(i).Cells(0).Value & ";" & grdVal.Rows(i).Cells(1).Value & ";" & grdVal.Rows(i).Cells(2).Value
+                pointList &= vbNewLine & grdVal.Rows(i).Cells(0).Value & ";" & grdVal.Rows(i).Cells(1).Value & ";" & grdVal.Rows(i).Cells(2).Value
                 Try
                     If IsNumeric(grdVal.Rows(i - 1).Cells(2).Value) And IsNumeric(grdVal.Rows(i).Cells(2).Value) Then
                         ' Segment length from the previous point to this one, rounded to three
@@ -154,7 +154,7 @@ Public Class F_Base
         Next
         ' The value column is read-only to the user, so this write is how the edited point list
         ' reaches the table.
-        grdData.Rows(grdData.CurrentCell.RowIndex).Cells(1).Value = stroke
+        grdData.Rows(grdData.CurrentCell.RowIndex).Cells(1).Value = pointList
         ' Records the value captured in CellBeginEdit as an undo entry, after the write-back
         ' above.
         CommitCellValue(sender.CurrentCell)
@@ -168,7 +168,7 @@ Public Class F_Base
             Dim acApp As AutoCAD.AcadApplication = If(Type.GetType("Mono.Runtime") IsNot Nothing, CreateObject("AutoCAD.Application"), System.Runtime.InteropServices.Marshal.GetActiveObject("AutoCAD.Application"))
             Dim acDoc As AutoCAD.AcadDocument = acApp.ActiveDocument
             Dim objectCollection(1) As AutoCAD.AcadEntity
-            Dim pol As Object
+            Dim regions As Object
             Dim pnt1, pnt2 As Object
             Dim tel As AutoCAD.Acad3DSolid
             ' Rows run in table order, so AddRegion must come before AddRevolvedSolid, and that
@@ -176,22 +176,22 @@ Public Class F_Base
             For j = 0 To grdData.Rows.Count - 2
                 Select Case grdData.Rows(j).Cells(0).Value
                     Case "AddRegion"
-                        Dim fR() As Double = ParseSemicolonTable(grdData.Rows(j).Cells(1).Value, 2)
+                        Dim points() As Double = ParseSemicolonTable(grdData.Rows(j).Cells(1).Value, 2)
                         ' The row's value holds X;Y pairs. The polyline through them and the
                         ' closing segment below form a closed loop that AddRegion can turn into a
                         ' region.
-                        objectCollection(0) = acDoc.ModelSpace.AddLightWeightPolyline(fR)
-                        Dim fRn(3) As Double
-                        fRn(0) = fR(0)
-                        fRn(1) = fR(1)
+                        objectCollection(0) = acDoc.ModelSpace.AddLightWeightPolyline(points)
+                        Dim closing(3) As Double
+                        closing(0) = points(0)
+                        closing(1) = points(1)
                         ' Closing segment from the first point to the last, e.g. points
                         ' (0,0),(10,0),(10,5) give a segment from (0,0) to (10,5).
-                        fRn(2) = fR(fR.Length - 2)
-                        fRn(3) = fR(fR.Length - 1)
-                        objectCollection(1) = acDoc.ModelSpace.AddLightWeightPolyline(fRn)
-                        pol = acDoc.ModelSpace.AddRegion(objectCollection)
+                        closing(2) = points(points.Length - 2)
+                        closing(3) = points(points.Length - 1)
+                        objectCollection(1) = acDoc.ModelSpace.AddLightWeightPolyline(closing)
+                        regions = acDoc.ModelSpace.AddRegion(objectCollection)
                     Case "AddRevolvedSolid"
-                        If IsNothing(pol) Then
+                        If IsNothing(regions) Then
                             MsgBox("Не создана область")
                         Else
                             ' Seven values: axis point X,Y,Z, axis direction X,Y,Z, then the angle
@@ -203,7 +203,7 @@ Public Class F_Base
                             ' 1.5708.
                             Dim angl As Double = prms(6) * Math.PI / 180
                             ' Only the first region returned by AddRegion is revolved.
-                            tel = acDoc.ModelSpace.AddRevolvedSolid(pol(0), pnt1, pnt2, angl)
+                            tel = acDoc.ModelSpace.AddRevolvedSolid(regions(0), pnt1, pnt2, angl)
                         End If
                     Case "Rotate3D"
                         If IsNothing(tel) Then
@@ -366,39 +366,39 @@ Public Class F_Base
     End Sub
 
     Public Sub Redo_Spec()
-        If stac2.Count > 0 Then
-            Dim Fi As String = stac2.Pop
+        If redoStack.Count > 0 Then
+            Dim entry As String = redoStack.Pop
             ' The grid is found by name among all nested controls, so stored entries depend on the
             ' grid keeping its name.
-            Dim mdt As DataGridView = Me.Controls.Find(Fi.Split("^").First, True).FirstOrDefault
-            Dim ind = Fi.Split("^").Skip(1).Take(2)
-            Dim ii As Integer = ind.FirstOrDefault
-            Dim jj As Integer = ind.LastOrDefault
+            Dim grid As DataGridView = Me.Controls.Find(entry.Split("^").First, True).FirstOrDefault
+            Dim ind = entry.Split("^").Skip(1).Take(2)
+            Dim row As Integer = ind.FirstOrDefault
+            Dim col As Integer = ind.LastOrDefault
             ' Redo pushes the current value to the undo stack before overwriting, and Undo_Spec
             ' does the reverse, so the two stacks mirror each other.
-            stac1.Push(mdt.Name & "^" & ii & "^" & jj & "^" & mdt(jj, ii).Value)
-            mdt.CurrentCell = mdt(jj, ii)
+            undoStack.Push(grid.Name & "^" & row & "^" & col & "^" & grid(col, row).Value)
+            grid.CurrentCell = grid(col, row)
             ' The value is all that follows the third "^", carets of its own included.
-            mdt(jj, ii).Value = Fi.Split({"^"c}, 4).Last
+            grid(col, row).Value = entry.Split({"^"c}, 4).Last
             ' An edit with the value already in place writes the point list back and adds no undo
             ' entry.
-            mdt.BeginEdit(True)
-            mdt.EndEdit()
+            grid.BeginEdit(True)
+            grid.EndEdit()
         End If
     End Sub
 
     Public Sub Undo_Spec()
-        If stac1.Count > 0 Then
-            Dim Fi As String = stac1.Pop ' элемент массива котрый делал возврат
-            Dim mdt As DataGridView = Me.Controls.Find(Fi.Split("^").First, True).FirstOrDefault
-            Dim ind = Fi.Split("^").Skip(1).Take(2)
-            Dim ii As Integer = ind.FirstOrDefault
-            Dim jj As Integer = ind.LastOrDefault
-            stac2.Push(mdt.Name & "^" & ii & "^" & jj & "^" & mdt(jj, ii).Value)
-            mdt.CurrentCell = mdt(jj, ii)
-            mdt(jj, ii).Value = Fi.Split({"^"c}, 4).Last
-            mdt.BeginEdit(True)
-            mdt.EndEdit()
+        If undoStack.Count > 0 Then
+            Dim entry As String = undoStack.Pop ' элемент массива котрый делал возврат
+            Dim grid As DataGridView = Me.Controls.Find(entry.Split("^").First, True).FirstOrDefault
+            Dim ind = entry.Split("^").Skip(1).Take(2)
+            Dim row As Integer = ind.FirstOrDefault
+            Dim col As Integer = ind.LastOrDefault
+            redoStack.Push(grid.Name & "^" & row & "^" & col & "^" & grid(col, row).Value)
+            grid.CurrentCell = grid(col, row)
+            grid(col, row).Value = entry.Split({"^"c}, 4).Last
+            grid.BeginEdit(True)
+            grid.EndEdit()
         End If
     End Sub
     Public Sub CaptureCellValue(str As DataGridViewCell)
@@ -411,7 +411,7 @@ Public Class F_Base
         str.Value = If("" & str.Value = "", "", If(txtUR.Text = str.Value, txtUR.Text, str.Value))
         ' Undo entries have the form "gridName^row^column^oldValue" and are pushed only when the
         ' value changed.
-        If txtUR.Text <> str.Value Then stac1.Push(str.DataGridView.Name & "^" & str.RowIndex & "^" & str.ColumnIndex & "^" & txtUR.Text)
+        If txtUR.Text <> str.Value Then undoStack.Push(str.DataGridView.Name & "^" & str.RowIndex & "^" & str.ColumnIndex & "^" & txtUR.Text)
         txtUR.Text = Nothing
     End Sub
 
@@ -423,11 +423,11 @@ Public Class F_Base
         ' Mono does not implement GetActiveObject; there CreateObject finds AutoCAD by its ProgId.
         Dim acApp As AutoCAD.AcadApplication = If(Type.GetType("Mono.Runtime") IsNot Nothing, CreateObject("AutoCAD.Application"), System.Runtime.InteropServices.Marshal.GetActiveObject("AutoCAD.Application"))
         Dim acDoc As AutoCAD.AcadDocument = acApp.ActiveDocument
-        Dim x = CreatePoint(0, 0, 0)
+        Dim center = CreatePoint(0, 0, 0)
         ' Draws a fixed cylinder at the origin, 750 high with radius 150.
         Dim height As Double = 750
         Dim radius As Double = 150
-        Dim cylinder = acDoc.ModelSpace.AddCylinder(x, radius, height)
+        acDoc.ModelSpace.AddCylinder(center, radius, height)
         acDoc.Regen(AutoCAD.AcRegenType.acActiveViewport)
     End Sub
 
@@ -435,27 +435,27 @@ Public Class F_Base
         Dim res As Object = InputBox("Укажите значение для ввода")
         ' Cancel gives an empty answer too, and changes nothing.
         If res = "" Then Exit Sub
-        Dim rr(grdVal.SelectedCells.Count - 1) As Integer
+        Dim rows(grdVal.SelectedCells.Count - 1) As Integer
         ' Every selected row is changed in the column of the first selected cell.
-        Dim ii As Integer = grdVal.SelectedCells.Item(0).ColumnIndex
+        Dim col As Integer = grdVal.SelectedCells.Item(0).ColumnIndex
         For i = 0 To grdVal.SelectedCells.Count - 1
-            rr(i) = grdVal.SelectedCells.Item(i).RowIndex
+            rows(i) = grdVal.SelectedCells.Item(i).RowIndex
         Next
         ' A row with several selected cells is changed once.
-        rr = rr.Distinct().ToArray()
-        For j = 0 To rr.Length - 1
-            grdVal.CurrentCell = grdVal.Rows(rr(j)).Cells(ii)
+        rows = rows.Distinct().ToArray()
+        For j = 0 To rows.Length - 1
+            grdVal.CurrentCell = grdVal.Rows(rows(j)).Cells(col)
             ' BeginEdit and EndEdit raise CellBeginEdit and CellEndEdit, so each change gets an
             ' undo entry and is written back to the table.
             grdVal.BeginEdit(True)
             ' The number is added, e.g. 5 plus 2.5 gives 7.5.
-            Dim kk As Double = grdVal.Rows(rr(j)).Cells(ii).Value
-            grdVal.Rows(rr(j)).Cells(ii).Value = kk + res
+            Dim oldValue As Double = grdVal.Rows(rows(j)).Cells(col).Value
+            grdVal.Rows(rows(j)).Cells(col).Value = oldValue + res
             grdVal.EndEdit()
         Next
         ' Setting CurrentCell dropped the selection, so it is restored here.
-        For j = 0 To rr.Length - 1
-            grdVal.Rows(rr(j)).Cells(ii).Selected = True
+        For j = 0 To rows.Length - 1
+            grdVal.Rows(rows(j)).Cells(col).Selected = True
         Next
         Me.ResumeLayout()
     End Sub
