@@ -146,58 +146,57 @@ Partial Public Class F_Kanal
         ResumeLayout()
     End Sub
 
-    Private Sub ts1_Click(sender As Object, e As EventArgs) Handles MenuItemOne.Click
+    Private Sub ts1_Click(sender As Object, e As EventArgs) Handles ts1.Click
         SuspendLayout()
-        ' These items pass MAX_RECENT_FILES as the column index.
-        GroupEdit(MenuItemOne, grdData, MAX_RECENT_FILES)
+        GroupEdit(ts1, grdData, 10)
         ResumeLayout()
     End Sub
 
-    Private Sub ts2_Click(sender As Object, e As EventArgs) Handles MenuItemTwo.Click
+    Private Sub ts2_Click(sender As Object, e As EventArgs) Handles ts2.Click
         SuspendLayout()
-        GroupEdit(MenuItemTwo, grdData, MAX_RECENT_FILES)
+        GroupEdit(ts2, grdData, 10)
         ResumeLayout()
     End Sub
 
-    Private Sub ts3_Click(sender As Object, e As EventArgs) Handles MenuItemThree.Click
+    Private Sub ts3_Click(sender As Object, e As EventArgs) Handles ts3.Click
         SuspendLayout()
-        GroupEdit(MenuItemThree, grdData, MAX_RECENT_FILES)
+        GroupEdit(ts3, grdData, 10)
         ResumeLayout()
     End Sub
 
-    Private Sub ts4_Click(sender As Object, e As EventArgs) Handles MenuItemFour.Click
+    Private Sub ts4_Click(sender As Object, e As EventArgs) Handles ts4.Click
         SuspendLayout()
-        GroupEdit(MenuItemFour, grdData, MAX_RECENT_FILES)
+        GroupEdit(ts4, grdData, 10)
         ResumeLayout()
     End Sub
 
-    Private Sub ts5_Click(sender As Object, e As EventArgs) Handles MenuItemFive.Click
+    Private Sub ts5_Click(sender As Object, e As EventArgs) Handles ts5.Click
         SuspendLayout()
-        GroupEdit(MenuItemFive, grdData, MAX_RECENT_FILES)
+        GroupEdit(ts5, grdData, 10)
         ResumeLayout()
     End Sub
 
-    Private Sub ts6_Click(sender As Object, e As EventArgs) Handles MenuItemSix.Click
+    Private Sub ts6_Click(sender As Object, e As EventArgs) Handles ts6.Click
         SuspendLayout()
-        GroupEdit(MenuItemSix, grdData, MAX_RECENT_FILES)
+        GroupEdit(ts6, grdData, 10)
         ResumeLayout()
     End Sub
 
-    Private Sub ts7_Click(sender As Object, e As EventArgs) Handles MenuItemSeven.Click
+    Private Sub ts7_Click(sender As Object, e As EventArgs) Handles ts7.Click
         SuspendLayout()
-        GroupEdit(MenuItemSeven, grdData, MAX_RECENT_FILES)
+        GroupEdit(ts7, grdData, 10)
         ResumeLayout()
     End Sub
 
-    Private Sub ts8_Click(sender As Object, e As EventArgs) Handles MenuItemEight.Click
+    Private Sub ts8_Click(sender As Object, e As EventArgs) Handles ts8.Click
         SuspendLayout()
-        GroupEdit(MenuItemEight, grdData, MAX_RECENT_FILES)
+        GroupEdit(ts8, grdData, 10)
         ResumeLayout()
     End Sub
 
-    Private Sub ts9_Click(sender As Object, e As EventArgs) Handles MenuItemNine.Click
+    Private Sub ts9_Click(sender As Object, e As EventArgs) Handles ts9.Click
         SuspendLayout()
-        GroupEdit(MenuItemNine, grdData, MAX_RECENT_FILES)
+        GroupEdit(ts9, grdData, 10)
         ResumeLayout()
     End Sub
 
@@ -225,21 +224,21 @@ Partial Public Class F_Kanal
         ResumeLayout()
     End Sub
 
-    Private Sub tsI_Click(sender As Object, e As EventArgs) Handles RomanOneMenuItem.Click
+    Private Sub tsI_Click(sender As Object, e As EventArgs) Handles tsI.Click
         SuspendLayout()
-        GroupEdit(RomanOneMenuItem, grdData, 12)
+        GroupEdit(tsI, grdData, 12)
         ResumeLayout()
     End Sub
 
-    Private Sub tsII_Click(sender As Object, e As EventArgs) Handles RomanTwoMenuItem.Click
+    Private Sub tsII_Click(sender As Object, e As EventArgs) Handles tsII.Click
         SuspendLayout()
-        GroupEdit(RomanTwoMenuItem, grdData, 12)
+        GroupEdit(tsII, grdData, 12)
         ResumeLayout()
     End Sub
 
-    Private Sub tsIII_Click(sender As Object, e As EventArgs) Handles RomanThreeMenuItem.Click
+    Private Sub tsIII_Click(sender As Object, e As EventArgs) Handles tsIII.Click
         SuspendLayout()
-        GroupEdit(RomanThreeMenuItem, grdData, 12)
+        GroupEdit(tsIII, grdData, 12)
         ResumeLayout()
     End Sub
 
@@ -527,27 +526,27 @@ Partial Public Class F_Kanal
             SuspendLayout()
             ' Copies go into the current row and the rows below it, one row per checked entry in
             ' list order. Without a current cell the exception is caught and shown.
-            Dim ir As Integer = grdData.CurrentCell.RowIndex
+            Dim targetRow As Integer = grdData.CurrentCell.RowIndex
 
             For i As Integer = 0 To chkDubl.CheckedItems.Count - 1
                 Dim piece As String() = Split(chkDubl.CheckedItems(i), " позиция, ")
-                Dim v As Integer = CInt(piece(0))
-                v -= 1
+                Dim sourceRow As Integer = CInt(piece(0))
+                sourceRow -= 1
                 '-1 т.к. сравнивает по индексу, а не по номеру
                 For j As Integer = 1 To grdData.ColumnCount - 1
-                    grdData.CurrentCell = grdData.Rows(ir).Cells(j)
+                    grdData.CurrentCell = grdData.Rows(targetRow).Cells(j)
                     grdData.BeginEdit(True)
 
                     ' Empty source cells leave the target value unchanged instead of clearing it.
-                    If Len(grdData.Rows(v).Cells(j).Value) > 0 Then
-                        grdData.Rows(ir).Cells(j).Value = grdData.Rows(v).Cells(j).Value
+                    If Len(grdData.Rows(sourceRow).Cells(j).Value) > 0 Then
+                        grdData.Rows(targetRow).Cells(j).Value = grdData.Rows(sourceRow).Cells(j).Value
                     End If
                     grdData.EndEdit()
 
                 Next
-                ir += 1
+                targetRow += 1
                 'проверка, чтобы не выйти за пределы датагрида
-                If ir + 2 > grdData.RowCount Then
+                If targetRow + 2 > grdData.RowCount Then
                     MsgBox("Кончились пустые строки, процедура прервана", vbInformation)
                     Exit For
                 End If
@@ -581,43 +580,43 @@ Partial Public Class F_Kanal
     End Sub
 
     ''' <summary>
-    ''' Reapplies the latest undone cell edit taken from stac2, and does nothing on an empty stack.
+    ''' Reapplies the latest undone cell edit taken from redoStack, and does nothing on an empty stack.
     ''' The grid named in the entry is searched for among all nested controls. The value written
     ''' back is the text after the third "^", so the cell receives a String whatever it held before.
     ''' </summary>
     Public Sub Redo_Spec()
-        If stac2.Count > 0 Then
-            Dim last As String = stac2.Pop
-            Dim dgPersons As DataGridView = CType(Me.Controls.Find(last.Split("^").First, True).FirstOrDefault(), DataGridView)
-            Dim scis As IEnumerable(Of String) = last.Split("^").Skip(1).Take(2)
-            Dim co As Integer = scis.FirstOrDefault()
-            Dim ro As Integer = scis.LastOrDefault
+        If redoStack.Count > 0 Then
+            Dim entry As String = redoStack.Pop
+            Dim grid As DataGridView = Me.Controls.Find(entry.Split("^").First, True).FirstOrDefault()
+            Dim ind As IEnumerable(Of String) = entry.Split("^").Skip(1).Take(2)
+            Dim row As Integer = ind.FirstOrDefault()
+            Dim col As Integer = ind.LastOrDefault
             ' DataGridView.Item takes the column first, so in an entry "grid^a^b^value" the field
             ' a is the row index and b the column index. For example, "grdData^3^15^abc" puts
-            ' "abc" into row 3, column 15. The current value is pushed onto stac1 in the same
+            ' "abc" into row 3, column 15. The current value is pushed onto undoStack in the same
             ' format before it is overwritten, so Undo_Spec can reverse this step.
-            stac1.Push(dgPersons.Name & "^" & co & "^" & ro & "^" & dgPersons.Item(ro, co).Value)
+            undoStack.Push(grid.Name & "^" & row & "^" & col & "^" & grid.Item(col, row).Value)
             ' The value is all that follows the third "^", carets of its own included.
-            dgPersons.Item(ro, co).Value = last.Split({"^"c}, 4).Last
+            grid.Item(col, row).Value = entry.Split({"^"c}, 4).Last
 
         End If
 
     End Sub
 
     ''' <summary>
-    ''' Restores the latest recorded cell edit from stac1, and does nothing on an empty stack.
+    ''' Restores the latest recorded cell edit from undoStack, and does nothing on an empty stack.
     ''' </summary>
     Public Sub Undo_Spec()
-        If stac1.Count > 0 Then
-            Dim last As String = stac1.Pop
-            Dim dgPersons As DataGridView = CType(Me.Controls.Find(last.Split("^").First, True).FirstOrDefault(), DataGridView)
-            Dim scis As IEnumerable(Of String) = last.Split("^").Skip(1).Take(2)
-            Dim co As Integer = scis.FirstOrDefault()
-            Dim ro As Integer = scis.LastOrDefault
-            ' This mirrors Redo_Spec. The current value goes onto stac2 before the older value
-            ' from stac1 is written back, so each undo can be redone.
-            stac2.Push(dgPersons.Name & "^" & co & "^" & ro & "^" & dgPersons.Item(ro, co).Value)
-            dgPersons.Item(ro, co).Value = last.Split({"^"c}, 4).Last
+        If undoStack.Count > 0 Then
+            Dim entry As String = undoStack.Pop
+            Dim grid As DataGridView = Me.Controls.Find(entry.Split("^").First, True).FirstOrDefault()
+            Dim ind As IEnumerable(Of String) = entry.Split("^").Skip(1).Take(2)
+            Dim row As Integer = ind.FirstOrDefault()
+            Dim col As Integer = ind.LastOrDefault
+            ' This mirrors Redo_Spec. The current value goes onto redoStack before the older value
+            ' from undoStack is written back, so each undo can be redone.
+            redoStack.Push(grid.Name & "^" & row & "^" & col & "^" & grid.Item(col, row).Value)
+            grid.Item(col, row).Value = entry.Split({"^"c}, 4).Last
 
         End If
     End Sub

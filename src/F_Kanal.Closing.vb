@@ -13,9 +13,9 @@ Partial Public Class F_Kanal
                     If i = 0 Then
                         ' The first row gets no leading line break, so the file has no trailing
                         ' newline.
-                        s = CStr(grdGData.Rows(i).Cells(0).Value & ";" & grdGData.Rows(i).Cells(1).Value & ";" & grdGData.Rows(i).Cells(2).Value)
+                        s = grdGData.Rows(i).Cells(0).Value & ";" & grdGData.Rows(i).Cells(1).Value & ";" & grdGData.Rows(i).Cells(2).Value
                     Else
-                        s = CStr(s & vbCrLf & grdGData.Rows(i).Cells(0).Value & ";" & grdGData.Rows(i).Cells(1).Value & ";" & grdGData.Rows(i).Cells(2).Value)
+                        s = s & vbCrLf & grdGData.Rows(i).Cells(0).Value & ";" & grdGData.Rows(i).Cells(1).Value & ";" & grdGData.Rows(i).Cells(2).Value
                     End If
                 Next
                 ' Overwrites the whole file, so rows removed from the grid disappear from it.

@@ -12,9 +12,9 @@ Partial Public Class F_Kanal
         ' rest of the row is still recalculated.
         On Error Resume Next
         Dim r As Integer
-        Dim gly As Integer
-        _gilzaIndex = grdData.CurrentCell.ColumnIndex
-        If _gilzaIndex = 1 Or _gilzaIndex = 3 Or _gilzaIndex = 4 Or _gilzaIndex = 5 Or _gilzaIndex = 6 Or _gilzaIndex = 7 Or _gilzaIndex = 9 Then
+        Dim joints As Integer
+        Dim col As Integer = grdData.CurrentCell.ColumnIndex
+        If col = 1 Or col = 3 Or col = 4 Or col = 5 Or col = 6 Or col = 7 Or col = 9 Then
             If IsNumeric(grdData.CurrentCell.Value) = True Then
             Else
                 ' Val reads only the leading number and gives 0 when there is none. For example
@@ -23,7 +23,7 @@ Partial Public Class F_Kanal
                 grdData.CurrentCell.Value = Val(grdData.CurrentCell.Value)
             End If
         End If
-        If _gilzaIndex = 0 Then
+        If col = 0 Then
             grdVyborka.Rows(e.RowIndex).Cells(0).Value = grdData.CurrentCell.Value
             grdBetonStal.Rows(e.RowIndex).HeaderCell.Value = grdData.CurrentCell.Value
             grdItog.Rows(e.RowIndex).HeaderCell.Value = grdData.CurrentCell.Value
@@ -31,18 +31,18 @@ Partial Public Class F_Kanal
         End If
 
         'Тип гильзы
-        If _gilzaIndex = 2 Then
+        If col = 2 Then
             GilzaGrid.Rows(e.RowIndex).Cells(0).Value = grdData.CurrentCell.Value
         End If
 
         'Заполнение таблицы сборки гильзы
-        If _gilzaIndex = 1 Or _gilzaIndex = 3 Or _gilzaIndex = 4 Or _gilzaIndex = 5 Or _gilzaIndex = 6 Or _gilzaIndex = 8 Then
+        If col = 1 Or col = 3 Or col = 4 Or col = 5 Or col = 6 Or col = 8 Then
 
             If IsNumeric(grdData.Rows(e.RowIndex).Cells(6).Value) = True Then
             Else
                 grdData.Rows(e.RowIndex).Cells(6).Value = 0
             End If
-            If _gilzaIndex = 2 Or _gilzaIndex = 6 Or _gilzaIndex = 8 Then
+            If col = 2 Or col = 6 Or col = 8 Then
             Else
                 If grdData.CurrentCell.Value > grdData.Rows(e.RowIndex).Cells(6).Value Then
                     grdData.Rows(e.RowIndex).Cells(6).Value = grdData.CurrentCell.Value
@@ -71,7 +71,7 @@ Partial Public Class F_Kanal
             ' The sizes in columns 3, 4 and 5 go to GilzaGrid columns 1, 2 and 3. If this row has
             ' no sleeve type yet, it takes the type of the row above. The first row has no
             ' predecessor, which is why the row index is checked first.
-            If _gilzaIndex = 3 Or _gilzaIndex = 4 Or _gilzaIndex = 5 Then
+            If col = 3 Or col = 4 Or col = 5 Then
                 If grdData.CurrentCell.RowIndex > 0 Then
                     If GilzaGrid.Rows(e.RowIndex - 1).Cells(0).Value <> "" Then
                         If GilzaGrid.Rows(e.RowIndex).Cells(0).Value = "" Then
@@ -79,17 +79,17 @@ Partial Public Class F_Kanal
                         End If
                     End If
                 End If
-                GilzaGrid.Rows(e.RowIndex).Cells(_gilzaIndex - 2).Value = grdData.Rows(e.RowIndex).Cells(_gilzaIndex).Value
+                GilzaGrid.Rows(e.RowIndex).Cells(col - 2).Value = grdData.Rows(e.RowIndex).Cells(col).Value
             End If
         End If
 
-        If _gilzaIndex = 7 Then
+        If col = 7 Then
             grdVyborka.Rows(e.RowIndex).Cells(3).Value = grdData.CurrentCell.Value
         End If
-        If _gilzaIndex = 11 Then
+        If col = 11 Then
             grdVyborka.Rows(e.RowIndex).Cells(2).Value = grdData.CurrentCell.Value
         End If
-        If _gilzaIndex = 12 Then
+        If col = 12 Then
             ' Only the first three characters are compared. "I -" needs the dash so that it is not
             ' confused with the II and III entries. Any other text leaves grdVyborka column 1
             ' unchanged.
@@ -102,12 +102,12 @@ Partial Public Class F_Kanal
                     grdVyborka.Rows(e.RowIndex).Cells(1).Value = "III"
             End Select
         End If
-        ' Cell 22 is multiplied by _pipeDiameter in every stack sum below, so an empty or
+        ' Cell 22 is multiplied by _pd6Height in every stack sum below, so an empty or
         ' non-numeric value is set to 0 before use.
         If IsNumeric(grdData.Rows(e.RowIndex).Cells(22).Value) = False Then
             grdData.Rows(e.RowIndex).Cells(22).Value = 0
         End If
-        If _gilzaIndex = 13 Then
+        If col = 13 Then
             ' The load class sets three cells together: the letter code in grdVyborka column 34,
             ' cell 22 (1 only for НК-80) and cell 28 (100 or 120). Text other than these three
             ' exact strings leaves all of them unchanged.
@@ -127,7 +127,7 @@ Partial Public Class F_Kanal
             End Select
         End If
 
-        If _gilzaIndex = 14 Then
+        If col = 14 Then
             ' Only the first letter of column 14 sets cell 17: З gives 50, Д gives 0 and Н gives
             ' 200. Any other letter keeps the previous cell 17.
             Select Case Mid(grdData.CurrentCell.Value, 1, 1)
@@ -150,11 +150,11 @@ Partial Public Class F_Kanal
 
         End If
 
-        If _gilzaIndex = 15 Then
+        If col = 15 Then
             grdVyborka.Rows(e.RowIndex).Cells(6).Value = grdData.CurrentCell.Value
         End If
 
-        If _gilzaIndex = 16 Then
+        If col = 16 Then
             grdVyborka.Rows(e.RowIndex).Cells(4).Value = grdData.CurrentCell.Value
             ' Cell 27 follows the value in column 16: 1000 and 1500 give 150, 2000 gives 160 and
             ' 2500 gives 180. Other values keep the previous cell 27.
@@ -185,18 +185,18 @@ Partial Public Class F_Kanal
         If grdData.Rows(e.RowIndex).Cells(20).Value <> True Then
             grdData.Rows(e.RowIndex).Cells(21).Value = 1
             ' Automatic ring fill, used while cell 20 is unchecked. Cell 21 is first reset to one
-            ' 80 ring. The other fixed parts are then added: cell 27, cell 28, and cell 22 pipes
-            ' of _pipeDiameter each. After that the remaining height of cell 19 is filled greedily
+            ' 80 ring. The other fixed parts are then added: cell 27, cell 28, and cell 22 ПД6 slabs
+            ' of _pd6Height each. After that the remaining height of cell 19 is filled greedily
             ' with 900 pieces, then 300 pieces, then extra 80 rings. Example: cell 19 = 1450, cell
             ' 27 = 150, cell 22 = 0, cell 28 = 100 gives r = 330. That yields one 900 piece, no
             ' 300 piece and two more 80 rings, so cell 21 = 3.
-            r = grdData.Rows(e.RowIndex).Cells(27).Value + (grdData.Rows(e.RowIndex).Cells(21).Value * 80) + (grdData.Rows(e.RowIndex).Cells(22).Value * _pipeDiameter) + grdData.Rows(e.RowIndex).Cells(28).Value
+            r = grdData.Rows(e.RowIndex).Cells(27).Value + (grdData.Rows(e.RowIndex).Cells(21).Value * 80) + (grdData.Rows(e.RowIndex).Cells(22).Value * _pd6Height) + grdData.Rows(e.RowIndex).Cells(28).Value
             grdData.Rows(e.RowIndex).Cells(24).Value = (grdData.Rows(e.RowIndex).Cells(19).Value - r) \ 900
             r = r + (grdData.Rows(e.RowIndex).Cells(24).Value * 900)
             grdData.Rows(e.RowIndex).Cells(23).Value = (grdData.Rows(e.RowIndex).Cells(19).Value - r) \ 300
             r = r + (grdData.Rows(e.RowIndex).Cells(23).Value * 300)
             grdData.Rows(e.RowIndex).Cells(21).Value = grdData.Rows(e.RowIndex).Cells(21).Value + ((grdData.Rows(e.RowIndex).Cells(19).Value - r) \ 80)
-            r = grdData.Rows(e.RowIndex).Cells(27).Value + (grdData.Rows(e.RowIndex).Cells(21).Value * 80) + (grdData.Rows(e.RowIndex).Cells(22).Value * _pipeDiameter) + (grdData.Rows(e.RowIndex).Cells(23).Value * 300) + (grdData.Rows(e.RowIndex).Cells(24).Value * 900) + grdData.Rows(e.RowIndex).Cells(28).Value
+            r = grdData.Rows(e.RowIndex).Cells(27).Value + (grdData.Rows(e.RowIndex).Cells(21).Value * 80) + (grdData.Rows(e.RowIndex).Cells(22).Value * _pd6Height) + (grdData.Rows(e.RowIndex).Cells(23).Value * 300) + (grdData.Rows(e.RowIndex).Cells(24).Value * 900) + grdData.Rows(e.RowIndex).Cells(28).Value
             ' The header shows what is left after the stack, as text from Str, which puts a
             ' leading space before a non-negative number. For the example above, 1450 - 1390 gives
             ' " 60". Because \ truncates toward zero, a shortfall of less than 900 yields zero
@@ -206,7 +206,7 @@ Partial Public Class F_Kanal
             ' In manual mode (cell 20 checked) the piece counts are kept as entered. The header
             ' shows the difference between the available height and the stack, with cell 9 added
             ' only when cell 8 is checked.
-            grdVyborka.Rows(e.RowIndex).Cells(7).Value = (grdData.Rows(e.RowIndex).Cells(21).Value * 80) + (grdData.Rows(e.RowIndex).Cells(22).Value * _pipeDiameter) + (grdData.Rows(e.RowIndex).Cells(23).Value * 300) + (grdData.Rows(e.RowIndex).Cells(24).Value * 900) + grdData.Rows(e.RowIndex).Cells(27).Value + grdData.Rows(e.RowIndex).Cells(28).Value
+            grdVyborka.Rows(e.RowIndex).Cells(7).Value = (grdData.Rows(e.RowIndex).Cells(21).Value * 80) + (grdData.Rows(e.RowIndex).Cells(22).Value * _pd6Height) + (grdData.Rows(e.RowIndex).Cells(23).Value * 300) + (grdData.Rows(e.RowIndex).Cells(24).Value * 900) + grdData.Rows(e.RowIndex).Cells(27).Value + grdData.Rows(e.RowIndex).Cells(28).Value
             If grdData.Rows(e.RowIndex).Cells(8).Value = True Then
                 grdData.Rows(e.RowIndex).HeaderCell.Value = Str(grdData.Rows(e.RowIndex).Cells(7).Value + grdData.Rows(e.RowIndex).Cells(17).Value + grdData.Rows(e.RowIndex).Cells(9).Value - grdData.Rows(e.RowIndex).Cells(18).Value - grdData.Rows(e.RowIndex).Cells(15).Value - grdVyborka.Rows(e.RowIndex).Cells(7).Value)
             Else
@@ -214,8 +214,8 @@ Partial Public Class F_Kanal
             End If
         End If
         ' Column 7 of grdVyborka always ends up as the full stack height, whichever branch ran: 80
-        ' rings, pipes, 300 and 900 pieces, plus cells 27 and 28.
-        grdVyborka.Rows(e.RowIndex).Cells(7).Value = (grdData.Rows(e.RowIndex).Cells(21).Value * 80) + (grdData.Rows(e.RowIndex).Cells(22).Value * _pipeDiameter) + (grdData.Rows(e.RowIndex).Cells(23).Value * 300) + (grdData.Rows(e.RowIndex).Cells(24).Value * 900) + grdData.Rows(e.RowIndex).Cells(27).Value + grdData.Rows(e.RowIndex).Cells(28).Value
+        ' rings, ПД6 slabs, 300 and 900 pieces, plus cells 27 and 28.
+        grdVyborka.Rows(e.RowIndex).Cells(7).Value = (grdData.Rows(e.RowIndex).Cells(21).Value * 80) + (grdData.Rows(e.RowIndex).Cells(22).Value * _pd6Height) + (grdData.Rows(e.RowIndex).Cells(23).Value * 300) + (grdData.Rows(e.RowIndex).Cells(24).Value * 900) + grdData.Rows(e.RowIndex).Cells(27).Value + grdData.Rows(e.RowIndex).Cells(28).Value
 
         grdVyborka.Rows(e.RowIndex).Cells(8).Value = grdVyborka.Rows(e.RowIndex).Cells(5).Value + grdVyborka.Rows(e.RowIndex).Cells(6).Value + grdVyborka.Rows(e.RowIndex).Cells(7).Value
         ' The header text is compared as a number. Any zero or negative remainder is stored in
@@ -226,11 +226,11 @@ Partial Public Class F_Kanal
             grdData.Rows(e.RowIndex).Cells(26).Value = grdData.Rows(e.RowIndex).HeaderCell.Value
         End If
         ' Cell 29 is the same stack as grdVyborka column 7 but without cell 27.
-        grdData.Rows(e.RowIndex).Cells(29).Value = (grdData.Rows(e.RowIndex).Cells(21).Value * 80) + (grdData.Rows(e.RowIndex).Cells(22).Value * _pipeDiameter) + (grdData.Rows(e.RowIndex).Cells(23).Value * 300) + (grdData.Rows(e.RowIndex).Cells(24).Value * 900) + grdData.Rows(e.RowIndex).Cells(28).Value
-        ' gly is the total count of 80, 300 and 900 pieces minus one. The reinforcement tables
+        grdData.Rows(e.RowIndex).Cells(29).Value = (grdData.Rows(e.RowIndex).Cells(21).Value * 80) + (grdData.Rows(e.RowIndex).Cells(22).Value * _pd6Height) + (grdData.Rows(e.RowIndex).Cells(23).Value * 300) + (grdData.Rows(e.RowIndex).Cells(24).Value * 900) + grdData.Rows(e.RowIndex).Cells(28).Value
+        ' joints is the total count of 80, 300 and 900 pieces minus one. The reinforcement tables
         ' below multiply it by 4 for colMS1 and by 7.76 for colMSGorl. Example: 3 rings plus one
-        ' 900 piece gives gly = 3, so colMS1 = 12 and colMSGorl = 23.28.
-        gly = grdData.Rows(e.RowIndex).Cells(21).Value + grdData.Rows(e.RowIndex).Cells(23).Value + grdData.Rows(e.RowIndex).Cells(24).Value - 1
+        ' 900 piece gives joints = 3, so colMS1 = 12 and colMSGorl = 23.28.
+        joints = grdData.Rows(e.RowIndex).Cells(21).Value + grdData.Rows(e.RowIndex).Cells(23).Value + grdData.Rows(e.RowIndex).Cells(24).Value - 1
         grdVyborka.Rows(e.RowIndex).Cells(29).Value = grdData.Rows(e.RowIndex).Cells(21).Value
         grdVyborka.Rows(e.RowIndex).Cells(30).Value = grdData.Rows(e.RowIndex).Cells(22).Value
         grdVyborka.Rows(e.RowIndex).Cells(31).Value = grdData.Rows(e.RowIndex).Cells(23).Value
@@ -251,8 +251,8 @@ Partial Public Class F_Kanal
         ' 600-900, 1200-1800 and 2100-2700 (for example 1000 or 2000), and a rating other than the
         ' three listed.
         ' The tray box, sump depth, load class, hatch place and the heights they set change the ring
-        ' counts in gly too.
-        If _gilzaIndex = 1 Or _gilzaIndex = 2 Or _gilzaIndex = 3 Or _gilzaIndex = 4 Or _gilzaIndex = 5 Or _gilzaIndex = 6 Or _gilzaIndex = 7 Or _gilzaIndex = 10 Or _gilzaIndex = 15 Or _gilzaIndex = 16 Or _gilzaIndex = 20 Or _gilzaIndex = 21 Or _gilzaIndex = 23 Or _gilzaIndex = 24 Or _gilzaIndex = 8 Or _gilzaIndex = 9 Or _gilzaIndex = 13 Or _gilzaIndex = 14 Or _gilzaIndex = 17 Or _gilzaIndex = 18 Or _gilzaIndex = 22 Or _gilzaIndex = 27 Or _gilzaIndex = 28 Then
+        ' counts in joints too.
+        If col = 1 Or col = 2 Or col = 3 Or col = 4 Or col = 5 Or col = 6 Or col = 7 Or col = 10 Or col = 15 Or col = 16 Or col = 20 Or col = 21 Or col = 23 Or col = 24 Or col = 8 Or col = 9 Or col = 13 Or col = 14 Or col = 17 Or col = 18 Or col = 22 Or col = 27 Or col = 28 Then
             grdVyborka.Rows(e.RowIndex).Cells(36).Value = 0
             grdItog(colMS1.Index, e.RowIndex).Value = 0
             grdItog(colMS2.Index, e.RowIndex).Value = 0
@@ -269,7 +269,7 @@ Partial Public Class F_Kanal
             ' first column to 8, 12 or 16, and colMS5 is always 4. The cell 15 range sets the
             ' second column: nothing for 600-900, 4, 6 or 8 for 1200-1800, and 8, 12 or 16 for
             ' 2100-2700. Column 36 always equals colMSSumm plus colMSGorl. Example: 1000, 600-900,
-            ' 7 баллов with gly = 3 gives 19.04 + 23.28 = 42.32.
+            ' 7 баллов with joints = 3 gives 19.04 + 23.28 = 42.32.
             Select Case grdData.Rows(e.RowIndex).Cells(16).Value
                 Case 1000
                     Select Case grdData.Rows(e.RowIndex).Cells(15).Value
@@ -278,22 +278,22 @@ Partial Public Class F_Kanal
                                 Case "7 баллов"
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS6.Index, e.RowIndex).Value = 8
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 19.04
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "8 баллов"
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS6.Index, e.RowIndex).Value = 12
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 25.44
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "9 баллов"
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS6.Index, e.RowIndex).Value = 16
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 31.84
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                             End Select
@@ -304,24 +304,24 @@ Partial Public Class F_Kanal
                                     grdItog(colMS2.Index, e.RowIndex).Value = 4
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS6.Index, e.RowIndex).Value = 8
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 26.96
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "8 баллов"
                                     grdItog(colMS2.Index, e.RowIndex).Value = 6
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS6.Index, e.RowIndex).Value = 12
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 37.32
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "9 баллов"
                                     grdItog(colMS2.Index, e.RowIndex).Value = 8
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS6.Index, e.RowIndex).Value = 16
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 47.68
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                             End Select
@@ -332,24 +332,24 @@ Partial Public Class F_Kanal
                                     grdItog(colMS2.Index, e.RowIndex).Value = 8
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS6.Index, e.RowIndex).Value = 8
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 34.88
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "8 баллов"
                                     grdItog(colMS2.Index, e.RowIndex).Value = 12
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS6.Index, e.RowIndex).Value = 12
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 49.2
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "9 баллов"
                                     grdItog(colMS2.Index, e.RowIndex).Value = 16
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS6.Index, e.RowIndex).Value = 16
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 63.52
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                             End Select
@@ -361,22 +361,22 @@ Partial Public Class F_Kanal
                                 Case "7 баллов"
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS7.Index, e.RowIndex).Value = 8
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 19.28
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "8 баллов"
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS7.Index, e.RowIndex).Value = 12
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 25.8
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "9 баллов"
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS7.Index, e.RowIndex).Value = 16
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 32.32
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                             End Select
@@ -387,24 +387,24 @@ Partial Public Class F_Kanal
                                     grdItog(colMS3.Index, e.RowIndex).Value = 4
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS7.Index, e.RowIndex).Value = 8
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 27.32
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "8 баллов"
                                     grdItog(colMS3.Index, e.RowIndex).Value = 6
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS7.Index, e.RowIndex).Value = 12
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 37.86
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "9 баллов"
                                     grdItog(colMS3.Index, e.RowIndex).Value = 8
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS7.Index, e.RowIndex).Value = 16
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 48.4
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                             End Select
@@ -415,24 +415,24 @@ Partial Public Class F_Kanal
                                     grdItog(colMS3.Index, e.RowIndex).Value = 8
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS7.Index, e.RowIndex).Value = 8
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 35.36
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "8 баллов"
                                     grdItog(colMS3.Index, e.RowIndex).Value = 12
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS7.Index, e.RowIndex).Value = 12
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 49.92
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "9 баллов"
                                     grdItog(colMS3.Index, e.RowIndex).Value = 16
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS7.Index, e.RowIndex).Value = 16
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 64.48
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                             End Select
@@ -444,22 +444,22 @@ Partial Public Class F_Kanal
                                 Case "7 баллов"
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS8.Index, e.RowIndex).Value = 8
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 19.6
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "8 баллов"
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS8.Index, e.RowIndex).Value = 12
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 26.28
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "9 баллов"
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS8.Index, e.RowIndex).Value = 16
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 32.96
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                             End Select
@@ -470,24 +470,24 @@ Partial Public Class F_Kanal
                                     grdItog(colMS4.Index, e.RowIndex).Value = 4
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS8.Index, e.RowIndex).Value = 8
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 27.8
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "8 баллов"
                                     grdItog(colMS4.Index, e.RowIndex).Value = 6
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS8.Index, e.RowIndex).Value = 12
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 38.58
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "9 баллов"
                                     grdItog(colMS4.Index, e.RowIndex).Value = 8
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS8.Index, e.RowIndex).Value = 16
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 49.36
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                             End Select
@@ -498,24 +498,24 @@ Partial Public Class F_Kanal
                                     grdItog(colMS4.Index, e.RowIndex).Value = 8
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS8.Index, e.RowIndex).Value = 8
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 36
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "8 баллов"
                                     grdItog(colMS4.Index, e.RowIndex).Value = 12
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS8.Index, e.RowIndex).Value = 12
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 50.88
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                                 Case "9 баллов"
                                     grdItog(colMS4.Index, e.RowIndex).Value = 16
                                     grdItog(colMS5.Index, e.RowIndex).Value = 4
                                     grdItog(colMS8.Index, e.RowIndex).Value = 16
-                                    grdItog(colMS1.Index, e.RowIndex).Value = gly * 4
-                                    grdItog(colMSGorl.Index, e.RowIndex).Value = gly * 7.76
+                                    grdItog(colMS1.Index, e.RowIndex).Value = joints * 4
+                                    grdItog(colMSGorl.Index, e.RowIndex).Value = joints * 7.76
                                     grdItog(colMSSumm.Index, e.RowIndex).Value = 65.76
                                     grdVyborka.Rows(e.RowIndex).Cells(36).Value = grdItog.Rows(e.RowIndex).Cells(colMSSumm.Index).Value + grdItog.Rows(e.RowIndex).Cells(colMSGorl.Index).Value
                             End Select
@@ -524,7 +524,7 @@ Partial Public Class F_Kanal
                 Case 2500
             End Select
         End If
-        If _gilzaIndex = 1 Or _gilzaIndex = 2 Or _gilzaIndex = 3 Or _gilzaIndex = 4 Or _gilzaIndex = 5 Or _gilzaIndex = 6 Then
+        If col = 1 Or col = 2 Or col = 3 Or col = 4 Or col = 5 Or col = 6 Then
             grdData.Rows(e.RowIndex).Cells(6).Style.BackColor = Color.White
             grdData.Rows(e.RowIndex).Cells(6).ToolTipText = ""
             diametr = 0
@@ -545,7 +545,7 @@ Partial Public Class F_Kanal
         ' cell 9 must be empty.
         grdData.Rows(e.RowIndex).Cells(9).Style.BackColor = Color.White
         grdData.Rows(e.RowIndex).Cells(9).ToolTipText = ""
-        If _gilzaIndex = 8 Or _gilzaIndex = 9 Then
+        If col = 8 Or col = 9 Then
             If grdData.Rows(e.RowIndex).Cells(8).Value = True Then
                 If IsNumeric(grdData.Rows(e.RowIndex).Cells(9).Value) = False Then
                     grdData.Rows(e.RowIndex).Cells(9).Style.BackColor = ErrColor
@@ -597,7 +597,7 @@ Partial Public Class F_Kanal
                 End If
             End If
         End If
-        CommitCellEdit(sender.CurrentCell)
+        CommitCellValue(sender.CurrentCell)
     End Sub
 
 End Class

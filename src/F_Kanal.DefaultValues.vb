@@ -22,9 +22,7 @@ Partial Public Class F_Kanal
             e.Row.Cells(9).ToolTipText = grdData.Rows(grdData.RowCount - 2).Cells(9).ToolTipText
             e.Row.Cells(9).Style.BackColor = grdData.Rows(grdData.RowCount - 2).Cells(9).Style.BackColor
 
-            ' The constant's value, 10, is used here as a column index, so changing it changes
-            ' which column is copied.
-            e.Row.Cells(MAX_RECENT_FILES).Value = grdData.Rows(grdData.RowCount - 2).Cells(MAX_RECENT_FILES).Value
+            e.Row.Cells(10).Value = grdData.Rows(grdData.RowCount - 2).Cells(10).Value
             e.Row.Cells(11).Value = grdData.Rows(grdData.RowCount - 2).Cells(11).Value
 
             e.Row.Cells(12).Value = grdData.Rows(grdData.RowCount - 2).Cells(12).Value

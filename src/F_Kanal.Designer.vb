@@ -107,24 +107,24 @@ Partial Class F_Kanal
         Me.СальникToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ОчиститьToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.СейсмичностьToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemOne = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemTwo = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemThree = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemFour = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemFive = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemSix = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemSeven = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemEight = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuItemNine = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts3 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts4 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts5 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts6 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts7 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts8 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts9 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ТипКолодцаToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.КСЛToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.КСПToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.КСУ1ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.КСУ2ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.МаркаКолодцаToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RomanOneMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RomanTwoMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RomanThreeMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsI = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsII = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsIII = New System.Windows.Forms.ToolStripMenuItem()
         Me.ВременнаяНагрузкаToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.КПаToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Н30ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -662,54 +662,54 @@ Partial Class F_Kanal
         '
         'СейсмичностьToolStripMenuItem
         '
-        Me.СейсмичностьToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItemOne, Me.MenuItemTwo, Me.MenuItemThree, Me.MenuItemFour, Me.MenuItemFive, Me.MenuItemSix, Me.MenuItemSeven, Me.MenuItemEight, Me.MenuItemNine})
+        Me.СейсмичностьToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ts1, Me.ts2, Me.ts3, Me.ts4, Me.ts5, Me.ts6, Me.ts7, Me.ts8, Me.ts9})
         Me.СейсмичностьToolStripMenuItem.Name = "СейсмичностьToolStripMenuItem"
         Me.СейсмичностьToolStripMenuItem.Text = "Сейсмичность"
         '
-        'MenuItemOne
+        'ts1
         '
-        Me.MenuItemOne.Name = "MenuItemOne"
-        Me.MenuItemOne.Text = "1 балл"
+        Me.ts1.Name = "ts1"
+        Me.ts1.Text = "1 балл"
         '
-        'MenuItemTwo
+        'ts2
         '
-        Me.MenuItemTwo.Name = "MenuItemTwo"
-        Me.MenuItemTwo.Text = "2 балла"
+        Me.ts2.Name = "ts2"
+        Me.ts2.Text = "2 балла"
         '
-        'MenuItemThree
+        'ts3
         '
-        Me.MenuItemThree.Name = "MenuItemThree"
-        Me.MenuItemThree.Text = "3 балла"
+        Me.ts3.Name = "ts3"
+        Me.ts3.Text = "3 балла"
         '
-        'MenuItemFour
+        'ts4
         '
-        Me.MenuItemFour.Name = "MenuItemFour"
-        Me.MenuItemFour.Text = "4 балла"
+        Me.ts4.Name = "ts4"
+        Me.ts4.Text = "4 балла"
         '
-        'MenuItemFive
+        'ts5
         '
-        Me.MenuItemFive.Name = "MenuItemFive"
-        Me.MenuItemFive.Text = "5 баллов"
+        Me.ts5.Name = "ts5"
+        Me.ts5.Text = "5 баллов"
         '
-        'MenuItemSix
+        'ts6
         '
-        Me.MenuItemSix.Name = "MenuItemSix"
-        Me.MenuItemSix.Text = "6 баллов"
+        Me.ts6.Name = "ts6"
+        Me.ts6.Text = "6 баллов"
         '
-        'MenuItemSeven
+        'ts7
         '
-        Me.MenuItemSeven.Name = "MenuItemSeven"
-        Me.MenuItemSeven.Text = "7 баллов"
+        Me.ts7.Name = "ts7"
+        Me.ts7.Text = "7 баллов"
         '
-        'MenuItemEight
+        'ts8
         '
-        Me.MenuItemEight.Name = "MenuItemEight"
-        Me.MenuItemEight.Text = "8 баллов"
+        Me.ts8.Name = "ts8"
+        Me.ts8.Text = "8 баллов"
         '
-        'MenuItemNine
+        'ts9
         '
-        Me.MenuItemNine.Name = "MenuItemNine"
-        Me.MenuItemNine.Text = "9 баллов"
+        Me.ts9.Name = "ts9"
+        Me.ts9.Text = "9 баллов"
         '
         'ТипКолодцаToolStripMenuItem
         '
@@ -739,24 +739,24 @@ Partial Class F_Kanal
         '
         'МаркаКолодцаToolStripMenuItem
         '
-        Me.МаркаКолодцаToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RomanOneMenuItem, Me.RomanTwoMenuItem, Me.RomanThreeMenuItem})
+        Me.МаркаКолодцаToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsI, Me.tsII, Me.tsIII})
         Me.МаркаКолодцаToolStripMenuItem.Name = "МаркаКолодцаToolStripMenuItem"
         Me.МаркаКолодцаToolStripMenuItem.Text = "Марка колодца"
         '
-        'RomanOneMenuItem
+        'tsI
         '
-        Me.RomanOneMenuItem.Name = "RomanOneMenuItem"
-        Me.RomanOneMenuItem.Text = "I - сухие грунты"
+        Me.tsI.Name = "tsI"
+        Me.tsI.Text = "I - сухие грунты"
         '
-        'RomanTwoMenuItem
+        'tsII
         '
-        Me.RomanTwoMenuItem.Name = "RomanTwoMenuItem"
-        Me.RomanTwoMenuItem.Text = "II - мокрые грунты"
+        Me.tsII.Name = "tsII"
+        Me.tsII.Text = "II - мокрые грунты"
         '
-        'RomanThreeMenuItem
+        'tsIII
         '
-        Me.RomanThreeMenuItem.Name = "RomanThreeMenuItem"
-        Me.RomanThreeMenuItem.Text = "III - мокрые грунты с напором"
+        Me.tsIII.Name = "tsIII"
+        Me.tsIII.Text = "III - мокрые грунты с напором"
         '
         'ВременнаяНагрузкаToolStripMenuItem
         '

@@ -13,26 +13,26 @@ Partial Public Class F_Kanal
         If IO.File.Exists(My.Application.Info.DirectoryPath & "\Export_k.xlsx") = False Then
             My.Computer.FileSystem.WriteAllBytes(My.Application.Info.DirectoryPath & "\Export_k.xlsx", My.Resources.exp, False)
         End If
-        Dim App, Shit
+        Dim App, Book
         Dim Sheet As Excel.Worksheet
         Try
             ' GetObject with no path attaches to a running Excel and throws if none is running,
             ' which falls through to the Catch that starts a new instance.
             App = GetObject(, "Excel.Application")
-            Shit = App.ActiveWorkbook
+            Book = App.ActiveWorkbook
             ' If the active workbook is already showing one of the five export sheets, the export
             ' goes into that workbook instead of opening the template again.
-            If Shit.ActiveSheet.Name <> "Расчётные данные" And Shit.ActiveSheet.Name <> "Выборка" And Shit.ActiveSheet.Name <> "Бетон - Сталь" And Shit.ActiveSheet.Name <> "Итог" And Shit.ActiveSheet.Name <> "Гильзы" Then
-                Shit = App.Workbooks.Open(My.Application.Info.DirectoryPath & "\Export_k.xlsx")
+            If Book.ActiveSheet.Name <> "Расчётные данные" And Book.ActiveSheet.Name <> "Выборка" And Book.ActiveSheet.Name <> "Бетон - Сталь" And Book.ActiveSheet.Name <> "Итог" And Book.ActiveSheet.Name <> "Гильзы" Then
+                Book = App.Workbooks.Open(My.Application.Info.DirectoryPath & "\Export_k.xlsx")
             End If
         Catch ex As Exception
             MsgBox("Можете заранее запустить Excel тогда связь стабильнее" & vbNewLine & ex.Message)
             App = CreateObject("Excel.Application")
-            Shit = App.Workbooks.Open(My.Application.Info.DirectoryPath & "\Export_k.xlsx")
+            Book = App.Workbooks.Open(My.Application.Info.DirectoryPath & "\Export_k.xlsx")
         End Try
         App.Visible = True
-        Shit.Sheets("Расчётные данные").Select()
-        Sheet = Shit.ActiveSheet
+        Book.Sheets("Расчётные данные").Select()
+        Sheet = Book.ActiveSheet
         tsProg.Value = 0
         tsProg.Visible = True
         lblProg.Text = ""
@@ -66,8 +66,8 @@ Partial Public Class F_Kanal
                 Next
                 tsProg.Value = r + 1
             Next
-            Shit.Sheets("Выборка").Select()
-            Sheet = Shit.ActiveSheet
+            Book.Sheets("Выборка").Select()
+            Sheet = Book.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Выборка ж/б элементов)"
             Sheet.Rows("6:" & Sheet.Rows.Count).ClearContents()
@@ -90,8 +90,8 @@ Partial Public Class F_Kanal
                 tsProg.Value = r + 1
             Next
 
-            Shit.Sheets("Бетон - Сталь").Select()
-            Sheet = Shit.ActiveSheet
+            Book.Sheets("Бетон - Сталь").Select()
+            Sheet = Book.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Бетон - Сталь)"
             Sheet.Rows("4:" & Sheet.Rows.Count).ClearContents()
@@ -111,8 +111,8 @@ Partial Public Class F_Kanal
                 tsProg.Value = r + 1
             Next
 
-            Shit.Sheets("Итог").Select()
-            Sheet = Shit.ActiveSheet
+            Book.Sheets("Итог").Select()
+            Sheet = Book.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Итог)"
             Sheet.Rows("3:" & Sheet.Rows.Count).ClearContents()
@@ -138,8 +138,8 @@ Partial Public Class F_Kanal
                 tsProg.Value = r + 1
             Next
 
-            Shit.Sheets("Гильзы").Select()
-            Sheet = Shit.ActiveSheet
+            Book.Sheets("Гильзы").Select()
+            Sheet = Book.ActiveSheet
             tsProg.Value = 0
             lblProg.Text = "Отправка таблицы (Гильзы)"
             Sheet.Rows("2:" & Sheet.Rows.Count).ClearContents()
@@ -156,15 +156,15 @@ Partial Public Class F_Kanal
                 tsProg.Value = r + 1
             Next
 
-            Shit.Sheets("Выборка").Select()
+            Book.Sheets("Выборка").Select()
         Catch ex As Exception
             MsgBox(ex.Message)
             ' On any failure the workbook is closed without saving and Excel quits. This also
             ' happens when the workbook was one the user already had open.
-            Shit.Close(False)
+            Book.Close(False)
             App.Quit()
             App = Nothing
-            Shit = Nothing
+            Book = Nothing
             Sheet = Nothing
 
         End Try

@@ -1,9 +1,9 @@
 Partial Class F_Kanal
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents RomanOneMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RomanTwoMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RomanThreeMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsII As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsIII As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ВременнаяНагрузкаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents КПаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Н30ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -46,15 +46,15 @@ Partial Public Class F_Kanal
     Friend WithEvents ПЭToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents СальникToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents СейсмичностьToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItemOne As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItemTwo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItemThree As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItemFour As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItemFive As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItemSix As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItemSeven As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItemEight As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuItemNine As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts9 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ТипКолодцаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents КСЛToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents КСПToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -72,9 +72,7 @@ Partial Public Class F_Kanal
             If f.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then fName = f.FileName
         End If
         If fName <> "" Then
-            Dim tstr As String = ""
             Try
-                tstr = ""
                 Dim str As String = ""
                 ' The grid's last row is never written.
                 For i As Integer = 0 To grdData.RowCount - 2
@@ -186,9 +184,9 @@ Partial Public Class F_Kanal
                 End If
             Next
             cnt += 1
-            ' Every MAX_RECENT_FILES (10) rows, layout is resumed and the form is repainted so
-            ' progress shows, then layout is suspended again.
-            If cnt = MAX_RECENT_FILES Then
+            ' Every 10 rows, layout is resumed and the form is repainted so progress shows, then
+            ' layout is suspended again.
+            If cnt = 10 Then
                 Me.ResumeLayout()
                 Me.Refresh()
                 cnt = 0

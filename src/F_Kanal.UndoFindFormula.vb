@@ -18,12 +18,12 @@ Partial Public Class F_Kanal
     Friend WithEvents ОчиститьToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     '======================= работа с Undo===================================
-    Sub ShowCellValue(str As DataGridViewCell)
-        ' Stores the value as it was before editing; CommitCellEdit compares against it to decide
+    Sub CaptureCellValue(str As DataGridViewCell)
+        ' Stores the value as it was before editing; CommitCellValue compares against it to decide
         ' whether an undo entry is needed.
         txtUR.Text = str.Value
     End Sub
-    Sub CommitCellEdit(str As DataGridViewCell)
+    Sub CommitCellValue(str As DataGridViewCell)
         On Error Resume Next
         ' A missing or empty cell is written back as an empty string so the comparison below compares
         ' text, not Nothing. It is tested as text: VB compares Nothing equal to 0 and False too.
@@ -32,19 +32,19 @@ Partial Public Class F_Kanal
         ' Each undo entry is the grid name, row index, column index and the pre-edit text, joined
         ' by "^", with the old text last. Nothing is pushed when the text is unchanged, so an edit
         ' that leaves a cell as it was adds no undo step.
-        If txtUR.Text <> str.Value Then stac1.Push(str.DataGridView.Name & "^" & str.RowIndex & "^" & str.ColumnIndex & "^" & txtUR.Text)
+        If txtUR.Text <> str.Value Then undoStack.Push(str.DataGridView.Name & "^" & str.RowIndex & "^" & str.ColumnIndex & "^" & txtUR.Text)
         ' Cleared so the next edit starts with no leftover old value.
         txtUR.Text = Nothing
     End Sub
     Private Sub grdData_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles grdData.CellBeginEdit
         ' The sender is the grid whose edit is starting. The cell's value is captured before it
         ' changes.
-        ShowCellValue(sender.Item(e.ColumnIndex, e.RowIndex))
+        CaptureCellValue(sender.Item(e.ColumnIndex, e.RowIndex))
     End Sub
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles tsUndo.Click
+    Private Sub tsUndo_Click(sender As Object, e As EventArgs) Handles tsUndo.Click
         Undo_Spec()
     End Sub
-    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles tsRedo.Click
+    Private Sub tsRedo_Click(sender As Object, e As EventArgs) Handles tsRedo.Click
         Redo_Spec()
     End Sub
     '======================= работа с Undo===================================
@@ -69,7 +69,7 @@ Partial Public Class F_Kanal
         ' follow the grid's column order.
         If cmbColName.SelectedIndex = -1 Then Exit Sub
         Dim stol As New List(Of String)
-        ' The last grid row is left out here, and the total at 137 excludes it in the same way.
+        ' The last grid row is left out here, and the find's total excludes it in the same way.
         For i = 0 To grdData.Rows.Count - 2
             stol.Add(grdData.Rows(i).Cells(cmbColName.SelectedIndex).Value)
         Next

@@ -11,13 +11,13 @@ Partial Public Class F_Kanal
     Dim countData As Integer
     Dim countVybor As Integer
     Dim countBS As Integer
-    Dim coutItog As Integer
+    Dim countItog As Integer
     Dim BolOpenTable As Boolean = False
     Dim GilzaDataEdit As Boolean = False
-    Dim _pipeDiameter As Integer = 110
+    Dim _pd6Height As Integer = 110
     Private Const MAX_RECENT_FILES As Integer = 10
-    Public stac1 As New Stack(Of String)
-    Public stac2 As New Stack(Of String)
+    Public undoStack As New Stack(Of String)
+    Public redoStack As New Stack(Of String)
     Dim txtUR As New TextBox
 
     Friend WithEvents cmbColName As ToolStripComboBox
@@ -128,34 +128,34 @@ Partial Public Class F_Kanal
         AddHandler grdSeriya.ColumnWidthChanged,
             AddressOf Me.grdSeriya_ColumnWidthChanged
 
-        Dim RTBS = New RichTextBox()
-        RTBS.Text = My.Resources.Seriya
-        Dim ss() As String
+        Dim box = New RichTextBox()
+        box.Text = My.Resources.Seriya
+        Dim seriyaFields() As String
         ' Each line needs at least five ";"-separated fields. Field 0 becomes the row header and
         ' fields 1–4 become the cells.
-        For ii As Integer = 0 To RTBS.Lines.Count - 1
-            ss = Split(RTBS.Lines(ii), ";")
-            grdSeriya.Rows.Add(ss(1), ss(2), ss(3), ss(4))
-            grdSeriya.Rows(grdSeriya.RowCount - 1).HeaderCell.Value = ss(0)
+        For ii As Integer = 0 To box.Lines.Count - 1
+            seriyaFields = Split(box.Lines(ii), ";")
+            grdSeriya.Rows.Add(seriyaFields(1), seriyaFields(2), seriyaFields(3), seriyaFields(4))
+            grdSeriya.Rows(grdSeriya.RowCount - 1).HeaderCell.Value = seriyaFields(0)
         Next
 
         ' A gilza.csv file next to the executable takes priority over the embedded resource.
         If File.Exists(My.Application.Info.DirectoryPath & "\gilza.csv") Then
-            RTBS.Text = IO.File.ReadAllText(My.Application.Info.DirectoryPath & "\gilza.csv")
+            box.Text = IO.File.ReadAllText(My.Application.Info.DirectoryPath & "\gilza.csv")
         Else
-            RTBS.Text = My.Resources.gilzy
+            box.Text = My.Resources.gilzy
         End If
 
-        Dim sd() As String
+        Dim gilzaFields() As String
         ' A line whose first field is "-" gets no row header and restarts the numbering at 1. For
         ' example, "-", a, b, "-", c gives the headers blank, 1, 2, blank, 1. Rows before the
         ' first "-" start from 0, and Str adds a leading space to the number. Each line needs at
         ' least three fields.
-        For ind As Integer = 0 To RTBS.Lines.Count - 1
+        For ind As Integer = 0 To box.Lines.Count - 1
             ' A blank line, such as a last line break leaves, adds no row.
-            If Trim(RTBS.Lines(ind)) = "" Then Continue For
-            sd = Split(RTBS.Lines(ind), ";")
-            Dim added As Integer = grdGData.Rows.Add(sd(0), sd(1), sd(2))
+            If Trim(box.Lines(ind)) = "" Then Continue For
+            gilzaFields = Split(box.Lines(ind), ";")
+            Dim added As Integer = grdGData.Rows.Add(gilzaFields(0), gilzaFields(1), gilzaFields(2))
             If grdGData.Rows(added).Cells(0).Value = "-" Then
                 _gilzaIndex = 1
             Else
@@ -163,7 +163,7 @@ Partial Public Class F_Kanal
                 _gilzaIndex = _gilzaIndex + 1
             End If
         Next
-        RTBS = Nothing
+        box = Nothing
         grdBetonStal.Columns.Add("ПН10", "Бетон")
         grdBetonStal.Columns.Add("ПН10", "Сталь")
         grdBetonStal.Columns.Add("ПН15", "Бетон")
@@ -242,7 +242,7 @@ Partial Public Class F_Kanal
         countData = grdData.ColumnCount
         countVybor = grdVyborka.ColumnCount
         countBS = grdBetonStal.ColumnCount
-        coutItog = grdItog.ColumnCount
+        countItog = grdItog.ColumnCount
 
         SortMode(grdData)
         SortMode(grdVyborka)
