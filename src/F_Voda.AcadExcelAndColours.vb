@@ -96,7 +96,7 @@ Partial Public Class F_Voda
     ''' </summary>
     Private Sub grdData_Enter(sender As Object, e As EventArgs) Handles grdData.MouseEnter, grdData.Enter
         tsCopy.Enabled = True
-        CutButton.Enabled = True
+        tsCut.Enabled = True
         tsPaste.Enabled = True
         tsAddRow.Enabled = True
         tsDeleteRow.Enabled = True
@@ -108,7 +108,7 @@ Partial Public Class F_Voda
 
     Private Sub grdData_Leave(sender As Object, e As EventArgs) Handles grdData.Leave
         tsCopy.Enabled = False
-        CutButton.Enabled = False
+        tsCut.Enabled = False
         tsPaste.Enabled = False
         tsAddRow.Enabled = False
         tsDeleteRow.Enabled = False

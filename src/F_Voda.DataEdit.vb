@@ -14,12 +14,12 @@ Partial Public Class F_Voda
         ' The edited column index; every branch below keys off it. Row writes mix
         ' CurrentCell.RowIndex and e.RowIndex, which agree only while the current cell is the
         ' edited one.
-        _pendingCount = grdData.CurrentCell.ColumnIndex
-        Dim Qmidl As Integer
+        _editedColumn = grdData.CurrentCell.ColumnIndex
+        Dim stackHeight As Integer
         Dim h As Integer
-        Dim murko As Integer
+        Dim Inc80 As Integer
 
-        If _pendingCount = 11 Then
+        If _editedColumn = 11 Then
             ' Column 9 is set True only for node types ending in "г". Several types share one
             ' allowed chamber list: У-2 and У-2а use U2, У-6г to У-8г use U6, and У-9 to У-16г use
             ' U9. An unlisted value leaves column 9 and validCM unchanged.
@@ -78,7 +78,7 @@ Partial Public Class F_Voda
             End Select
             grdVyborka.Rows(e.RowIndex).Cells(4).Value = grdData.Rows(grdData.CurrentCell.RowIndex).Cells(11).Value
         End If
-        If _pendingCount = 12 Then
+        If _editedColumn = 12 Then
             ' The chamber type fills column 16 and column 17 as text. Column 27 is 150 when column
             ' 17 is 1000 or 1500 and 160 when it is 2000, matching the table used when column 17
             ' is edited directly.
@@ -159,13 +159,13 @@ Partial Public Class F_Voda
             End If
         End If
         'Расход
-        If _pendingCount = 2 Or _pendingCount = 3 Or _pendingCount = 4 Or _pendingCount = 5 Or _pendingCount = 6 Or _pendingCount = 7 Or _pendingCount = 10 Then
+        If _editedColumn = 2 Or _editedColumn = 3 Or _editedColumn = 4 Or _editedColumn = 5 Or _editedColumn = 6 Or _editedColumn = 7 Or _editedColumn = 10 Then
             If Not IsNumeric(grdData.CurrentCell.Value) Then
                 ' Val keeps only the leading numeric part, so "120abc" becomes 120 and plain text
                 ' becomes 0.
                 grdData.CurrentCell.Value = Val(grdData.CurrentCell.Value)
             End If
-            If _pendingCount < 7 Then
+            If _editedColumn < 7 Then
                 'Find max расход
                 Dim Qmax As Double = grdData.CurrentCell.Value
                 h = 2
@@ -201,15 +201,15 @@ Partial Public Class F_Voda
                     End If
                 End If
             End If
-            If _pendingCount < 7 Then
+            If _editedColumn < 7 Then
                 ' Flow columns 2 to 6 land in GilzaGrid columns 1 to 5. Column 0 is filled from
                 ' grdData column 1.
-                GilzaGrid.Rows(e.RowIndex).Cells(_pendingCount - 1).Value = grdData.CurrentCell.Value
+                GilzaGrid.Rows(e.RowIndex).Cells(_editedColumn - 1).Value = grdData.CurrentCell.Value
             End If
 
         End If
 
-        If _pendingCount = 0 Then
+        If _editedColumn = 0 Then
             ' The row name becomes the row header in all three companion grids, so they need at
             ' least as many rows as grdData.
             grdVyborka.Rows(e.RowIndex).Cells(0).Value = grdData.CurrentCell.Value
@@ -218,10 +218,10 @@ Partial Public Class F_Voda
             GilzaGrid.Rows(e.RowIndex).HeaderCell.Value = grdData.CurrentCell.Value
         End If
 
-        If _pendingCount = 1 Then
+        If _editedColumn = 1 Then
             GilzaGrid.Rows(e.RowIndex).Cells(0).Value = grdData.CurrentCell.Value
         End If
-        If _pendingCount = 13 Then
+        If _editedColumn = 13 Then
             ' Three characters are compared because "I" alone is also the start of "II" and "III".
             ' The space or dash in the third position tells them apart.
             Select Case Mid(grdData.CurrentCell.Value, 1, 3)
@@ -233,7 +233,7 @@ Partial Public Class F_Voda
                     grdVyborka.Rows(e.RowIndex).Cells(1).Value = "III"
             End Select
         End If
-        If _pendingCount = 16 Or _pendingCount = 17 Then
+        If _editedColumn = 16 Or _editedColumn = 17 Then
             ' When a dimension is edited, the chamber type is derived from the dimensions instead,
             ' with column 17 passed first, and copied to the summary.
             grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value = WhatSM(grdData.Rows(grdData.CurrentCell.RowIndex).Cells(17).Value, grdData.Rows(grdData.CurrentCell.RowIndex).Cells(16).Value, grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value)
@@ -244,7 +244,7 @@ Partial Public Class F_Voda
             If grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value <> "" Then
                 sm = Mid(grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value, 4, Len(grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value) - 3)
             End If
-            If _pendingCount = 17 Then
+            If _editedColumn = 17 Then
                 ' Any width other than 1000, 1500, 2000 or 2500 leaves column 27 unchanged.
                 Select Case grdData.CurrentCell.Value
                     Case 1000
@@ -258,7 +258,7 @@ Partial Public Class F_Voda
                 End Select
             End If
         End If
-        If _pendingCount = 14 Then
+        If _editedColumn = 14 Then
             ' The load type sets the summary code in column 43, the column 22 count (0 or 1) and
             ' the column 28 allowance (100 or 120). Other values change none of them.
             Select Case grdData.CurrentCell.Value
@@ -276,7 +276,7 @@ Partial Public Class F_Voda
                     grdData.Rows(e.RowIndex).Cells(28).Value = 120
             End Select
         End If
-        If _pendingCount = 15 Then
+        If _editedColumn = 15 Then
             ' Only the first letter is tested. The 0.53 pair applies to every value of column 15
             ' except exactly "Дорога".
             Select Case Mid(grdData.CurrentCell.Value, 1, 1)
@@ -303,48 +303,48 @@ Partial Public Class F_Voda
 
         ' A zero count of 80 elements is raised to 1, so at least one is always counted.
         If grdData.Rows(e.RowIndex).Cells(21).Value = 0 Then grdData.Rows(e.RowIndex).Cells(21).Value = 1
-        Qmidl = 0
+        stackHeight = 0
         If Not IsNumeric(grdData.Rows(e.RowIndex).Cells(22).Value) Then grdData.Rows(e.RowIndex).Cells(22).Value = Val(grdData.Rows(e.RowIndex).Cells(22).Value)
         If Not IsNumeric(grdData.Rows(e.RowIndex).Cells(23).Value) Then grdData.Rows(e.RowIndex).Cells(23).Value = Val(grdData.Rows(e.RowIndex).Cells(23).Value)
         If Not IsNumeric(grdData.Rows(e.RowIndex).Cells(24).Value) Then grdData.Rows(e.RowIndex).Cells(24).Value = Val(grdData.Rows(e.RowIndex).Cells(24).Value)
         'Подбор Ду по заданному количеству очищ и Lэкв для дождевой воды
         If grdData.Rows(e.RowIndex).Cells(20).Value <> True Then
             grdData.Rows(e.RowIndex).Cells(21).Value = 1
-            Qmidl = 0
-            If IsNumeric(grdData.Rows(e.RowIndex).Cells(27).Value) Then Qmidl = grdData.Rows(e.RowIndex).Cells(27).Value
-            If IsNumeric(grdData.Rows(e.RowIndex).Cells(21).Value) Then Qmidl = Qmidl + grdData.Rows(e.RowIndex).Cells(21).Value * 80
-            If IsNumeric(grdData.Rows(e.RowIndex).Cells(22).Value) Then Qmidl = Qmidl + grdData.Rows(e.RowIndex).Cells(22).Value * _nominalDiameter
-            If IsNumeric(grdData.Rows(e.RowIndex).Cells(28).Value) Then Qmidl = Qmidl + grdData.Rows(e.RowIndex).Cells(28).Value
+            stackHeight = 0
+            If IsNumeric(grdData.Rows(e.RowIndex).Cells(27).Value) Then stackHeight = grdData.Rows(e.RowIndex).Cells(27).Value
+            If IsNumeric(grdData.Rows(e.RowIndex).Cells(21).Value) Then stackHeight = stackHeight + grdData.Rows(e.RowIndex).Cells(21).Value * 80
+            If IsNumeric(grdData.Rows(e.RowIndex).Cells(22).Value) Then stackHeight = stackHeight + grdData.Rows(e.RowIndex).Cells(22).Value * _pd6Height
+            If IsNumeric(grdData.Rows(e.RowIndex).Cells(28).Value) Then stackHeight = stackHeight + grdData.Rows(e.RowIndex).Cells(28).Value
             ' Greedy fill of the height budget in column 19. The fixed part is column 27, one 80
-            ' element, column 22 times _nominalDiameter, and column 28. Then as many 900 elements
+            ' element, column 22 times _pd6Height, and column 28. Then as many 900 elements
             ' as fit, then 300s, then extra 80s. Example: budget 2000, column 27 = 150, column 22
             ' = 0, column 28 = 120 gives fixed 350, one 900 (1250), two 300 (1850) and one more
             ' 80, so column 21 = 2 and 70 is left.
-            grdData.Rows(e.RowIndex).Cells(24).Value = (grdData.Rows(e.RowIndex).Cells(19).Value - Qmidl) \ 900
-            Qmidl = Qmidl + grdData.Rows(e.RowIndex).Cells(24).Value * 900
-            grdData.Rows(e.RowIndex).Cells(23).Value = (grdData.Rows(e.RowIndex).Cells(19).Value - Qmidl) \ 300
-            Qmidl = Qmidl + grdData.Rows(e.RowIndex).Cells(23).Value * 300
+            grdData.Rows(e.RowIndex).Cells(24).Value = (grdData.Rows(e.RowIndex).Cells(19).Value - stackHeight) \ 900
+            stackHeight = stackHeight + grdData.Rows(e.RowIndex).Cells(24).Value * 900
+            grdData.Rows(e.RowIndex).Cells(23).Value = (grdData.Rows(e.RowIndex).Cells(19).Value - stackHeight) \ 300
+            stackHeight = stackHeight + grdData.Rows(e.RowIndex).Cells(23).Value * 300
             ' A budget below the fixed part gives a negative remainder, and \ truncates toward
             ' zero. Example: budget 200 and fixed 350 gives -150 \ 80 = -1, so column 21 becomes 0
             ' and is marked with ErrColor below.
-            grdData.Rows(e.RowIndex).Cells(21).Value = grdData.Rows(e.RowIndex).Cells(21).Value + (grdData.Rows(e.RowIndex).Cells(19).Value - Qmidl) \ 80
+            grdData.Rows(e.RowIndex).Cells(21).Value = grdData.Rows(e.RowIndex).Cells(21).Value + (grdData.Rows(e.RowIndex).Cells(19).Value - stackHeight) \ 80
             If grdData.Rows(e.RowIndex).Cells(21).Value < 1 Then
                 grdData.Rows(e.RowIndex).Cells(21).Style.BackColor = ErrColor
             Else
                 grdData.Rows(e.RowIndex).Cells(21).Style.BackColor = Color.White
             End If
-            Qmidl = 0
-            If IsNumeric(grdData.Rows(e.RowIndex).Cells(27).Value) Then Qmidl = grdData.Rows(e.RowIndex).Cells(27).Value
-            If IsNumeric(grdData.Rows(e.RowIndex).Cells(21).Value) Then Qmidl = Qmidl + grdData.Rows(e.RowIndex).Cells(21).Value * 80
-            If IsNumeric(grdData.Rows(e.RowIndex).Cells(22).Value) Then Qmidl = Qmidl + grdData.Rows(e.RowIndex).Cells(22).Value * _nominalDiameter
-            If IsNumeric(grdData.Rows(e.RowIndex).Cells(23).Value) Then Qmidl = Qmidl + grdData.Rows(e.RowIndex).Cells(23).Value * 300
-            If IsNumeric(grdData.Rows(e.RowIndex).Cells(24).Value) Then Qmidl = Qmidl + grdData.Rows(e.RowIndex).Cells(24).Value * 900
-            If IsNumeric(grdData.Rows(e.RowIndex).Cells(28).Value) Then Qmidl = Qmidl + grdData.Rows(e.RowIndex).Cells(28).Value
+            stackHeight = 0
+            If IsNumeric(grdData.Rows(e.RowIndex).Cells(27).Value) Then stackHeight = grdData.Rows(e.RowIndex).Cells(27).Value
+            If IsNumeric(grdData.Rows(e.RowIndex).Cells(21).Value) Then stackHeight = stackHeight + grdData.Rows(e.RowIndex).Cells(21).Value * 80
+            If IsNumeric(grdData.Rows(e.RowIndex).Cells(22).Value) Then stackHeight = stackHeight + grdData.Rows(e.RowIndex).Cells(22).Value * _pd6Height
+            If IsNumeric(grdData.Rows(e.RowIndex).Cells(23).Value) Then stackHeight = stackHeight + grdData.Rows(e.RowIndex).Cells(23).Value * 300
+            If IsNumeric(grdData.Rows(e.RowIndex).Cells(24).Value) Then stackHeight = stackHeight + grdData.Rows(e.RowIndex).Cells(24).Value * 900
+            If IsNumeric(grdData.Rows(e.RowIndex).Cells(28).Value) Then stackHeight = stackHeight + grdData.Rows(e.RowIndex).Cells(28).Value
 
-            grdData.Rows(e.RowIndex).HeaderCell.Value = Str(grdData.Rows(e.RowIndex).Cells(19).Value - Qmidl)
+            grdData.Rows(e.RowIndex).HeaderCell.Value = Str(grdData.Rows(e.RowIndex).Cells(19).Value - stackHeight)
         End If
         'Найдем q
-        grdVyborka.Rows(e.RowIndex).Cells(9).Value = grdData.Rows(e.RowIndex).Cells(21).Value * 80 + grdData.Rows(e.RowIndex).Cells(22).Value * _nominalDiameter + grdData.Rows(e.RowIndex).Cells(23).Value * 300 + grdData.Rows(e.RowIndex).Cells(24).Value * 900 + grdData.Rows(e.RowIndex).Cells(27).Value + grdData.Rows(e.RowIndex).Cells(28).Value
+        grdVyborka.Rows(e.RowIndex).Cells(9).Value = grdData.Rows(e.RowIndex).Cells(21).Value * 80 + grdData.Rows(e.RowIndex).Cells(22).Value * _pd6Height + grdData.Rows(e.RowIndex).Cells(23).Value * 300 + grdData.Rows(e.RowIndex).Cells(24).Value * 900 + grdData.Rows(e.RowIndex).Cells(27).Value + grdData.Rows(e.RowIndex).Cells(28).Value
         ' From here column 19 holds the actual stacked total rather than the budget, in both
         ' automatic and manual mode.
         grdData.Rows(e.RowIndex).Cells(19).Value = grdVyborka.Rows(e.RowIndex).Cells(9).Value
@@ -358,9 +358,9 @@ Partial Public Class F_Voda
             grdData.Rows(e.RowIndex).Cells(26).Value = 0
             If grdData.Rows(e.RowIndex).Cells(21).Value < 1 Then
                 If grdData.Rows(e.RowIndex).Cells(21).Value < 1 Then
-                    murko = (1 - grdData.Rows(e.RowIndex).Cells(21).Value) * 80
+                    Inc80 = (1 - grdData.Rows(e.RowIndex).Cells(21).Value) * 80
                 Else
-                    murko = 0
+                    Inc80 = 0
                 End If
                 Dim Inc300 As Integer
                 If grdData.Rows(e.RowIndex).Cells(23).Value < 0 Then
@@ -377,14 +377,13 @@ Partial Public Class F_Voda
                 ' The shortfall in brackets is the overrun, plus column 10, plus 80 for each
                 ' missing 80 element and 300 or 900 for each negative count. Example: header -30,
                 ' column 21 = 0, column 10 = 300 gives 30 + 300 + 80 = 410, shown as "-30 ( 410)".
-                grdData.Rows(e.RowIndex).HeaderCell.Value = grdData.Rows(e.RowIndex).HeaderCell.Value & " (" & Str(0 - CInt(grdData.Rows(e.RowIndex).HeaderCell.Value) + grdData.Rows(e.RowIndex).Cells(10).Value + murko + Inc300 + Inc900) & ")"
+                grdData.Rows(e.RowIndex).HeaderCell.Value = grdData.Rows(e.RowIndex).HeaderCell.Value & " (" & Str(0 - CInt(grdData.Rows(e.RowIndex).HeaderCell.Value) + grdData.Rows(e.RowIndex).Cells(10).Value + Inc80 + Inc300 + Inc900) & ")"
             End If
         Else
             grdData.Rows(e.RowIndex).Cells(26).Value = grdData.Rows(e.RowIndex).HeaderCell.Value
         End If
         ' The same total as the summary column 9 sum but without column 27.
-        grdData.Rows(e.RowIndex).Cells(29).Value = grdData.Rows(e.RowIndex).Cells(21).Value * 80 + grdData.Rows(e.RowIndex).Cells(22).Value * _nominalDiameter + grdData.Rows(e.RowIndex).Cells(23).Value * 300 + grdData.Rows(e.RowIndex).Cells(24).Value * 900 + grdData.Rows(e.RowIndex).Cells(28).Value
-        Qmidl = grdData.Rows(e.RowIndex).Cells(21).Value + grdData.Rows(e.RowIndex).Cells(23).Value + grdData.Rows(e.RowIndex).Cells(24).Value - 1
+        grdData.Rows(e.RowIndex).Cells(29).Value = grdData.Rows(e.RowIndex).Cells(21).Value * 80 + grdData.Rows(e.RowIndex).Cells(22).Value * _pd6Height + grdData.Rows(e.RowIndex).Cells(23).Value * 300 + grdData.Rows(e.RowIndex).Cells(24).Value * 900 + grdData.Rows(e.RowIndex).Cells(28).Value
 
         grdVyborka.Rows(e.RowIndex).Cells(38).Value = grdData.Rows(e.RowIndex).Cells(21).Value
         grdVyborka.Rows(e.RowIndex).Cells(39).Value = grdData.Rows(e.RowIndex).Cells(22).Value
@@ -404,7 +403,7 @@ Partial Public Class F_Voda
         ' This is recomputed only when the node type, column 17, column 6 or the flow in column 2
         ' it is keyed on was edited. For the listed node types, a column 2 value above the last
         ' band (400 for width 1500, 500 otherwise) matches no case and keeps the old value.
-        If _pendingCount = 11 Or _pendingCount = 17 Or _pendingCount = 6 Or _pendingCount = 2 Then
+        If _editedColumn = 11 Or _editedColumn = 17 Or _editedColumn = 6 Or _editedColumn = 2 Then
             If grdData.Rows(e.RowIndex).Cells(11).Value = "У-3" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-5" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-6г" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-9" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-10г" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-13" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-14г" Then
 
                 If grdData.Rows(e.RowIndex).Cells(17).Value = 1500 Then

@@ -63,7 +63,7 @@ Partial Class F_Voda
         Me.tsExcel = New System.Windows.Forms.ToolStripButton()
         Me.tsCSVtoAcad = New System.Windows.Forms.ToolStripButton()
         Me.tsCopyPaste = New System.Windows.Forms.ToolStripSeparator()
-        Me.CutButton = New System.Windows.Forms.ToolStripButton()
+        Me.tsCut = New System.Windows.Forms.ToolStripButton()
         Me.tsCopy = New System.Windows.Forms.ToolStripButton()
         Me.tsPaste = New System.Windows.Forms.ToolStripButton()
         Me.tsAddRow = New System.Windows.Forms.ToolStripButton()
@@ -108,15 +108,15 @@ Partial Class F_Voda
         Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
         Me.ОчиститьToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.СейсмичностьToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Group8Item1MenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Group8Item2MenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Group8Item3MenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Group8Item4MenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Group8Item5MenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Group8Item6MenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Group8Item7MenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Group8Item8MenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Group8Item9MenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts3 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts4 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts5 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts6 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts7 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts8 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ts9 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ТипКолодцаToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.У1ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.У2ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -431,7 +431,7 @@ Partial Class F_Voda
         '
         'tsMain
         '
-        Me.tsMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsOpen, Me.tsSave, Me.tsSaveAs, Me.toolStripSeparator, Me.tsExcel, Me.tsCSVtoAcad, Me.tsCopyPaste, Me.CutButton, Me.tsCopy, Me.tsPaste, Me.tsAddRow, Me.tsDeleteRow, Me.tsUp, Me.tsDown, Me.tsUndo, Me.tsRedo, Me.ToolStripSeparator3, Me.tsGEdit, Me.tsEdit, Me.ToolStripSeparator5, Me.ToolStripLabel3, Me.tsDublUpd, Me.tsDubl, Me.toolStripSeparator1, Me.ToolStripSplitButton1, Me.tsInfo, Me.tsHelp, Me.ToolStripSeparator2, Me.ToolStripLabel1, Me.cmbFont, Me.ToolStripLabel2, Me.txtFontSize, Me.ToolStripSeparator4, Me.tsErrColor, Me.tsDefColor, Me.tsEditColor, Me.tsCellColor, Me.ToolStripSeparator6, Me.ToolStripLabel4, Me.cmbColName, Me.btnUslovie, Me.txtFind, Me.btnFind})
+        Me.tsMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsOpen, Me.tsSave, Me.tsSaveAs, Me.toolStripSeparator, Me.tsExcel, Me.tsCSVtoAcad, Me.tsCopyPaste, Me.tsCut, Me.tsCopy, Me.tsPaste, Me.tsAddRow, Me.tsDeleteRow, Me.tsUp, Me.tsDown, Me.tsUndo, Me.tsRedo, Me.ToolStripSeparator3, Me.tsGEdit, Me.tsEdit, Me.ToolStripSeparator5, Me.ToolStripLabel3, Me.tsDublUpd, Me.tsDubl, Me.toolStripSeparator1, Me.ToolStripSplitButton1, Me.tsInfo, Me.tsHelp, Me.ToolStripSeparator2, Me.ToolStripLabel1, Me.cmbFont, Me.ToolStripLabel2, Me.txtFontSize, Me.ToolStripSeparator4, Me.tsErrColor, Me.tsDefColor, Me.tsEditColor, Me.tsCellColor, Me.ToolStripSeparator6, Me.ToolStripLabel4, Me.cmbColName, Me.btnUslovie, Me.txtFind, Me.btnFind})
         Me.tsMain.Location = New System.Drawing.Point(0, 0)
         Me.tsMain.Name = "tsMain"
         Me.tsMain.Size = New System.Drawing.Size(1200, 25)
@@ -475,11 +475,11 @@ Partial Class F_Voda
         '
         Me.tsCopyPaste.Name = "tsCopyPaste"
         '
-        'CutButton
+        'tsCut
         '
-        Me.CutButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.CutButton.Name = "CutButton"
-        Me.CutButton.Text = "Вырезать"
+        Me.tsCut.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.tsCut.Name = "tsCut"
+        Me.tsCut.Text = "Вырезать"
         '
         'tsCopy
         '
@@ -724,54 +724,54 @@ Partial Class F_Voda
         '
         'СейсмичностьToolStripMenuItem
         '
-        Me.СейсмичностьToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Group8Item1MenuItem, Me.Group8Item2MenuItem, Me.Group8Item3MenuItem, Me.Group8Item4MenuItem, Me.Group8Item5MenuItem, Me.Group8Item6MenuItem, Me.Group8Item7MenuItem, Me.Group8Item8MenuItem, Me.Group8Item9MenuItem})
+        Me.СейсмичностьToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ts1, Me.ts2, Me.ts3, Me.ts4, Me.ts5, Me.ts6, Me.ts7, Me.ts8, Me.ts9})
         Me.СейсмичностьToolStripMenuItem.Name = "СейсмичностьToolStripMenuItem"
         Me.СейсмичностьToolStripMenuItem.Text = "Сейсмичность"
         '
-        'Group8Item1MenuItem
+        'ts1
         '
-        Me.Group8Item1MenuItem.Name = "Group8Item1MenuItem"
-        Me.Group8Item1MenuItem.Text = "1 балл"
+        Me.ts1.Name = "ts1"
+        Me.ts1.Text = "1 балл"
         '
-        'Group8Item2MenuItem
+        'ts2
         '
-        Me.Group8Item2MenuItem.Name = "Group8Item2MenuItem"
-        Me.Group8Item2MenuItem.Text = "2 балла"
+        Me.ts2.Name = "ts2"
+        Me.ts2.Text = "2 балла"
         '
-        'Group8Item3MenuItem
+        'ts3
         '
-        Me.Group8Item3MenuItem.Name = "Group8Item3MenuItem"
-        Me.Group8Item3MenuItem.Text = "3 балла"
+        Me.ts3.Name = "ts3"
+        Me.ts3.Text = "3 балла"
         '
-        'Group8Item4MenuItem
+        'ts4
         '
-        Me.Group8Item4MenuItem.Name = "Group8Item4MenuItem"
-        Me.Group8Item4MenuItem.Text = "4 балла"
+        Me.ts4.Name = "ts4"
+        Me.ts4.Text = "4 балла"
         '
-        'Group8Item5MenuItem
+        'ts5
         '
-        Me.Group8Item5MenuItem.Name = "Group8Item5MenuItem"
-        Me.Group8Item5MenuItem.Text = "5 баллов"
+        Me.ts5.Name = "ts5"
+        Me.ts5.Text = "5 баллов"
         '
-        'Group8Item6MenuItem
+        'ts6
         '
-        Me.Group8Item6MenuItem.Name = "Group8Item6MenuItem"
-        Me.Group8Item6MenuItem.Text = "6 баллов"
+        Me.ts6.Name = "ts6"
+        Me.ts6.Text = "6 баллов"
         '
-        'Group8Item7MenuItem
+        'ts7
         '
-        Me.Group8Item7MenuItem.Name = "Group8Item7MenuItem"
-        Me.Group8Item7MenuItem.Text = "7 баллов"
+        Me.ts7.Name = "ts7"
+        Me.ts7.Text = "7 баллов"
         '
-        'Group8Item8MenuItem
+        'ts8
         '
-        Me.Group8Item8MenuItem.Name = "Group8Item8MenuItem"
-        Me.Group8Item8MenuItem.Text = "8 баллов"
+        Me.ts8.Name = "ts8"
+        Me.ts8.Text = "8 баллов"
         '
-        'Group8Item9MenuItem
+        'ts9
         '
-        Me.Group8Item9MenuItem.Name = "Group8Item9MenuItem"
-        Me.Group8Item9MenuItem.Text = "9 баллов"
+        Me.ts9.Name = "ts9"
+        Me.ts9.Text = "9 баллов"
         '
         'ТипКолодцаToolStripMenuItem
         '

@@ -170,12 +170,12 @@ Partial Public Class F_Voda
             ' A row whose first field is "-" starts a new group. It gets no number and resets the
             ' counter to 1, so "-", a, b, "-", c gives headers blank, 1, 2, blank, 1.
             If grdGData.Rows(added).Cells(0).Value = "-" Then
-                _pendingCount = 1
+                _editedColumn = 1
             Else
                 ' Str puts a leading space before positive numbers, so the headers read " 1", "
                 ' 2".
-                grdGData.Rows(added).HeaderCell.Value = Str(_pendingCount)
-                _pendingCount = _pendingCount + 1
+                grdGData.Rows(added).HeaderCell.Value = Str(_editedColumn)
+                _editedColumn = _editedColumn + 1
             End If
         Next
 
@@ -269,7 +269,7 @@ Partial Public Class F_Voda
         countData = grdData.ColumnCount
         countVybor = grdVyborka.ColumnCount
         countBS = grdBetonStal.ColumnCount
-        coutItog = grdItog.ColumnCount
+        countItog = grdItog.ColumnCount
 
         SortMode(grdData)
         SortMode(grdVyborka)

@@ -206,7 +206,7 @@ Partial Public Class F_Voda
         Dim rtb As New RichTextBox
         rtb.Text = ReadAllText(path, Encoding.Default)
         tsProg.Maximum = rtb.Lines.Count
-        Dim glitch As Integer = 0
+        Dim cnt As Integer = 0
         For j = 0 To rtb.Lines.Count - 1
             ' One row is added to each of the five grids per line, so row j means the same well in
             ' every table.
@@ -247,13 +247,13 @@ Partial Public Class F_Voda
                     End If
                 End If
             Next
-            glitch = glitch + 1
-            ' The constant is used here as a batch size: layout is resumed and the form refreshed
-            ' every 10 lines, so the window repaints during long loads.
-            If glitch = MAX_RECENT_FILES Then
+            cnt = cnt + 1
+            ' Layout is resumed and the form refreshed every 10 lines, so the window repaints during
+            ' long loads.
+            If cnt = 10 Then
                 Me.ResumeLayout()
                 Me.Refresh()
-                glitch = 0
+                cnt = 0
                 Me.SuspendLayout()
             End If
             tsProg.Value = j + 1
@@ -331,7 +331,7 @@ Partial Public Class F_Voda
                 Case tsCopy.Name
                     ' SetText refuses an empty text; an empty cell is copied as one.
                     Clipboard.SetDataObject("" & grdData.SelectedCells(0).Value)
-                Case CutButton.Name
+                Case tsCut.Name
                     Clipboard.SetDataObject("" & grdData.SelectedCells(0).Value)
                     grdData.SelectedCells(0).Value = Nothing
                 Case tsPaste.Name
@@ -357,7 +357,7 @@ Partial Public Class F_Voda
                     CopyPaste(tsPaste)
                     e.Handled = True
                 Case Keys.X
-                    CopyPaste(CutButton)
+                    CopyPaste(tsCut)
                     e.Handled = True
                 Case Keys.Delete
                     grdData.CurrentCell.Value = Nothing
@@ -443,8 +443,8 @@ Partial Public Class F_Voda
         ToolStripSplitButton1.ShowDropDown()
     End Sub
 
-    Private Sub tsCut_Click(sender As Object, e As EventArgs) Handles CutButton.Click
-        CopyPaste(CutButton)
+    Private Sub tsCut_Click(sender As Object, e As EventArgs) Handles tsCut.Click
+        CopyPaste(tsCut)
     End Sub
 
     Private Sub tsCopy_Click(sender As Object, e As EventArgs) Handles tsCopy.Click

@@ -5,7 +5,7 @@ Imports Microsoft.Web.WebView2.Core
 Partial Public Class F_Voda
     Inherits System.Windows.Forms.Form
 
-    Dim _pendingCount As Integer
+    Dim _editedColumn As Integer
 
     Private Const MAX_RECENT_FILES As Integer = 10
 

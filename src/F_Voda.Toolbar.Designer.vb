@@ -7,7 +7,7 @@ Partial Class F_Voda
     Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ТипКолодцаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Group8Item9MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts9 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsMain As System.Windows.Forms.ToolStrip
     Friend WithEvents tsOpen As System.Windows.Forms.ToolStripSplitButton
     Friend WithEvents tsSave As System.Windows.Forms.ToolStripButton
@@ -16,7 +16,7 @@ Partial Class F_Voda
     Friend WithEvents tsExcel As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsCSVtoAcad As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsCopyPaste As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents CutButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsCut As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsCopy As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsPaste As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsAddRow As System.Windows.Forms.ToolStripButton
@@ -32,14 +32,14 @@ Partial Class F_Voda
     Friend WithEvents ПЭToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents СальникToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents СейсмичностьToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Group8Item1MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Group8Item2MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Group8Item3MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Group8Item4MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Group8Item5MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Group8Item6MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Group8Item7MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Group8Item8MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts8 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ДиаметрКолодцаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem

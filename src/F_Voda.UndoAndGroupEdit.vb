@@ -3,46 +3,46 @@ Partial Public Class F_Voda
 
 
     ''' <summary>
-    ''' Reapplies the most recently undone edit and pushes the value it replaces onto stac1, so undo
-    ''' and redo can alternate on the same cell. Does nothing when stac2 is empty.
+    ''' Reapplies the most recently undone edit and pushes the value it replaces onto undoStack, so undo
+    ''' and redo can alternate on the same cell. Does nothing when redoStack is empty.
     ''' </summary>
     Public Sub Redo_Spec()
-        If stac2.Count > 0 Then
-            Dim str As String = stac2.Pop()
+        If redoStack.Count > 0 Then
+            Dim entry As String = redoStack.Pop()
             ' The grid is found by name anywhere in the control tree, including inside containers,
             ' so a grid with that name must exist on the form.
-            Dim DG As DataGridView = CType(Controls.Find(str.Split("^").First(), True).FirstOrDefault(), DataGridView)
-            Dim dd = (From m In str.Split("^") Select m).Skip(1).Take(2)
-            ' Despite the names, the second field holds the row index and the third the column
-            ' index, as CommitCellValue writes them. DG.Item takes the column first, so Item(Row,
-            ' Column) reaches the original cell. Example: "grdData^4^2^100" puts "100" into row 4,
+            Dim grid As DataGridView = Controls.Find(entry.Split("^").First(), True).FirstOrDefault()
+            Dim ind = (From m In entry.Split("^") Select m).Skip(1).Take(2)
+            ' The second field holds the row index and the third the column
+            ' index, as CommitCellValue writes them. grid.Item takes the column first, so Item(col,
+            ' row) reaches the original cell. Example: "grdData^4^2^100" puts "100" into row 4,
             ' column 2.
-            Dim Column = CInt(dd.FirstOrDefault())
-            Dim Row = CInt(dd.LastOrDefault())
+            Dim row = CInt(ind.FirstOrDefault())
+            Dim col = CInt(ind.LastOrDefault())
             ' The current value is saved before it is overwritten so the opposite stack can
             ' restore it. A null cell adds nothing after the last caret, and Last() later reads
             ' that back as "".
-            stac1.Push(DG.Name & "^" & Column & "^" & Row & "^" & DG.Item(Row, Column).Value)
+            undoStack.Push(grid.Name & "^" & row & "^" & col & "^" & grid.Item(col, row).Value)
             ' The text after the third caret, carets of its own included, is the value. It is
             ' written back as a String whatever type the cell held before.
-            DG.Item(Row, Column).Value = str.Split({"^"c}, 4).Last()
+            grid.Item(col, row).Value = entry.Split({"^"c}, 4).Last()
         End If
     End Sub
 
     ''' <summary>
     ''' Mirror of Redo_Spec. It restores the last recorded value and moves the replaced one onto
-    ''' stac2. Does nothing when stac1 is empty.
+    ''' redoStack. Does nothing when undoStack is empty.
     ''' </summary>
     Public Sub Undo_Spec()
-        If stac1.Count > 0 Then
-            Dim str As String = stac1.Pop()
-            Dim DG As DataGridView = CType(Controls.Find(str.Split("^").First(), True).FirstOrDefault(), DataGridView)
-            Dim dd = (From m In str.Split("^") Select m).Skip(1).Take(2)
-            Dim Column = CInt(dd.FirstOrDefault())
-            Dim Row = CInt(dd.LastOrDefault())
+        If undoStack.Count > 0 Then
+            Dim entry As String = undoStack.Pop()
+            Dim grid As DataGridView = Controls.Find(entry.Split("^").First(), True).FirstOrDefault()
+            Dim ind = (From m In entry.Split("^") Select m).Skip(1).Take(2)
+            Dim row = CInt(ind.FirstOrDefault())
+            Dim col = CInt(ind.LastOrDefault())
             ' The entry keeps the row^column order, so Redo_Spec can read it the same way.
-            stac2.Push(DG.Name & "^" & Column & "^" & Row & "^" & DG.Item(Row, Column).Value)
-            DG.Item(Row, Column).Value = str.Split({"^"c}, 4).Last()
+            redoStack.Push(grid.Name & "^" & row & "^" & col & "^" & grid.Item(col, row).Value)
+            grid.Item(col, row).Value = entry.Split({"^"c}, 4).Last()
         End If
     End Sub
 
@@ -50,7 +50,7 @@ Partial Public Class F_Voda
     ''' Must run before the cell's value changes, or the undo entry would record the new value
     ''' instead of the old one.
     ''' </summary>
-    Public Sub SetTextFromCell(str As DataGridViewCell)
+    Public Sub CaptureCellValue(str As DataGridViewCell)
 
         txtUR.Text = str.Value
     End Sub
@@ -67,13 +67,13 @@ Partial Public Class F_Voda
         ' Stores the pre-edit text, row index first and then column, which is the order Undo_Spec
         ' reads. Example: changing row 3, column 5 from "A" to "B" pushes "grdData^3^5^A". An
         ' unchanged cell pushes nothing.
-        If txtUR.Text <> str.Value Then stac1.Push(str.DataGridView.Name & "^" & str.RowIndex & "^" & str.ColumnIndex & "^" & txtUR.Text)
+        If txtUR.Text <> str.Value Then undoStack.Push(str.DataGridView.Name & "^" & str.RowIndex & "^" & str.ColumnIndex & "^" & txtUR.Text)
         txtUR.Text = Nothing
     End Sub
 
     Private Sub grdData_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles grdData.CellBeginEdit
         ' sender is used late-bound here; it is the grid that raised the event.
-        SetTextFromCell(sender.Item(e.ColumnIndex, e.RowIndex))
+        CaptureCellValue(sender.Item(e.ColumnIndex, e.RowIndex))
         ' Starting any edit resets that row's background to the DefColor setting.
         grdData.Rows.Item(e.RowIndex).DefaultCellStyle.BackColor = My.Settings.DefColor
     End Sub
@@ -93,27 +93,27 @@ Partial Public Class F_Voda
     Private Sub tsEdit_Click(sender As Object, e As EventArgs) Handles tsEdit.Click
         SuspendLayout()
         ' InputBox returns "" both for empty input and for Cancel. Either way, nothing changes.
-        Dim ada2 As Object = InputBox("Укажите значение для ввода")
-        If ada2 = "" Then ResumeLayout() : Exit Sub
+        Dim value As Object = InputBox("Укажите значение для ввода")
+        If value = "" Then ResumeLayout() : Exit Sub
         ' Row indexes are copied first because moving CurrentCell in the next loop changes
         ' SelectedCells. Two selected cells in one row put that row in the list twice.
-        Dim zzcs As Integer() = New Integer(grdData.SelectedCells.Count() - 1) {}
-        Dim z As Integer = grdData.SelectedCells.Item(0).ColumnIndex
-        For ze As Integer = 0 To grdData.SelectedCells.Count() - 1
-            zzcs(ze) = grdData.SelectedCells.Item(ze).RowIndex
+        Dim rows As Integer() = New Integer(grdData.SelectedCells.Count() - 1) {}
+        Dim col As Integer = grdData.SelectedCells.Item(0).ColumnIndex
+        For i As Integer = 0 To grdData.SelectedCells.Count() - 1
+            rows(i) = grdData.SelectedCells.Item(i).RowIndex
         Next
-        For j As Integer = 0 To (zzcs.Length - 1)
+        For j As Integer = 0 To (rows.Length - 1)
             ' Making the cell current and calling BeginEdit raises CellBeginEdit. That captures
             ' the prior text and resets the row colour before the value is overwritten.
-            grdData.CurrentCell = grdData.Rows(zzcs(j)).Cells(z)
+            grdData.CurrentCell = grdData.Rows(rows(j)).Cells(col)
             grdData.BeginEdit(True)
-            grdData.Rows(zzcs(j)).Cells(z).Value = ada2
+            grdData.Rows(rows(j)).Cells(col).Value = value
             grdData.EndEdit()
         Next
-        ' The write loop changed the selection. Only column z is reselected, whatever columns were
+        ' The write loop changed the selection. Only that column is reselected, whatever columns were
         ' selected before.
-        For j As Integer = 0 To (zzcs.Length - 1)
-            grdData.Rows(zzcs(j)).Cells(z).Selected = True
+        For j As Integer = 0 To (rows.Length - 1)
+            grdData.Rows(rows(j)).Cells(col).Selected = True
         Next
         ResumeLayout()
     End Sub
@@ -156,57 +156,57 @@ Partial Public Class F_Voda
     ''' The Group8 items all pass 8. The handler names ts1 to ts9 line up with Group8Item1 to
     ''' Group8Item9.
     ''' </summary>
-    Private Sub ts1_Click(sender As Object, e As EventArgs) Handles Group8Item1MenuItem.Click
+    Private Sub ts1_Click(sender As Object, e As EventArgs) Handles ts1.Click
         SuspendLayout()
-        GroupEdit(Group8Item1MenuItem, grdData, 8)
+        GroupEdit(ts1, grdData, 8)
         ResumeLayout()
     End Sub
 
-    Private Sub ts2_Click(sender As Object, e As EventArgs) Handles Group8Item2MenuItem.Click
+    Private Sub ts2_Click(sender As Object, e As EventArgs) Handles ts2.Click
         SuspendLayout()
-        GroupEdit(Group8Item2MenuItem, grdData, 8)
+        GroupEdit(ts2, grdData, 8)
         ResumeLayout()
     End Sub
 
-    Private Sub ts3_Click(sender As Object, e As EventArgs) Handles Group8Item3MenuItem.Click
+    Private Sub ts3_Click(sender As Object, e As EventArgs) Handles ts3.Click
         SuspendLayout()
-        GroupEdit(Group8Item3MenuItem, grdData, 8)
+        GroupEdit(ts3, grdData, 8)
         ResumeLayout()
     End Sub
 
-    Private Sub ts4_Click(sender As Object, e As EventArgs) Handles Group8Item4MenuItem.Click
+    Private Sub ts4_Click(sender As Object, e As EventArgs) Handles ts4.Click
         SuspendLayout()
-        GroupEdit(Group8Item4MenuItem, grdData, 8)
+        GroupEdit(ts4, grdData, 8)
         ResumeLayout()
     End Sub
 
-    Private Sub ts5_Click(sender As Object, e As EventArgs) Handles Group8Item5MenuItem.Click
+    Private Sub ts5_Click(sender As Object, e As EventArgs) Handles ts5.Click
         SuspendLayout()
-        GroupEdit(Group8Item5MenuItem, grdData, 8)
+        GroupEdit(ts5, grdData, 8)
         ResumeLayout()
     End Sub
 
-    Private Sub ts6_Click(sender As Object, e As EventArgs) Handles Group8Item6MenuItem.Click
+    Private Sub ts6_Click(sender As Object, e As EventArgs) Handles ts6.Click
         SuspendLayout()
-        GroupEdit(Group8Item6MenuItem, grdData, 8)
+        GroupEdit(ts6, grdData, 8)
         ResumeLayout()
     End Sub
 
-    Private Sub ts7_Click(sender As Object, e As EventArgs) Handles Group8Item7MenuItem.Click
+    Private Sub ts7_Click(sender As Object, e As EventArgs) Handles ts7.Click
         SuspendLayout()
-        GroupEdit(Group8Item7MenuItem, grdData, 8)
+        GroupEdit(ts7, grdData, 8)
         ResumeLayout()
     End Sub
 
-    Private Sub ts8_Click(sender As Object, e As EventArgs) Handles Group8Item8MenuItem.Click
+    Private Sub ts8_Click(sender As Object, e As EventArgs) Handles ts8.Click
         SuspendLayout()
-        GroupEdit(Group8Item8MenuItem, grdData, 8)
+        GroupEdit(ts8, grdData, 8)
         ResumeLayout()
     End Sub
 
-    Private Sub ts9_Click(sender As Object, e As EventArgs) Handles Group8Item9MenuItem.Click
+    Private Sub ts9_Click(sender As Object, e As EventArgs) Handles ts9.Click
         SuspendLayout()
-        GroupEdit(Group8Item9MenuItem, grdData, 8)
+        GroupEdit(ts9, grdData, 8)
         ResumeLayout()
     End Sub
 

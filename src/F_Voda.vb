@@ -17,14 +17,14 @@ Partial Public Class F_Voda
     Dim BolOpenTable As Boolean = False
     Dim GilzaDataEdit As Boolean = False
     Dim validCM As String = ""
-    Dim _nominalDiameter As Integer = 110
+    Dim _pd6Height As Integer = 110
     Dim diametr As Decimal
     Dim countData As Integer
     Dim countVybor As Integer
     Dim countBS As Integer
-    Dim coutItog As Integer
-    Public stac1 As New Stack(Of String)
-    Public stac2 As New Stack(Of String)
+    Dim countItog As Integer
+    Public undoStack As New Stack(Of String)
+    Public redoStack As New Stack(Of String)
     Dim txtUR As New TextBox
 
     Public Sub New()

@@ -160,7 +160,7 @@ Public Class VodaTests
         d.Stop()
         Assert.True(f.grdData.Rows(0).Selected And f.grdData.Rows(1).Selected)
         SelectRows(f.grdData, 0, 1)
-        f.Group8Item9MenuItem.PerformClick()
+        f.ts9.PerformClick()
         Assert.Equal({"9 баллов", "9 баллов"}, Col(f.grdData, 8))
         Assert.True(CDec(Itog(f, f.colMSSumm, 0)) > 0)
         Type(f.grdData, 1, 12, "СМ-10")
