@@ -365,10 +365,9 @@ grdItog.Item(colLotokM.Index, e.RowIndex).Value = 0.99 * X / 1000
 End Select"
 
             Dim razdel = "Пользовательская таблица"
-            ' The same razdel text is highlighted in green at 364.
+            ' The same razdel text is highlighted in green below.
             rtfFormula.Text = M_Vybor.userFormula(stFind, razdel)
-            ' Lines returns a copy of the text, so the numbered array has to be assigned back at
-            ' 355.
+            ' Lines returns a copy of the text, so the numbered array has to be assigned back.
             Dim lines() As String = rtfFormula.Lines
             For i As Integer = 0 To lines.Length - 1
                 lines(i) = CStr(i + 1) & "." & vbTab & lines(i)
