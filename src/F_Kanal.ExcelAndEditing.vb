@@ -1,8 +1,4 @@
-Imports System.Runtime.InteropServices.Marshal
 Imports Excel = Microsoft.Office.Interop.Excel
-Imports System.Data.SqlClient
-Imports System.Data.OleDb
-Imports System.IO
 
 Partial Public Class F_Kanal
     Inherits Form

@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-
 Partial Public Class F_Kanal
     Inherits Form
 
