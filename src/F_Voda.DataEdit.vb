@@ -1,7 +1,3 @@
-Imports Microsoft.VisualBasic.FileIO
-Imports Microsoft.Web.WebView2.WinForms
-Imports Microsoft.Web.WebView2.Core
-Imports System.Net.Mail
 Partial Public Class F_Voda
     Inherits System.Windows.Forms.Form
 

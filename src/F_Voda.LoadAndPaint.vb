@@ -1,6 +1,4 @@
 Imports System.IO
-Imports Microsoft.VisualBasic.FileIO
-Imports System.Drawing.Printing
 Imports System.Drawing.Text
 Partial Public Class F_Voda
     Inherits System.Windows.Forms.Form

@@ -1,13 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Math
-Imports System.ComponentModel
-Imports Microsoft.Win32
-
-Imports Microsoft.Web.WebView2.WinForms
-Imports Microsoft.Web.WebView2.Core
-Imports System.IO
-Imports System.Environment
-
 Partial Public Class F_Voda
     Inherits Form
 

@@ -1,7 +1,3 @@
-Imports System.Data.OleDb
-Imports Microsoft.Web.WebView2.WinForms
-Imports Microsoft.Web.WebView2.Core
-
 Partial Public Class F_Voda
     Inherits System.Windows.Forms.Form
 

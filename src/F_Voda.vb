@@ -1,7 +1,3 @@
-Imports System.ComponentModel
-Imports System.Data.OleDb
-
-
 Partial Public Class F_Voda
     Inherits System.Windows.Forms.Form
 
