@@ -10,12 +10,12 @@ Partial Public Class F_Voda
         ' The edited column index; every branch below keys off it. Row writes mix
         ' CurrentCell.RowIndex and e.RowIndex, which agree only while the current cell is the
         ' edited one.
-        _editedColumn = grdData.CurrentCell.ColumnIndex
+        Dim col As Integer = grdData.CurrentCell.ColumnIndex
         Dim stackHeight As Integer
         Dim h As Integer
         Dim Inc80 As Integer
 
-        If _editedColumn = 11 Then
+        If col = 11 Then
             ' Column 9 is set True only for node types ending in "г". Several types share one
             ' allowed chamber list: У-2 and У-2а use U2, У-6г to У-8г use U6, and У-9 to У-16г use
             ' U9. An unlisted value leaves column 9 and validCM unchanged.
@@ -74,7 +74,7 @@ Partial Public Class F_Voda
             End Select
             grdVyborka.Rows(e.RowIndex).Cells(4).Value = grdData.Rows(grdData.CurrentCell.RowIndex).Cells(11).Value
         End If
-        If _editedColumn = 12 Then
+        If col = 12 Then
             ' The chamber type fills column 16 and column 17 as text. Column 27 is 150 when column
             ' 17 is 1000 or 1500 and 160 when it is 2000, matching the table used when column 17
             ' is edited directly.
@@ -155,13 +155,13 @@ Partial Public Class F_Voda
             End If
         End If
         'Расход
-        If _editedColumn = 2 Or _editedColumn = 3 Or _editedColumn = 4 Or _editedColumn = 5 Or _editedColumn = 6 Or _editedColumn = 7 Or _editedColumn = 10 Then
+        If col = 2 Or col = 3 Or col = 4 Or col = 5 Or col = 6 Or col = 7 Or col = 10 Then
             If Not IsNumeric(grdData.CurrentCell.Value) Then
                 ' Val keeps only the leading numeric part, so "120abc" becomes 120 and plain text
                 ' becomes 0.
                 grdData.CurrentCell.Value = Val(grdData.CurrentCell.Value)
             End If
-            If _editedColumn < 7 Then
+            If col < 7 Then
                 'Find max расход
                 Dim Qmax As Double = grdData.CurrentCell.Value
                 h = 2
@@ -197,15 +197,15 @@ Partial Public Class F_Voda
                     End If
                 End If
             End If
-            If _editedColumn < 7 Then
+            If col < 7 Then
                 ' Flow columns 2 to 6 land in GilzaGrid columns 1 to 5. Column 0 is filled from
                 ' grdData column 1.
-                GilzaGrid.Rows(e.RowIndex).Cells(_editedColumn - 1).Value = grdData.CurrentCell.Value
+                GilzaGrid.Rows(e.RowIndex).Cells(col - 1).Value = grdData.CurrentCell.Value
             End If
 
         End If
 
-        If _editedColumn = 0 Then
+        If col = 0 Then
             ' The row name becomes the row header in all three companion grids, so they need at
             ' least as many rows as grdData.
             grdVyborka.Rows(e.RowIndex).Cells(0).Value = grdData.CurrentCell.Value
@@ -214,10 +214,10 @@ Partial Public Class F_Voda
             GilzaGrid.Rows(e.RowIndex).HeaderCell.Value = grdData.CurrentCell.Value
         End If
 
-        If _editedColumn = 1 Then
+        If col = 1 Then
             GilzaGrid.Rows(e.RowIndex).Cells(0).Value = grdData.CurrentCell.Value
         End If
-        If _editedColumn = 13 Then
+        If col = 13 Then
             ' Three characters are compared because "I" alone is also the start of "II" and "III".
             ' The space or dash in the third position tells them apart.
             Select Case Mid(grdData.CurrentCell.Value, 1, 3)
@@ -229,7 +229,7 @@ Partial Public Class F_Voda
                     grdVyborka.Rows(e.RowIndex).Cells(1).Value = "III"
             End Select
         End If
-        If _editedColumn = 16 Or _editedColumn = 17 Then
+        If col = 16 Or col = 17 Then
             ' When a dimension is edited, the chamber type is derived from the dimensions instead,
             ' with column 17 passed first, and copied to the summary.
             grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value = WhatSM(grdData.Rows(grdData.CurrentCell.RowIndex).Cells(17).Value, grdData.Rows(grdData.CurrentCell.RowIndex).Cells(16).Value, grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value)
@@ -240,7 +240,7 @@ Partial Public Class F_Voda
             If grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value <> "" Then
                 sm = Mid(grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value, 4, Len(grdData.Rows(grdData.CurrentCell.RowIndex).Cells(12).Value) - 3)
             End If
-            If _editedColumn = 17 Then
+            If col = 17 Then
                 ' Any width other than 1000, 1500, 2000 or 2500 leaves column 27 unchanged.
                 Select Case grdData.CurrentCell.Value
                     Case 1000
@@ -254,7 +254,7 @@ Partial Public Class F_Voda
                 End Select
             End If
         End If
-        If _editedColumn = 14 Then
+        If col = 14 Then
             ' The load type sets the summary code in column 43, the column 22 count (0 or 1) and
             ' the column 28 allowance (100 or 120). Other values change none of them.
             Select Case grdData.CurrentCell.Value
@@ -272,7 +272,7 @@ Partial Public Class F_Voda
                     grdData.Rows(e.RowIndex).Cells(28).Value = 120
             End Select
         End If
-        If _editedColumn = 15 Then
+        If col = 15 Then
             ' Only the first letter is tested. The 0.53 pair applies to every value of column 15
             ' except exactly "Дорога".
             Select Case Mid(grdData.CurrentCell.Value, 1, 1)
@@ -399,7 +399,7 @@ Partial Public Class F_Voda
         ' This is recomputed only when the node type, column 17, column 6 or the flow in column 2
         ' it is keyed on was edited. For the listed node types, a column 2 value above the last
         ' band (400 for width 1500, 500 otherwise) matches no case and keeps the old value.
-        If _editedColumn = 11 Or _editedColumn = 17 Or _editedColumn = 6 Or _editedColumn = 2 Then
+        If col = 11 Or col = 17 Or col = 6 Or col = 2 Then
             If grdData.Rows(e.RowIndex).Cells(11).Value = "У-3" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-5" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-6г" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-9" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-10г" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-13" Or grdData.Rows(e.RowIndex).Cells(11).Value = "У-14г" Then
 
                 If grdData.Rows(e.RowIndex).Cells(17).Value = 1500 Then

@@ -142,14 +142,14 @@ Partial Public Class F_Voda
 
         Dim rt As New RichTextBox
 
-        Dim a() As String
+        Dim seriyaFields() As String
         rt.Text = My.Resources.Seriya
         ' Each resource line needs at least five ';' fields: field 0 goes to the row header and
         ' fields 1 to 4 go to the four columns.
         For i = 0 To rt.Lines.Count - 1
-            a = Split(rt.Lines(i), ";")
-            grdSeriya.Rows.Add(a(1), a(2), a(3), a(4))
-            grdSeriya.Rows(grdSeriya.RowCount - 1).HeaderCell.Value = a(0)
+            seriyaFields = Split(rt.Lines(i), ";")
+            grdSeriya.Rows.Add(seriyaFields(1), seriyaFields(2), seriyaFields(3), seriyaFields(4))
+            grdSeriya.Rows(grdSeriya.RowCount - 1).HeaderCell.Value = seriyaFields(0)
         Next
 
         ' A gilza.csv next to the executable replaces the built-in sleeve list.
@@ -159,21 +159,21 @@ Partial Public Class F_Voda
             rt.Text = My.Resources.gilzy
         End If
 
-        Dim b() As String
+        Dim gilzaFields() As String
         For k = 0 To rt.Lines.Count - 1
             ' A blank line, such as a last line break leaves, adds no row.
             If Trim(rt.Lines(k)) = "" Then Continue For
-            b = Split(rt.Lines(k), ";")
-            Dim added As Integer = grdGData.Rows.Add(b(0), b(1), b(2))
+            gilzaFields = Split(rt.Lines(k), ";")
+            Dim added As Integer = grdGData.Rows.Add(gilzaFields(0), gilzaFields(1), gilzaFields(2))
             ' A row whose first field is "-" starts a new group. It gets no number and resets the
             ' counter to 1, so "-", a, b, "-", c gives headers blank, 1, 2, blank, 1.
             If grdGData.Rows(added).Cells(0).Value = "-" Then
-                _editedColumn = 1
+                _gilzaIndex = 1
             Else
                 ' Str puts a leading space before positive numbers, so the headers read " 1", "
                 ' 2".
-                grdGData.Rows(added).HeaderCell.Value = Str(_editedColumn)
-                _editedColumn = _editedColumn + 1
+                grdGData.Rows(added).HeaderCell.Value = Str(_gilzaIndex)
+                _gilzaIndex = _gilzaIndex + 1
             End If
         Next
 

@@ -1,7 +1,7 @@
 Partial Public Class F_Voda
     Inherits System.Windows.Forms.Form
 
-    Dim _editedColumn As Integer
+    Dim _gilzaIndex As Integer
 
     Private Const MAX_RECENT_FILES As Integer = 10
 
