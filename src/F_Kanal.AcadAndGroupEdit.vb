@@ -108,7 +108,7 @@ Partial Public Class F_Kanal
 
     End Sub
 
-    Private Sub F_VKK_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub F_Kanal_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         SplitContainer1.SplitterDistance = SplitContainer1.SplitterDistance + 1
     End Sub
 

@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class F_Kanal
     Inherits System.Windows.Forms.Form
 
-    Private Sub F_VKK_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub F_Kanal_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If GilzaDataEdit Then
             ' Answering No discards the edits; closing is never cancelled here.
             If MsgBox("Вы желаете сохранить изменения в базе подбора гильз?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Завершение приложения") = MsgBoxResult.Yes Then

@@ -4,7 +4,7 @@ Imports System.Text
 Partial Public Class F_Kanal
     Inherits System.Windows.Forms.Form
 
-    Private Sub grdGilza_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles GilzaGrid.CellValueChanged
+    Private Sub GilzaGrid_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles GilzaGrid.CellValueChanged
         ' Setting sleeve cells inside this handler raises CellValueChanged again. The flag stops
         ' that re-entry, and it also stops the lookups from running while a whole row is being
         ' recalculated.

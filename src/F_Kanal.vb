@@ -85,7 +85,7 @@ Partial Public Class F_Kanal
         System.Reflection.BindingFlags.SetProperty,
         Nothing, control, New Object() {True})
     End Sub
-    Private Sub F_VyborkaKK_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub F_Kanal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadRecentFiles()
         TabControl1.DrawMode = TabDrawMode.OwnerDrawFixed
         SetDoubleBuffered(grdData)
