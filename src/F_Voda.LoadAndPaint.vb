@@ -98,7 +98,7 @@ Partial Public Class F_Voda
         Next
     End Sub
 
-    Private Sub F_VyborkaKK_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub F_Voda_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadRecentFiles()
         TabControl1.DrawMode = TabDrawMode.OwnerDrawFixed
         SetDoubleBuffered(grdData)

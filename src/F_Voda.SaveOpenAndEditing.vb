@@ -45,7 +45,7 @@ Partial Public Class F_Voda
     ''' <summary>
     ''' Any exception raised here is swallowed, so a failed lookup leaves the cell unchanged.
     ''' </summary>
-    Private Sub grdGilza_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles GilzaGrid.CellValueChanged
+    Private Sub GilzaGrid_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles GilzaGrid.CellValueChanged
         If BolOpenTable Then Exit Sub
         Try
 
@@ -468,7 +468,7 @@ Partial Public Class F_Voda
         GilzaDataEdit = True
     End Sub
 
-    Private Sub F_VKK_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub F_Voda_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' The sleeve list is offered for saving only after an edit has started on a row not marked
         ' "-".
         If GilzaDataEdit Then
