@@ -20,7 +20,7 @@ Partial Public Class F_Kanal
 
             'csvVyborka
 
-            Dim NewcsvVyborka As String = ""
+            Dim csvVyborka As String = ""
             Dim csvbetonstal As String = ""
             Dim csvitog As String = ""
             Dim csvgilza As String = ""
@@ -31,12 +31,12 @@ Partial Public Class F_Kanal
                 ' Cells 0 to ColumnCount-2 each get a trailing ";", and the last cell is appended
                 ' after the loop without one. With 4 columns a row reads "a;b;c;d".
                 For j As Integer = 1 To grdVyborka.ColumnCount - 1
-                    NewcsvVyborka &= grdVyborka.Rows(i).Cells(j - 1).Value & ";"
+                    csvVyborka &= grdVyborka.Rows(i).Cells(j - 1).Value & ";"
                 Next
                 If i = grdVyborka.RowCount - 1 Then
-                    NewcsvVyborka &= grdVyborka.Rows(i).Cells(grdVyborka.ColumnCount - 1).Value
+                    csvVyborka &= grdVyborka.Rows(i).Cells(grdVyborka.ColumnCount - 1).Value
                 Else
-                    NewcsvVyborka &= grdVyborka.Rows(i).Cells(grdVyborka.ColumnCount - 1).Value & vbCrLf
+                    csvVyborka &= grdVyborka.Rows(i).Cells(grdVyborka.ColumnCount - 1).Value & vbCrLf
                 End If
 
                 For j As Integer = 1 To grdBetonStal.ColumnCount - 1
@@ -82,8 +82,8 @@ Partial Public Class F_Kanal
             ' ";;0;", and the second pass gives ";;;", so two passes blank any run of zero fields.
             ' A zero in the first or last column has no separator on one side and is kept, and
             ' "10" is kept as well.
-            NewcsvVyborka = NewcsvVyborka.Replace(";0;", ";;")
-            NewcsvVyborka = NewcsvVyborka.Replace(";0;", ";;")
+            csvVyborka = csvVyborka.Replace(";0;", ";;")
+            csvVyborka = csvVyborka.Replace(";0;", ";;")
             csvbetonstal = csvbetonstal.Replace(";0;", ";;")
             csvbetonstal = csvbetonstal.Replace(";0;", ";;")
 
@@ -94,7 +94,7 @@ Partial Public Class F_Kanal
 
             ' The drawing refers to these fixed file names, so renaming them breaks its links.
             ' Existing files are overwritten, and Encoding.Default is the system ANSI code page.
-            File.WriteAllText(folder & "\Выборка.csv", NewcsvVyborka, System.Text.Encoding.Default)
+            File.WriteAllText(folder & "\Выборка.csv", csvVyborka, System.Text.Encoding.Default)
             File.WriteAllText(folder & "\БетонСталь.csv", csvbetonstal, System.Text.Encoding.Default)
             File.WriteAllText(folder & "\Итог.csv", csvitog, System.Text.Encoding.Default)
             File.WriteAllText(folder & "\Гильзы.csv", csvgilza, System.Text.Encoding.Default)
