@@ -12,10 +12,10 @@ Partial Public Class F_Voda
         If folder <> "" Then FBD.SelectedPath = folder
         If FBD.ShowDialog() = Windows.Forms.DialogResult.OK Then
             folder = FBD.SelectedPath
-            Dim txt As String = ""
-            Dim txtbeton As String = ""
-            Dim txtitog As String = ""
-            Dim txtit0 As String = ""
+            Dim csvVyborka As String = ""
+            Dim csvbetonstal As String = ""
+            Dim csvitog As String = ""
+            Dim csvgilza As String = ""
             ' All four grids are read at the same row index i, so grdBetonStal, grdItog and
             ' GilzaGrid each need at least grdVyborka.RowCount rows.
             For i As Integer = 0 To grdVyborka.RowCount - 1
@@ -23,63 +23,63 @@ Partial Public Class F_Voda
                 ' separator. With 4 columns a row becomes "a;b;c;d". Rows are joined by CRLF, with
                 ' no break after the last row.
                 For j As Integer = 1 To grdVyborka.ColumnCount - 1
-                    txt = txt & grdVyborka.Rows(i).Cells(j - 1).Value & ";"
+                    csvVyborka = csvVyborka & grdVyborka.Rows(i).Cells(j - 1).Value & ";"
                 Next
                 If i = grdVyborka.RowCount - 1 Then
-                    txt = txt & grdVyborka.Rows(i).Cells(grdVyborka.ColumnCount - 1).Value
+                    csvVyborka = csvVyborka & grdVyborka.Rows(i).Cells(grdVyborka.ColumnCount - 1).Value
                 Else
-                    txt = txt & grdVyborka.Rows(i).Cells(grdVyborka.ColumnCount - 1).Value & vbCrLf
+                    csvVyborka = csvVyborka & grdVyborka.Rows(i).Cells(grdVyborka.ColumnCount - 1).Value & vbCrLf
                 End If
 
                 For j As Integer = 1 To grdBetonStal.ColumnCount - 1
                     ' The row header goes in as the first field. With a single column this loop
                     ' does not run, so the header is not written.
-                    If j = 1 Then txtbeton = txtbeton & grdBetonStal.Rows(i).HeaderCell.Value & ";"
-                    txtbeton = txtbeton & grdBetonStal.Rows(i).Cells(j - 1).Value & ";"
+                    If j = 1 Then csvbetonstal = csvbetonstal & grdBetonStal.Rows(i).HeaderCell.Value & ";"
+                    csvbetonstal = csvbetonstal & grdBetonStal.Rows(i).Cells(j - 1).Value & ";"
                 Next
                 If i = grdBetonStal.RowCount - 1 Then
-                    txtbeton = txtbeton & grdBetonStal.Rows(i).Cells(grdBetonStal.ColumnCount - 1).Value
+                    csvbetonstal = csvbetonstal & grdBetonStal.Rows(i).Cells(grdBetonStal.ColumnCount - 1).Value
                 Else
-                    txtbeton = txtbeton & grdBetonStal.Rows(i).Cells(grdBetonStal.ColumnCount - 1).Value & vbCrLf
+                    csvbetonstal = csvbetonstal & grdBetonStal.Rows(i).Cells(grdBetonStal.ColumnCount - 1).Value & vbCrLf
                 End If
 
                 For j As Integer = 1 To grdItog.ColumnCount - 1
-                    If j = 1 Then txtitog = txtitog & grdItog.Rows(i).HeaderCell.Value & ";"
-                    txtitog = txtitog & grdItog.Rows(i).Cells(j - 1).Value & ";"
+                    If j = 1 Then csvitog = csvitog & grdItog.Rows(i).HeaderCell.Value & ";"
+                    csvitog = csvitog & grdItog.Rows(i).Cells(j - 1).Value & ";"
                 Next
                 If i = grdItog.RowCount - 1 Then
-                    txtitog = txtitog & grdItog.Rows(i).Cells(grdItog.ColumnCount - 1).Value
+                    csvitog = csvitog & grdItog.Rows(i).Cells(grdItog.ColumnCount - 1).Value
                 Else
-                    txtitog = txtitog & grdItog.Rows(i).Cells(grdItog.ColumnCount - 1).Value & vbCrLf
+                    csvitog = csvitog & grdItog.Rows(i).Cells(grdItog.ColumnCount - 1).Value & vbCrLf
                 End If
 
                 For j As Integer = 1 To GilzaGrid.ColumnCount - 1
-                    If j = 1 Then txtit0 = txtit0 & GilzaGrid.Rows(i).HeaderCell.Value & ";"
-                    txtit0 = txtit0 & GilzaGrid.Rows(i).Cells(j - 1).Value & ";"
+                    If j = 1 Then csvgilza = csvgilza & GilzaGrid.Rows(i).HeaderCell.Value & ";"
+                    csvgilza = csvgilza & GilzaGrid.Rows(i).Cells(j - 1).Value & ";"
                 Next
                 If i = GilzaGrid.RowCount - 1 Then
-                    txtit0 = txtit0 & GilzaGrid.Rows(i).Cells(GilzaGrid.ColumnCount - 1).Value
+                    csvgilza = csvgilza & GilzaGrid.Rows(i).Cells(GilzaGrid.ColumnCount - 1).Value
                 Else
-                    txtit0 = txtit0 & GilzaGrid.Rows(i).Cells(GilzaGrid.ColumnCount - 1).Value & vbCrLf
+                    csvgilza = csvgilza & GilzaGrid.Rows(i).Cells(GilzaGrid.ColumnCount - 1).Value & vbCrLf
                 End If
             Next
             ' One pass leaves every second zero in a run: ";0;0;" becomes ";;0;" because matches
             ' cannot overlap, and the second pass clears the rest. A zero in the first or last
             ' field of a row is kept because it has no ";" on both sides.
-            txt = txt.Replace(";0;", ";;")
-            txt = txt.Replace(";0;", ";;")
-            txtbeton = txtbeton.Replace(";0;", ";;")
-            txtbeton = txtbeton.Replace(";0;", ";;")
-            txtitog = txtitog.Replace(";0;", ";;")
-            txtitog = txtitog.Replace(";0;", ";;")
-            txtit0 = txtit0.Replace(";0;", ";;")
-            txtit0 = txtit0.Replace(";0;", ";;")
+            csvVyborka = csvVyborka.Replace(";0;", ";;")
+            csvVyborka = csvVyborka.Replace(";0;", ";;")
+            csvbetonstal = csvbetonstal.Replace(";0;", ";;")
+            csvbetonstal = csvbetonstal.Replace(";0;", ";;")
+            csvitog = csvitog.Replace(";0;", ";;")
+            csvitog = csvitog.Replace(";0;", ";;")
+            csvgilza = csvgilza.Replace(";0;", ";;")
+            csvgilza = csvgilza.Replace(";0;", ";;")
             ' Written in the system ANSI code page, not UTF-8. Existing CSV files are overwritten
             ' on each export.
-            IO.File.WriteAllText(folder & "\Выборка.csv", txt, System.Text.Encoding.Default)
-            IO.File.WriteAllText(folder & "\БетонСталь.csv", txtbeton, System.Text.Encoding.Default)
-            IO.File.WriteAllText(folder & "\Итог.csv", txtitog, System.Text.Encoding.Default)
-            IO.File.WriteAllText(folder & "\Гильзы.csv", txtit0, System.Text.Encoding.Default)
+            IO.File.WriteAllText(folder & "\Выборка.csv", csvVyborka, System.Text.Encoding.Default)
+            IO.File.WriteAllText(folder & "\БетонСталь.csv", csvbetonstal, System.Text.Encoding.Default)
+            IO.File.WriteAllText(folder & "\Итог.csv", csvitog, System.Text.Encoding.Default)
+            IO.File.WriteAllText(folder & "\Гильзы.csv", csvgilza, System.Text.Encoding.Default)
             ' The drawing is only created if it is missing, so a drawing already linked in this
             ' folder is kept.
             If Not IO.File.Exists(folder & "\Связь_вода.dwg") Then
@@ -182,26 +182,26 @@ Partial Public Class F_Voda
         ' The template is extracted beside the executable once. An existing copy is reused as it
         ' is.
         If Not IO.File.Exists(My.Application.Info.DirectoryPath & "\Export_v.xlsx") Then My.Computer.FileSystem.WriteAllBytes(My.Application.Info.DirectoryPath & "\Export_v.xlsx", My.Resources.exp_v, False)
-        Dim apprExcel As Object
+        Dim appExcel As Object
         Dim appWBook As Object
         Try
             ' GetObject throws when no Excel instance is running, and the Catch then starts a new
             ' one.
-            apprExcel = GetObject(, "Excel.Application")
-            appWBook = apprExcel.ActiveWorkbook
+            appExcel = GetObject(, "Excel.Application")
+            appWBook = appExcel.ActiveWorkbook
             ' The template is opened again only when the active sheet is none of the five.
             If appWBook.ActiveSheet.Name <> "Расчётные данные" And appWBook.ActiveSheet.Name <> "Выборка" _
                  And appWBook.ActiveSheet.Name <> "Бетон - Сталь" And appWBook.ActiveSheet.Name <> "Итог" _
                  And appWBook.ActiveSheet.Name <> "Гильзы" Then
-                appWBook = apprExcel.Workbooks.Open(My.Application.Info.DirectoryPath & "\Export_v.xlsx")
+                appWBook = appExcel.Workbooks.Open(My.Application.Info.DirectoryPath & "\Export_v.xlsx")
             End If
         Catch ex As Exception
             MsgBox("Можете заранее запустить Excel тогда связь стабильнее" & vbCrLf & ex.Message)
-            apprExcel = CreateObject("Excel.Application")
-            appWBook = apprExcel.Workbooks.Open(My.Application.Info.DirectoryPath & "\Export_v.xlsx")
+            appExcel = CreateObject("Excel.Application")
+            appWBook = appExcel.Workbooks.Open(My.Application.Info.DirectoryPath & "\Export_v.xlsx")
         End Try
 
-        apprExcel.Visible = True
+        appExcel.Visible = True
         appWBook.Sheets("Расчётные данные").Select()
         Dim WorkSheetVyp As Excel.Worksheet = appWBook.ActiveSheet
 
@@ -330,8 +330,8 @@ Partial Public Class F_Voda
             ' Any failure closes the workbook unsaved and quits Excel, even an instance that was
             ' already running.
             appWBook.Close(False)
-            apprExcel.Quit()
-            apprExcel = Nothing
+            appExcel.Quit()
+            appExcel = Nothing
             appWBook = Nothing
             WorkSheetVyp = Nothing
         End Try
