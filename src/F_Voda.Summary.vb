@@ -183,17 +183,17 @@ Partial Public Class F_Voda
                 ' and the loop ends. For example, 110, 110, 160 gives "110 - 2 шт." and "160 - 1
                 ' шт.".
                 Do While grdGilzaSort.RowCount <> 0
-                    Dim tmpSo As String = grdGilzaSort.Rows(0).Cells(0).Value
-                    Dim eCount As Integer = 0
+                    Dim nz As String = grdGilzaSort.Rows(0).Cells(0).Value
+                    Dim nzCount As Integer = 0
                     ' Walk backwards so that RemoveAt does not shift the rows that have not been
                     ' checked yet.
                     For x = grdGilzaSort.RowCount - 1 To 0 Step -1
-                        If grdGilzaSort.Rows(x).Cells(0).Value = tmpSo Then
-                            eCount += 1
+                        If grdGilzaSort.Rows(x).Cells(0).Value = nz Then
+                            nzCount += 1
                             grdGilzaSort.Rows.RemoveAt(x)
                         End If
                     Next
-                    rtfItog.Text &= vbCrLf & vbTab & tmpSo & " - " & eCount & " шт."
+                    rtfItog.Text &= vbCrLf & vbTab & nz & " - " & nzCount & " шт."
                 Loop
                 grdGilzaSort = Nothing
                 colGilzaSort = Nothing
