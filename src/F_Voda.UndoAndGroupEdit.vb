@@ -13,10 +13,9 @@ Partial Public Class F_Voda
             ' so a grid with that name must exist on the form.
             Dim grid As DataGridView = Controls.Find(entry.Split("^").First(), True).FirstOrDefault()
             Dim ind = (From m In entry.Split("^") Select m).Skip(1).Take(2)
-            ' The second field holds the row index and the third the column
-            ' index, as CommitCellValue writes them. grid.Item takes the column first, so Item(col,
-            ' row) reaches the original cell. Example: "grdData^4^2^100" puts "100" into row 4,
-            ' column 2.
+            ' The second field holds the row index and the third the column index, as
+            ' CommitCellValue writes them. grid.Item takes the column first, so Item(col, row)
+            ' reaches the original cell. Example: "grdData^4^2^100" puts "100" into row 4, column 2.
             Dim row = CInt(ind.FirstOrDefault())
             Dim col = CInt(ind.LastOrDefault())
             ' The current value is saved before it is overwritten so the opposite stack can
