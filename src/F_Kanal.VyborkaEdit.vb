@@ -144,7 +144,7 @@ Partial Public Class F_Kanal
                 ' kolloc(1) goes to the .6 rings and kolloc(0) to the .9 rings. A zero count
                 ' leaves that ring's cells cleared. Cells 14 to 21 and pairs 8–9 to 22–23 follow
                 ' the same per-diameter layout as the rings above.
-                kolloc = M_Vybor.KolichestvoKoloc(grdVyborka.Rows(e.RowIndex).Cells(6).Value)
+                kolloc = M_Vybor.KolichestvoKoloc(Val(grdVyborka.Rows(e.RowIndex).Cells(6).Value))
                 Select Case grdVyborka.Rows(e.RowIndex).Cells(4).Value
                     Case "1000"
                         If kolloc(1) <> 0 Then
@@ -329,7 +329,7 @@ Partial Public Class F_Kanal
             If e.ColumnIndex = 6 Then
                 ' Heights are matched exactly. A value not in the table, such as 700, leaves the
                 ' mass and type unchanged.
-                Select Case grdVyborka.Rows(e.RowIndex).Cells(6).Value
+                Select Case Val(grdVyborka.Rows(e.RowIndex).Cells(6).Value)
                     Case 600
                         grdVyborka.Rows(e.RowIndex).Cells(35).Value = 6.6
                         grdItog.Item(colMassaS.Index, e.RowIndex).Value = 6.6
@@ -412,11 +412,11 @@ Partial Public Class F_Kanal
                     ' This is the volume of a 0.1 m slab whose diameter is the ring diameter plus
                     ' 700 mm. For 1000: (1700 / 2000)² × π × 0.1 = 0.227. Type "I" books it as
                     ' sand and any other type as concrete.
-                    grdItog.Item(colPesokKol.Index, e.RowIndex).Value = FormatNumber(((((grdVyborka.Rows(e.RowIndex).Cells(4).Value + 700) / 2000) ^ 2) * PI * 0.1), 3)
+                    grdItog.Item(colPesokKol.Index, e.RowIndex).Value = FormatNumber(((((Val(grdVyborka.Rows(e.RowIndex).Cells(4).Value) + 700) / 2000) ^ 2) * PI * 0.1), 3)
                     grdItog.Item(colBetonKol.Index, e.RowIndex).Value = 0
                 Else
                     grdItog.Item(colPesokKol.Index, e.RowIndex).Value = 0
-                    grdItog.Item(colBetonKol.Index, e.RowIndex).Value = FormatNumber(((((grdVyborka.Rows(e.RowIndex).Cells(4).Value + 700) / 2000) ^ 2) * PI * 0.1), 3)
+                    grdItog.Item(colBetonKol.Index, e.RowIndex).Value = FormatNumber(((((Val(grdVyborka.Rows(e.RowIndex).Cells(4).Value) + 700) / 2000) ^ 2) * PI * 0.1), 3)
                 End If
             End If
             'Заместитель
@@ -425,10 +425,10 @@ Partial Public Class F_Kanal
                 If grdVyborka.Rows(e.RowIndex).Cells(1).Value = "III" Then
                     ' Cell 5 of 200 maps to 150 mm, and any other value to that value less 100 mm,
                     ' e.g. 300 gives 200 mm.
-                    If grdVyborka.Rows(e.RowIndex).Cells(5).Value = 200 Then
+                    If Val(grdVyborka.Rows(e.RowIndex).Cells(5).Value) = 200 Then
                         diametr = 150
                     Else
-                        diametr = (grdVyborka.Rows(e.RowIndex).Cells(5).Value - 100)
+                        diametr = (Val(grdVyborka.Rows(e.RowIndex).Cells(5).Value) - 100)
                     End If
                     diametr /= 1000
                     ' This is a 0.6 m long block of (0.6 + d) by (0.55 + d) minus the pipe opening
@@ -475,9 +475,10 @@ Partial Public Class F_Kanal
                 Else
                     ' The outer diameter d is the ring diameter plus 80 mm. The area is the side
                     ' π·d·H plus π·(d/2)², with H = 150 mm plus cells 5, 6 and 7. For 1000, 200,
-                    ' 1200 and 650: d = 1.08, H = 2.2, and π × (2.376 + 0.2916) = 8.381.
-                    diametr = (grdVyborka.Rows(e.RowIndex).Cells(4).Value + 80) / 1000
-                    grdItog.Item(colGidrNar.Index, e.RowIndex).Value = PI * ((diametr * ((150 + grdVyborka.Rows(e.RowIndex).Cells(5).Value + grdVyborka.Rows(e.RowIndex).Cells(6).Value + grdVyborka.Rows(e.RowIndex).Cells(7).Value) / 1000)) + (((diametr / 2) * (diametr / 2))))
+                    ' 1200 and 650: d = 1.08, H = 2.2, and π × (2.376 + 0.2916) = 8.381. Val takes a
+                    ' blank cell, such as cell 5 of a well without tray, as 0.
+                    diametr = (Val(grdVyborka.Rows(e.RowIndex).Cells(4).Value) + 80) / 1000
+                    grdItog.Item(colGidrNar.Index, e.RowIndex).Value = PI * ((diametr * ((150 + Val(grdVyborka.Rows(e.RowIndex).Cells(5).Value) + Val(grdVyborka.Rows(e.RowIndex).Cells(6).Value) + grdVyborka.Rows(e.RowIndex).Cells(7).Value) / 1000)) + (((diametr / 2) * (diametr / 2))))
                     grdItog.Item(colGidrNar.Index, e.RowIndex).Value = FormatNumber(grdItog.Item(colGidrNar.Index, e.RowIndex).Value, 3)
                 End If
             End If
@@ -487,8 +488,8 @@ Partial Public Class F_Kanal
                 If grdVyborka.Rows(e.RowIndex).Cells(1).Value = "III" Then
                     ' Only type "III" is lined inside, using the bare ring diameter and cell 6
                     ' alone as height. For 1000 and 1200: π × (1.0 × 1.2 + 0.5²) = 4.555.
-                    diametr = grdVyborka.Rows(e.RowIndex).Cells(4).Value / 1000
-                    grdItog.Item(colGidrVnutr.Index, e.RowIndex).Value = PI * ((diametr * (grdVyborka.Rows(e.RowIndex).Cells(6).Value / 1000)) + (((diametr / 2) * (diametr / 2))))
+                    diametr = Val(grdVyborka.Rows(e.RowIndex).Cells(4).Value) / 1000
+                    grdItog.Item(colGidrVnutr.Index, e.RowIndex).Value = PI * ((diametr * (Val(grdVyborka.Rows(e.RowIndex).Cells(6).Value) / 1000)) + (((diametr / 2) * (diametr / 2))))
                     grdItog.Item(colGidrVnutr.Index, e.RowIndex).Value = FormatNumber(grdItog.Item(colGidrVnutr.Index, e.RowIndex).Value, 3)
                 Else
                     grdItog.Item(colGidrVnutr.Index, e.RowIndex).Value = 0

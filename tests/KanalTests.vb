@@ -47,6 +47,12 @@ Public Class KanalTests
         Assert.True(CDec(Itog(f, f.colMSSumm, 1)) > 0)
         Assert.Equal({"ПП", "Патрубок ПП 110"}, {f.GilzaGrid.Rows(0).Cells(0).Value, f.GilzaGrid.Rows(0).Cells(1).Value})
         Assert.Equal({"Гильза стальная 273х7", "Гильза стальная 219х6"}, {f.GilzaGrid.Rows(1).Cells(1).Value, f.GilzaGrid.Rows(1).Cells(2).Value})
+        ' A well without tray leaves column 5 blank; its waterproofing takes the blank as 0, and the next well follows.
+        Type(f.grdData, 1, 8, True)
+        Assert.Equal("", v2.Cells(5).Value)
+        Assert.Equal(FormatNumber(Math.PI * (2.08 * (150 + 2400 + CDbl(v2.Cells(7).Value)) / 1000 + 1.04 ^ 2), 3), Itog(f, f.colGidrNar, 1))
+        Well(f.grdData, 0, "К-3")
+        Assert.Equal("", f.grdVyborka.Rows(2).Cells(5).Value)
         f.Close()
     End Sub
 
